@@ -1,0 +1,56 @@
+Partial Class frmMainMenu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lbl_menu_mrrpt As System.Windows.Forms.Label
+    Friend WithEvents lbl_menu_prdinrpt As System.Windows.Forms.Label
+    Friend WithEvents lbl_menu_strchgbyitem As System.Windows.Forms.Label
+    Friend WithEvents lbl_menu_prdspt As System.Windows.Forms.Label
+    Friend WithEvents lbl_menu_mrbyitem As System.Windows.Forms.Label
+    Friend WithEvents lbl_menu_prdinbyitem As System.Windows.Forms.Label
+    Friend WithEvents PictureBox64 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox65 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox66 As System.Windows.Forms.PictureBox
+    Friend WithEvents lbl_menu_inoutlist As System.Windows.Forms.Label
+    Friend WithEvents m_system_sp1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents m_store_sp1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents m_store_sp2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents m_store_sp3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents m_store_sp4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PictureBox77 As System.Windows.Forms.PictureBox
+    Friend WithEvents lbl_menu_EmpRpt As System.Windows.Forms.Label
+    Friend WithEvents lbl_menu_SalaryRpt As System.Windows.Forms.Label
+    Friend WithEvents lbl_menu_SalarySummary As System.Windows.Forms.Label
+    Friend WithEvents lbl_menu_CheckinRpt As System.Windows.Forms.Label
+    Friend WithEvents lbl_menu_CardCntRpt As System.Windows.Forms.Label
+    Friend WithEvents lbl_menu_UnNormalCard As System.Windows.Forms.Label
+    Friend WithEvents lbl_menu_CardData As System.Windows.Forms.Label
+    Friend WithEvents PictureBox72 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox73 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox75 As System.Windows.Forms.PictureBox
+    Friend WithEvents panCard_ArrangeTime As System.Windows.Forms.Panel
+    Friend WithEvents Label93 As System.Windows.Forms.Label
+    Friend WithEvents picCard_ArrangeTime As System.Windows.Forms.PictureBox
+    Friend WithEvents panCard_CardData As System.Windows.Forms.Panel
+    Friend WithEvents Label94 As System.Windows.Forms.Label
+    Friend WithEvents picCard_CardData As System.Windows.Forms.PictureBox
+    Friend WithEvents panCard_IcID As System.Windows.Forms.Panel
+    Friend WithEvents Label95 As System.Windows.Forms.Label
+    Friend WithEvents picCard_IcID As System.Windows.Forms.PictureBox
+    Friend WithEvents panCard_Collect As System.Windows.Forms.Panel
+    Friend WithEvents Label96 As System.Windows.Forms.Label
+    Friend WithEvents picCard_Collect As System.Windows.Forms.PictureBox
+    Friend WithEvents panCard_DftTime As System.Windows.Forms.Panel
+    Friend WithEvents Label97 As System.Windows.Forms.Label
+    Friend WithEvents picCard_DftTime As System.Windows.Forms.PictureBox
+    Friend WithEvents lbl_menu_SalByMonth As System.Windows.Forms.Label
+    Friend WithEvents lbl_menu_ChkByMonth As System.Windows.Forms.Label
+    Friend WithEvents PictureBox99 As System.Windows.Forms.PictureBox
+    Friend WithEvents panSal_SalToBank As System.Windows.Forms.Panel
+    Friend WithEvents Label101 As System.Windows.Forms.Label
+    Friend WithEvents picSal_SalToBank As System.Windows.Forms.PictureBox
+    Friend WithEvents panSal_Salary As System.Windows.Forms.Panel
+    Friend WithEvents Label100 As System.Windows.Forms.Label
+    Friend WithEvents picSal_Salary As System.Windows.Forms.PictureBox
+    Friend WithEvents panChk_CheckIn As System.Windows.Forms.Panel
+    Friend WithEvents Label99 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmMainMenu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents picChk_CheckIn As System.Windows.Forms.PictureBox
+    Friend WithEvents panChk_CreateChk As System.Windows.Forms.Panel
+    Friend WithEvents Label98 As System.Windows.Forms.Label
+    Friend WithEvents picChk_CreateChk As System.Windows.Forms.PictureBox
+    Friend WithEvents m_system_custfield As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_system_sp2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tool_status_l7 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lbl_menu_SalaryRptc As System.Windows.Forms.Label
+    Friend WithEvents task_create As System.Windows.Forms.ToolStripButton
+    Friend WithEvents task_excute As System.Windows.Forms.ToolStripButton
+    Friend WithEvents task_process As System.Windows.Forms.ToolStripButton
+    Friend WithEvents m_store_monthlyonhand As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Ls1 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox48 As System.Windows.Forms.PictureBox
+    Friend WithEvents lCard As System.Windows.Forms.Label
+    Friend WithEvents tbCard As System.Windows.Forms.TabPage
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox93 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox94 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox95 As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel10 As System.Windows.Forms.Panel
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents picEmp_Dorm As System.Windows.Forms.PictureBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents picEmp_Compact As System.Windows.Forms.PictureBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents picEmp_Pos As System.Windows.Forms.PictureBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents picEmp_Dept As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox10 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox16 As System.Windows.Forms.PictureBox
+    Friend WithEvents panEmp_Retire As System.Windows.Forms.Panel
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents picEmp_Retire As System.Windows.Forms.PictureBox
+    Friend WithEvents panEmp_Employee As System.Windows.Forms.Panel
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents picEmp_Employee As System.Windows.Forms.PictureBox
+    Friend WithEvents panEmp_Vacant As System.Windows.Forms.Panel
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents picEmp_vacant As System.Windows.Forms.PictureBox
+    Friend WithEvents panSal_Insure As System.Windows.Forms.Panel
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents picSal_Insure As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox6 As System.Windows.Forms.PictureBox
+    Friend WithEvents lbl_menu_RetireRpt As System.Windows.Forms.Label
+    Friend WithEvents lbl_menu_EmpExpire As System.Windows.Forms.Label
+    Friend WithEvents lbl_menu_EmpBrow As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents picEmp_Train As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox56 As System.Windows.Forms.PictureBox
+    Friend WithEvents lbl_menu_EmpSummary As System.Windows.Forms.Label
+    Friend WithEvents m_emp As System.Windows.Forms.ToolStripMenuItem
+End Class

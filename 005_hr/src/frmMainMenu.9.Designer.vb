@@ -1,0 +1,50 @@
+Partial Class frmMainMenu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents picStore_InvType As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents picCard_Count As System.Windows.Forms.PictureBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents picCard_AddHoliday As System.Windows.Forms.PictureBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents picCard_AddCard As System.Windows.Forms.PictureBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents picCard_Approve As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents picChk_Approve As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents picSal_Approve As System.Windows.Forms.PictureBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents picSal_CountProcess As System.Windows.Forms.PictureBox
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents picSal_BankAccount As System.Windows.Forms.PictureBox
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents picSal_Para As System.Windows.Forms.PictureBox
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents picSal_BasicSalary As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox26 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox28 As System.Windows.Forms.PictureBox
+    Friend WithEvents lbl_menu_SalaryMonthlySummary As System.Windows.Forms.Label
+    Friend WithEvents lbl_menu_InsureBw As System.Windows.Forms.Label
+    Friend WithEvents lbl_menu_SalBw As System.Windows.Forms.Label
+    Friend WithEvents m_sal_basicSalary As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_sal_para As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_sal_salaryedit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_sal_sp1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents m_sal_SalToBank As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_sal_SalRpt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_sal_SalaryBrow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_sal_sp2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents m_sal_SalCount As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_sal_MonthSalaryBrow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_sal_sp3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents m_sal_Approve As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_sal_sp4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents m_sal_InsureBrow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_sal_SetInsure As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents PicStore_Onhand As System.Windows.Forms.PictureBox
+End Class

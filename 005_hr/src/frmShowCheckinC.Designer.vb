@@ -1,0 +1,56 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmShowCheckinC
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.rptDoc = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+        Me.CV = New CrystalDecisions.Windows.Forms.CrystalReportViewer
+        Me.SuspendLayout()
+        '
+        'CV
+        '
+        Me.CV.ActiveViewIndex = -1
+        Me.CV.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.CV.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.CV.Location = New System.Drawing.Point(0, 0)
+        Me.CV.Name = "CV"
+        Me.CV.SelectionFormula = ""
+        Me.CV.Size = New System.Drawing.Size(527, 441)
+        Me.CV.TabIndex = 4
+        Me.CV.ViewTimeSelectionFormula = ""
+        '
+        'frmShowCheckinC
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(527, 441)
+        Me.Controls.Add(Me.CV)
+        Me.Name = "frmShowCheckinC"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "考勤统计报表"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents rptDoc As CrystalDecisions.CrystalReports.Engine.ReportDocument
+    Friend WithEvents CV As CrystalDecisions.Windows.Forms.CrystalReportViewer
+End Class
