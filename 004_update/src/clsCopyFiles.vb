@@ -31,7 +31,7 @@ Public Class clsCopyFiles
       Dim strsrc As String = ""
       If System.IO.Directory.Exists(srcfilepath) Then
         For Each fileInfo In arrfi
-          strsrc = dstfilepath & fileInfo.ToString
+          strsrc = dstfilepath & fileInfo.Name
           pub_tmpValue = "正在更新:" & strsrc
           ' True overwrites an existing file of the same name in the program folder.
           Call fileInfo.CopyTo(strsrc, True)

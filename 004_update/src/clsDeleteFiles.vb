@@ -32,7 +32,7 @@ Public Class clsDeleteFiles
         For Each fileInfo In arrfi
           ' This path names the program-folder copy and is used only for the status text; the temp
           ' file is what gets deleted.
-          strsrc = dstfilepath & fileInfo.ToString
+          strsrc = dstfilepath & fileInfo.Name
           pub_tmpValue = "正在删除:" & strsrc
           Call fileInfo.Delete()
         Next fileInfo
