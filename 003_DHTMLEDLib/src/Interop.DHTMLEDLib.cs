@@ -171,6 +171,32 @@ namespace DHTMLEDLib
 		[DispId(28)]
 		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
 		void PrintDocument([In][Optional][MarshalAs(UnmanagedType.Struct)] ref object withUI);
+
+		/// <summary>
+		/// Properties follow the methods, in the same order in IDHTMLSafe and IDHTMLEdit.
+		/// </summary>
+		[DispId(6)] mshtml.IHTMLDocument2 DOM { get; }
+		[DispId(17)] string DocumentHTML { get; set; }
+		[DispId(7)] bool ActivateApplets { get; set; }
+		[DispId(8)] bool ActivateActiveXControls { get; set; }
+		[DispId(9)] bool ActivateDTCs { get; set; }
+		[DispId(11)] bool ShowDetails { get; set; }
+		[DispId(12)] bool ShowBorders { get; set; }
+		[DispId(13)] DHTMLEDITAPPEARANCE Appearance { get; set; }
+		[DispId(14)] bool Scrollbars { get; set; }
+		[DispId(15)] DHTMLEDITAPPEARANCE ScrollbarAppearance { get; set; }
+		[DispId(16)] bool SourceCodePreservation { get; set; }
+		[DispId(18)] bool AbsoluteDropMode { get; set; }
+		[DispId(19)] int SnapToGridX { get; set; }
+		[DispId(20)] int SnapToGridY { get; set; }
+		[DispId(21)] bool SnapToGrid { get; set; }
+		[DispId(22)] bool IsDirty { get; }
+		[DispId(23)] string CurrentDocumentPath { get; }
+		[DispId(24)] string BaseURL { get; set; }
+		[DispId(25)] string DocumentTitle { get; }
+		[DispId(30)] bool UseDivOnCarriageReturn { get; set; }
+		[DispId(33)] bool Busy { get; }
+		[DispId(26)] bool BrowseMode { get; set; }
 	}
 
 	/// <summary>
@@ -209,6 +235,31 @@ namespace DHTMLEDLib
 		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
 		[DispId(32)]
 		void Refresh();
+
+		/// <summary>
+		/// Properties follow the methods, in the same order in IDHTMLSafe and IDHTMLEdit.
+		/// </summary>
+		[DispId(6)] mshtml.IHTMLDocument2 DOM { get; }
+		[DispId(17)] string DocumentHTML { get; set; }
+		[DispId(7)] bool ActivateApplets { get; set; }
+		[DispId(8)] bool ActivateActiveXControls { get; set; }
+		[DispId(9)] bool ActivateDTCs { get; set; }
+		[DispId(11)] bool ShowDetails { get; set; }
+		[DispId(12)] bool ShowBorders { get; set; }
+		[DispId(13)] DHTMLEDITAPPEARANCE Appearance { get; set; }
+		[DispId(14)] bool Scrollbars { get; set; }
+		[DispId(15)] DHTMLEDITAPPEARANCE ScrollbarAppearance { get; set; }
+		[DispId(16)] bool SourceCodePreservation { get; set; }
+		[DispId(18)] bool AbsoluteDropMode { get; set; }
+		[DispId(19)] int SnapToGridX { get; set; }
+		[DispId(20)] int SnapToGridY { get; set; }
+		[DispId(21)] bool SnapToGrid { get; set; }
+		[DispId(22)] bool IsDirty { get; }
+		[DispId(23)] string CurrentDocumentPath { get; }
+		[DispId(24)] string BaseURL { get; set; }
+		[DispId(25)] string DocumentTitle { get; }
+		[DispId(30)] bool UseDivOnCarriageReturn { get; set; }
+		[DispId(33)] bool Busy { get; }
 	}
 
 	/// <summary>
@@ -221,6 +272,43 @@ namespace DHTMLEDLib
 		OLECMDEXECOPT_PROMPTUSER,
 		OLECMDEXECOPT_DONTPROMPTUSER,
 		OLECMDEXECOPT_SHOWHELP
+	}
+
+	/// <summary>
+	/// The look of the control's border and scrollbars, for Appearance and ScrollbarAppearance.
+	/// </summary>
+	public enum DHTMLEDITAPPEARANCE
+	{
+		DEAPPEARANCE_FLAT,
+		DEAPPEARANCE_3D
+	}
+
+	/// <summary>
+	/// The interfaces each coclass is known by: its default interface with its events. The event
+	/// interfaces declare no events, as all events are taken through the source interfaces.
+	/// </summary>
+	[ComImport]
+	[Guid("ce04b591-2b1f-11d2-8d1e-00a0c959bc0a")]
+	[CoClass(typeof(DHTMLEditClass))]
+	public interface DHTMLEdit : IDHTMLEdit, _DHTMLEditEvents_Event
+	{
+	}
+
+	[ComImport]
+	[Guid("ce04b590-2b1f-11d2-8d1e-00a0c959bc0a")]
+	[CoClass(typeof(DHTMLSafeClass))]
+	public interface DHTMLSafe : IDHTMLSafe, _DHTMLSafeEvents_Event
+	{
+	}
+
+	[ComVisible(false)]
+	public interface _DHTMLEditEvents_Event
+	{
+	}
+
+	[ComVisible(false)]
+	public interface _DHTMLSafeEvents_Event
+	{
 	}
 
 	/// <summary>
@@ -358,6 +446,29 @@ namespace DHTMLEDLib
 		[DispId(28)]
 		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
 		public virtual extern void PrintDocument([In][Optional][MarshalAs(UnmanagedType.Struct)] ref object withUI);
+
+		[DispId(6)] public virtual extern mshtml.IHTMLDocument2 DOM { get; }
+		[DispId(17)] public virtual extern string DocumentHTML { get; set; }
+		[DispId(7)] public virtual extern bool ActivateApplets { get; set; }
+		[DispId(8)] public virtual extern bool ActivateActiveXControls { get; set; }
+		[DispId(9)] public virtual extern bool ActivateDTCs { get; set; }
+		[DispId(11)] public virtual extern bool ShowDetails { get; set; }
+		[DispId(12)] public virtual extern bool ShowBorders { get; set; }
+		[DispId(13)] public virtual extern DHTMLEDITAPPEARANCE Appearance { get; set; }
+		[DispId(14)] public virtual extern bool Scrollbars { get; set; }
+		[DispId(15)] public virtual extern DHTMLEDITAPPEARANCE ScrollbarAppearance { get; set; }
+		[DispId(16)] public virtual extern bool SourceCodePreservation { get; set; }
+		[DispId(18)] public virtual extern bool AbsoluteDropMode { get; set; }
+		[DispId(19)] public virtual extern int SnapToGridX { get; set; }
+		[DispId(20)] public virtual extern int SnapToGridY { get; set; }
+		[DispId(21)] public virtual extern bool SnapToGrid { get; set; }
+		[DispId(22)] public virtual extern bool IsDirty { get; }
+		[DispId(23)] public virtual extern string CurrentDocumentPath { get; }
+		[DispId(24)] public virtual extern string BaseURL { get; set; }
+		[DispId(25)] public virtual extern string DocumentTitle { get; }
+		[DispId(30)] public virtual extern bool UseDivOnCarriageReturn { get; set; }
+		[DispId(33)] public virtual extern bool Busy { get; }
+		[DispId(26)] public virtual extern bool BrowseMode { get; set; }
 	}
 
 	/// <summary>
@@ -399,6 +510,28 @@ namespace DHTMLEDLib
 		[DispId(32)]
 		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
 		public virtual extern void Refresh();
+
+		[DispId(6)] public virtual extern mshtml.IHTMLDocument2 DOM { get; }
+		[DispId(17)] public virtual extern string DocumentHTML { get; set; }
+		[DispId(7)] public virtual extern bool ActivateApplets { get; set; }
+		[DispId(8)] public virtual extern bool ActivateActiveXControls { get; set; }
+		[DispId(9)] public virtual extern bool ActivateDTCs { get; set; }
+		[DispId(11)] public virtual extern bool ShowDetails { get; set; }
+		[DispId(12)] public virtual extern bool ShowBorders { get; set; }
+		[DispId(13)] public virtual extern DHTMLEDITAPPEARANCE Appearance { get; set; }
+		[DispId(14)] public virtual extern bool Scrollbars { get; set; }
+		[DispId(15)] public virtual extern DHTMLEDITAPPEARANCE ScrollbarAppearance { get; set; }
+		[DispId(16)] public virtual extern bool SourceCodePreservation { get; set; }
+		[DispId(18)] public virtual extern bool AbsoluteDropMode { get; set; }
+		[DispId(19)] public virtual extern int SnapToGridX { get; set; }
+		[DispId(20)] public virtual extern int SnapToGridY { get; set; }
+		[DispId(21)] public virtual extern bool SnapToGrid { get; set; }
+		[DispId(22)] public virtual extern bool IsDirty { get; }
+		[DispId(23)] public virtual extern string CurrentDocumentPath { get; }
+		[DispId(24)] public virtual extern string BaseURL { get; set; }
+		[DispId(25)] public virtual extern string DocumentTitle { get; }
+		[DispId(30)] public virtual extern bool UseDivOnCarriageReturn { get; set; }
+		[DispId(33)] public virtual extern bool Busy { get; }
 	}
 
 	/// <summary>
