@@ -1,0 +1,37 @@
+// Stand-in for the maker's hr_service ViewData web service (viewdata.asmx): lists by page and with an id column.
+using System;
+using System.Data;
+using System.Web.Services;
+
+[WebService(Namespace = "http://tempuri.org/")]
+public class ViewData : WebService
+{
+    // One page: the first table's seqid, selitem (false), seq (row number over the order), then SQLStr.
+    [WebMethod]
+    public DataSet GetPageDataSetBySeqId(string UserId, string Password, string SQLStr, string TableStr, string WhereStr, DataSet CustWhereDs, string OrderKey, string PageNo, string pageSize)
+    {
+        return Db.Run(UserId, Password, c =>
+        {
+            string lead = Db.Alias(TableStr) + ".seqid as seqid,row_number() over(" + (Db.Blank(OrderKey) ? "" : "order by " + OrderKey) + ") as seq";
+            var t = Db.Select(c, TableStr, SQLStr, WhereStr, null, OrderKey, CustWhereDs, null, lead, Math.Max(1, int.Parse(PageNo)), int.Parse(pageSize));
+            var sel = new DataColumn("selitem", typeof(bool)) { DefaultValue = false, AllowDBNull = false };
+            t.Columns.Add(sel);
+            sel.SetOrdinal(1);
+            return Db.Set(t);
+        });
+    }
+
+    [WebMethod]
+    public DataSet GetCommonWithIDNameDataSet(string UserId, string Password, string tbNameStr, string IDName, string WhereStr, string OrderKey, string SQLStr)
+    {
+        return Db.Run(UserId, Password, c => Db.Set(Db.Select(c, tbNameStr, SQLStr, WhereStr, null, OrderKey, null, null, IDName)));
+    }
+
+    // Salary rows with their employee (B) and department (C); the client's WhereStr has no join.
+    [WebMethod]
+    public DataSet GetSalaryList(string UserId, string Password, string SQLStr, string WhereStr, string OrderKey)
+    {
+        return Db.Run(UserId, Password, c => Db.Set(Db.Select(c, "salary as A,employee as B,dept as C", SQLStr,
+            "A.empid=B.empid and B.deptcode=C.code", null, OrderKey, null, WhereStr, "A.seqid")));
+    }
+}
