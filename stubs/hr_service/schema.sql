@@ -1,5 +1,5 @@
 -- Tables of the hr_service stand-in (SQLite); the columns are the ones the client names.
--- Types: text, integer, real, bit (read as Boolean), datetime (stored as 'yyyy-MM-dd HH:mm:ss').
+-- Types: text, integer, float, bit (read as Boolean), datetime (stored as 'yyyy-MM-dd HH:mm:ss').
 create table pw (seqid integer primary key, username text not null unique collate nocase, password text not null,
   empid integer, roleid integer, rolecode text, canuse bit not null default 1, areacodelist text, stridlist text, istransferuser bit not null default 0);
 create table role (seqid integer primary key, code text not null unique, seq integer default 0, role text not null, issuper bit not null default 0);
@@ -26,11 +26,11 @@ create table ReportFiles (seqid integer primary key, fmName text, RptName text, 
 create table UploadImageInfo (seqid integer primary key, filepath text, isupload bit not null default 0);
 
 create table dept (seqid integer primary key, code text unique, dept text, seq integer default 0);
-create table pos (seqid integer primary key, code text unique, seq integer default 0, pos text, epos text, levels text, filesize real default 0, emailsize real default 0, remark text);
+create table pos (seqid integer primary key, code text unique, seq integer default 0, pos text, epos text, levels text, filesize float default 0, emailsize float default 0, remark text);
 create table employee (seqid integer primary key, empid text unique, workno text, name text, sex text, deptcode text, poscode text, retire integer default 0,
   dormno text, degree text, address text, id text, cardno text, cardid text, icid text, enterdate datetime, enterdate2 datetime,
   comstart datetime, comstop datetime, comlimit text, comtime text, native text, idvalidity datetime,
-  basicsalaryA real default 0, basicsalaryB real default 0, basicsalaryC real default 0, basicsalaryD real default 0, basicsalaryE real default 0, insure real default 0);
+  basicsalaryA float default 0, basicsalaryB float default 0, basicsalaryC float default 0, basicsalaryD float default 0, basicsalaryE float default 0, insure float default 0);
 create table empgroup (seqid integer primary key, groupname text, username text);
 create table empGroup_s (seqid integer primary key, groupname text, empid text);
 create table empvacant (seqid integer primary key, reqdate datetime, name text, sex text, wed text, clan text, native text, degree text, reqpos text,
@@ -42,72 +42,72 @@ create table approvesalary (seqid integer primary key, salyear integer, salmonth
 create table saltype (seqid integer primary key, saltype text);
 create table salary (seqid integer primary key, empid text, salyear integer, salmonth integer, deptcode text, workno text, name text, saltype text,
   manager bit not null default 0, retire integer default 0, bankno text, cardno text, chkremk text, chkremk2 text, salremk text, salremk2 text,
-  workday real default 0, weekday real default 0, ot15 real default 0, ot20 real default 0, ot30 real default 0, leave real default 0,
-  sickleave real default 0, wedleave real default 0, mateleave real default 0, funeral real default 0, injuryleave real default 0, recess real default 0,
-  care real default 0, rest real default 0, annual real default 0, legal real default 0, meattime real default 0, nightshift real default 0,
-  absenteeism real default 0, missleave real default 0, earleave real default 0,
-  workday2 real default 0, weekday2 real default 0, ot152 real default 0, ot202 real default 0, ot302 real default 0, leave2 real default 0,
-  sickleave2 real default 0, wedleave2 real default 0, mateleave2 real default 0, funeral2 real default 0, injuryleave2 real default 0, recess2 real default 0,
-  care2 real default 0, rest2 real default 0, annual2 real default 0, legal2 real default 0, meattime2 real default 0, nightshift2 real default 0,
-  absenteeism2 real default 0, missleave2 real default 0, earleave2 real default 0,
-  basicsalaryA real default 0, basicsalaryB real default 0, basicsalaryC real default 0, basicsalaryD real default 0, basicsalaryE real default 0, basicsalaryA_bak real default 0,
-  basicsalaryB_bak real default 0, basicsalaryC_bak real default 0, basicsalaryD_bak real default 0, basicsalaryE_bak real default 0, insure real default 0, nightbonus real default 0,
-  meatbonus real default 0, diligence real default 0, rent real default 0, watercost real default 0, eleccost real default 0, meatcost real default 0,
-  basicsalaryA2 real default 0, basicsalaryB2 real default 0, basicsalaryC2 real default 0, basicsalaryD2 real default 0, basicsalaryE2 real default 0, basicsalaryA2_bak real default 0,
-  basicsalaryB2_bak real default 0, basicsalaryC2_bak real default 0, basicsalaryD2_bak real default 0, basicsalaryE2_bak real default 0, insure2 real default 0, nightbonus2 real default 0,
-  meatbonus2 real default 0, diligence2 real default 0, meatcost2 real default 0);
+  workday float default 0, weekday float default 0, ot15 float default 0, ot20 float default 0, ot30 float default 0, leave float default 0,
+  sickleave float default 0, wedleave float default 0, mateleave float default 0, funeral float default 0, injuryleave float default 0, recess float default 0,
+  care float default 0, rest float default 0, annual float default 0, legal float default 0, meattime float default 0, nightshift float default 0,
+  absenteeism float default 0, missleave float default 0, earleave float default 0,
+  workday2 float default 0, weekday2 float default 0, ot152 float default 0, ot202 float default 0, ot302 float default 0, leave2 float default 0,
+  sickleave2 float default 0, wedleave2 float default 0, mateleave2 float default 0, funeral2 float default 0, injuryleave2 float default 0, recess2 float default 0,
+  care2 float default 0, rest2 float default 0, annual2 float default 0, legal2 float default 0, meattime2 float default 0, nightshift2 float default 0,
+  absenteeism2 float default 0, missleave2 float default 0, earleave2 float default 0,
+  basicsalaryA float default 0, basicsalaryB float default 0, basicsalaryC float default 0, basicsalaryD float default 0, basicsalaryE float default 0, basicsalaryA_bak float default 0,
+  basicsalaryB_bak float default 0, basicsalaryC_bak float default 0, basicsalaryD_bak float default 0, basicsalaryE_bak float default 0, insure float default 0, nightbonus float default 0,
+  meatbonus float default 0, diligence float default 0, rent float default 0, watercost float default 0, eleccost float default 0, meatcost float default 0,
+  basicsalaryA2 float default 0, basicsalaryB2 float default 0, basicsalaryC2 float default 0, basicsalaryD2 float default 0, basicsalaryE2 float default 0, basicsalaryA2_bak float default 0,
+  basicsalaryB2_bak float default 0, basicsalaryC2_bak float default 0, basicsalaryD2_bak float default 0, basicsalaryE2_bak float default 0, insure2 float default 0, nightbonus2 float default 0,
+  meatbonus2 float default 0, diligence2 float default 0, meatcost2 float default 0);
 create table defaultholiday (seqid integer primary key, hdtype text, hddate datetime);
 create table defaulttime (seqid integer primary key, timename text, timefm text, timeto text, time1 text, time2 text, time2s text, time3 text, time4 text, time4s text, time5 text, time6 text,
-  spacetime real default 0, issueworkday real default 0, startabsent real default 0, startearly real default 0, startot real default 0, issueot real default 0,
-  mon text, tue text, wed text, thu text, fri text, sat text, sun text, maxworkday1 real default 0, maxworkday2 real default 0);
+  spacetime float default 0, issueworkday float default 0, startabsent float default 0, startearly float default 0, startot float default 0, issueot float default 0,
+  mon text, tue text, wed text, thu text, fri text, sat text, sun text, maxworkday1 float default 0, maxworkday2 float default 0);
 create table cardcnt (seqid integer primary key, empid text, carddate datetime, timename text, timefm text, timeto text, time1 text, time2 text, time2s text, time3 text, time4 text, time4s text, time5 text, time6 text,
-  spacetime real default 0, issueworkday real default 0, startabsent real default 0, startearly real default 0, startot real default 0, issueot real default 0,
-  mon text, tue text, wed text, thu text, fri text, sat text, sun text, maxworkday1 real default 0, maxworkday2 real default 0);
+  spacetime float default 0, issueworkday float default 0, startabsent float default 0, startearly float default 0, startot float default 0, issueot float default 0,
+  mon text, tue text, wed text, thu text, fri text, sat text, sun text, maxworkday1 float default 0, maxworkday2 float default 0);
 create table cardcnt_s (seqid integer primary key, empid text, carddate datetime, timename text, timefm text, timeto text, time1 text, time2 text, time2s text, time3 text, time4 text, time4s text, time5 text, time6 text,
-  spacetime real default 0, issueworkday real default 0, startabsent real default 0, startearly real default 0, startot real default 0, issueot real default 0,
-  mon text, tue text, wed text, thu text, fri text, sat text, sun text, maxworkday1 real default 0, maxworkday2 real default 0);
+  spacetime float default 0, issueworkday float default 0, startabsent float default 0, startearly float default 0, startot float default 0, issueot float default 0,
+  mon text, tue text, wed text, thu text, fri text, sat text, sun text, maxworkday1 float default 0, maxworkday2 float default 0);
 create table ecard (seqid integer primary key, empid text, cardtime datetime, isadd bit not null default 0, idatetime datetime, unique (empid, cardtime));
 
 create table acctype (seqid integer primary key, code text unique, typeid text, type text, remk text);
 create table summary (seqid integer primary key, summid text, summary text, acctypecode text);
-create table bank (seqid integer primary key, banktype text, bankname text, fullname text, billno text unique, createdate datetime, baseamount real default 0, amount real default 0);
+create table bank (seqid integer primary key, banktype text, bankname text, fullname text, billno text unique, createdate datetime, baseamount float default 0, amount float default 0);
 create table bankinout (seqid integer primary key, formno text, ticketno text, accdate datetime, sbillno text, sbankname text, dbillno text, dbankname text,
-  amount real default 0, chargeuser text, username text, remk text);
+  amount float default 0, chargeuser text, username text, remk text);
 create table area (seqid integer primary key, code text unique, seq integer default 0, area text, charge text, busincode text, remk text);
 create table clienttype (seqid integer primary key, code text, type text);
 create table client (seqid integer primary key, code text unique, clienttype text, areacode text, busincode text, business text, dirbusincode text, dirbusiness text,
   shortname text, coname text, address text, contact text, sex text, pos text, tel text, phone text, faxno text, qq text, email text, msn text,
-  internet text, bank text, billno text, maxamount real default 0, maxage integer default 0, remk text);
+  internet text, bank text, billno text, maxamount float default 0, maxage integer default 0, remk text);
 create table accclient (seqid integer primary key, code text, shortname text, ticketno text, invoice text, accdate datetime, descn text,
-  accpay real default 0, accpayed real default 0, accrec real default 0, accreced real default 0, coin text, paymode text);
-create table accclient_s (seqid integer primary key, ticketno text, seq integer default 0, itemno text, descn text, qty real default 0, totqty real default 0, unit text, amount real default 0);
-create table accclienthis (seqid integer primary key, code text, accdate datetime, formnumber text, accpay real default 0, accrec real default 0,
-  insuamount real default 0, paymode text, accuser text, remk text, appdate datetime, appuser text, paymentid text);
-create table clientpaymenthis (seqid integer primary key, paymentid text, ticketno text, accrec real default 0, accpay real default 0);
+  accpay float default 0, accpayed float default 0, accrec float default 0, accreced float default 0, coin text, paymode text);
+create table accclient_s (seqid integer primary key, ticketno text, seq integer default 0, itemno text, descn text, qty float default 0, totqty float default 0, unit text, amount float default 0);
+create table accclienthis (seqid integer primary key, code text, accdate datetime, formnumber text, accpay float default 0, accrec float default 0,
+  insuamount float default 0, paymode text, accuser text, remk text, appdate datetime, appuser text, paymentid text);
+create table clientpaymenthis (seqid integer primary key, paymentid text, ticketno text, accrec float default 0, accpay float default 0);
 
 create table wrh (seqid integer primary key, strid text unique, seq integer default 0, wrh text, contact text, tel text, phone text, address text, remk text);
-create table invtype (seqid integer primary key, code text unique, seq integer default 0, type text, retailaper real default 0, retailbper real default 0,
-  limitpriceper real default 0, bonusper real default 0, brand text, remk text);
-create table invtype_web (seqid integer primary key, code text unique, seq integer default 0, type text, retailaper real default 0, retailbper real default 0,
-  limitpriceper real default 0, bonusper real default 0, brand text, remk text);
+create table invtype (seqid integer primary key, code text unique, seq integer default 0, type text, retailaper float default 0, retailbper float default 0,
+  limitpriceper float default 0, bonusper float default 0, brand text, remk text);
+create table invtype_web (seqid integer primary key, code text unique, seq integer default 0, type text, retailaper float default 0, retailbper float default 0,
+  limitpriceper float default 0, bonusper float default 0, brand text, remk text);
 create table invtype_property (seqid integer primary key, code text unique, seq integer default 0, descn text, remk text);
 create table brand (seqid integer primary key, code text unique, brand text);
 create table inventory (seqid integer primary key, itemno text unique, typecode text, netcode text, brandscode text, barcode text, pym text, descn text, norm text,
-  unit text, units text, unitqty real default 0, price real default 0, minorder real default 0, retaila real default 0, retailb real default 0,
-  limitprice real default 0, limitprices real default 0, clientmodel text, onhand real default 0, onhands real default 0, remk text);
-create table invcost (seqid integer primary key, itemno text, unit text, price real default 0, lastprice real default 0, nowprice real default 0);
-create table clientprice (seqid integer primary key, code text, itemno text, unit text, price real default 0);
-create table stronhand (seqid integer primary key, itemno text, unit text, strid text, recqty real default 0);
+  unit text, units text, unitqty float default 0, price float default 0, minorder float default 0, retaila float default 0, retailb float default 0,
+  limitprice float default 0, limitprices float default 0, clientmodel text, onhand float default 0, onhands float default 0, remk text);
+create table invcost (seqid integer primary key, itemno text, unit text, price float default 0, lastprice float default 0, nowprice float default 0);
+create table clientprice (seqid integer primary key, code text, itemno text, unit text, price float default 0);
+create table stronhand (seqid integer primary key, itemno text, unit text, strid text, recqty float default 0);
 create table monthlyacc (seqid integer primary key, period text, itemno text, unit text,
-  prevonhandqty real default 0, onhandqty real default 0, purqty real default 0, puramount real default 0, grqty real default 0, gramount real default 0,
-  recqty real default 0, recamount real default 0, rejqty real default 0, rejamount real default 0, shipqty real default 0, shipamount real default 0,
-  shipgain real default 0, shiprejqty real default 0, shiprejamount real default 0, prdinqty real default 0, mrqty real default 0, prevonhand real default 0,
-  nowonhand real default 0, poqty real default 0, poamount real default 0);
+  prevonhandqty float default 0, onhandqty float default 0, purqty float default 0, puramount float default 0, grqty float default 0, gramount float default 0,
+  recqty float default 0, recamount float default 0, rejqty float default 0, rejamount float default 0, shipqty float default 0, shipamount float default 0,
+  shipgain float default 0, shiprejqty float default 0, shiprejamount float default 0, prdinqty float default 0, mrqty float default 0, prevonhand float default 0,
+  nowonhand float default 0, poqty float default 0, poamount float default 0);
 create table monthlyaccperiod (seqid integer primary key, period text);
 create table ship (seqid integer primary key, shipno text unique, shipdate datetime, delidate datetime, compactno text, invoice text, code text, shortname text,
-  tel text, recloc text, strid text, carno text, paymode text, coin text, rate real default 1, remk text, totqty real default 0, totamount real default 0,
-  disamount real default 0, totgain real default 0, approve bit not null default 0, appuser text, reapprove bit not null default 0, reappuser text,
+  tel text, recloc text, strid text, carno text, paymode text, coin text, rate float default 1, remk text, totqty float default 0, totamount float default 0,
+  disamount float default 0, totgain float default 0, approve bit not null default 0, appuser text, reapprove bit not null default 0, reappuser text,
   idate datetime, username text);
-create table ship_s (seqid integer primary key, itemnoid integer, shipno text, seq integer default 0, itemno text, descn text, qty real default 0,
-  rejqty real default 0, unit text, price real default 0, lastprice real default 0, discount real default 100, amount real default 0,
-  purprice real default 0, gain real default 0, remks text);
+create table ship_s (seqid integer primary key, itemnoid integer, shipno text, seq integer default 0, itemno text, descn text, qty float default 0,
+  rejqty float default 0, unit text, price float default 0, lastprice float default 0, discount float default 100, amount float default 0,
+  purprice float default 0, gain float default 0, remks text);
