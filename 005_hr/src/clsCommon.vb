@@ -263,6 +263,17 @@ Public Class clsCommon
         End Try
         Return ReturnViewName
     End Function
+    ''' <summary>
+    ''' Takes a free slot like GetEmptyThreadLine and hands its id back in mThreadId ("" when all
+    ''' are in use). Returns True when no slot was free.
+    ''' </summary>
+    Public Function CheckAndGetThread(ByRef mThreadId As String) As Boolean
+        mThreadId = GetEmptyThreadLine()
+        Return Len(mThreadId) = 0
+    End Function
+    ' Declared for frmCardList's print; empty until the report table it clears is known.
+    Public Sub DeleteRptTmpData(ByVal userName As String)
+    End Sub
     Public Function GetEmptyThreadLine() As String
         Dim ReturnStr As String = ""
         Dim i As Integer = 0

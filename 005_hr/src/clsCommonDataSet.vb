@@ -8,7 +8,7 @@ Imports System.Reflection
 ''' thread, because each Sub reads them once at the start.
 ''' </summary>
 Public Class clsCommonDataSet
-    Private m_tbNameStr As String
+    Friend m_tbNameStr As String
     Public Property set_m_tbNameStr() As String
         Get
             Return Me.m_tbNameStr
@@ -17,7 +17,7 @@ Public Class clsCommonDataSet
             Me.m_tbNameStr = Value
         End Set
     End Property
-    Private m_IDName As String
+    Friend m_IDName As String
     Public Property set_m_IDName() As String
         Get
             Return Me.m_IDName
@@ -26,7 +26,7 @@ Public Class clsCommonDataSet
             Me.m_IDName = Value
         End Set
     End Property
-    Private m_WhereStr As String
+    Friend m_WhereStr As String
     Public Property set_m_whereStr() As String
         Get
             Return Me.m_WhereStr
@@ -35,7 +35,7 @@ Public Class clsCommonDataSet
             Me.m_WhereStr = Value
         End Set
     End Property
-    Private m_whereDs As DataSet
+    Friend m_whereDs As DataSet
     Public Property set_m_whereDs() As DataSet
         Get
             Return Me.m_whereDs
@@ -44,7 +44,7 @@ Public Class clsCommonDataSet
             Me.m_whereDs = Value
         End Set
     End Property
-    Private m_GroupKey As String
+    Friend m_GroupKey As String
     Public Property set_m_groupKey() As String
         Get
             Return Me.m_GroupKey
@@ -53,7 +53,7 @@ Public Class clsCommonDataSet
             Me.m_GroupKey = Value
         End Set
     End Property
-    Private m_OrderKey As String
+    Friend m_OrderKey As String
     Public Property set_m_orderKey() As String
         Get
             Return Me.m_OrderKey
@@ -62,7 +62,7 @@ Public Class clsCommonDataSet
             Me.m_OrderKey = Value
         End Set
     End Property
-    Private m_SQLStr As String
+    Friend m_SQLStr As String
     Public Property set_m_SQLStr() As String
         Get
             Return Me.m_SQLStr
@@ -71,7 +71,7 @@ Public Class clsCommonDataSet
             Me.m_SQLStr = Value
         End Set
     End Property
-    Private m_ThreadId As String
+    Friend m_ThreadId As String
     Public Property set_m_ThreadId() As String
         Get
             Return Me.m_ThreadId

@@ -6,6 +6,11 @@ Public Class clsEcardDevice
     Dim eCardConnStr
 
 
+    ' kernel32 is not here; the tick count comes from the runtime.
+    Private Function GetTickCount() As Integer
+        Return Environment.TickCount
+    End Function
+
     Public Sub New()
         ' pub_DllPath is joined directly to the file name, so it must end with a path separator.
         eCardConnStr = "Provider=Microsoft.Jet.Oledb.4.0;Data Source=" & pub_DllPath & "EcardDeviceDataBase.mdb"

@@ -9,7 +9,7 @@ Imports Microsoft.Office.Interop
 ''' job id.
 ''' </summary>
 Public Class clsExportDataThread
-    Private m_tbNameStr As String
+    Friend m_tbNameStr As String
     Public Property set_m_tbNameStr() As String
         Get
             set_m_tbNameStr = m_tbNameStr
@@ -19,7 +19,7 @@ Public Class clsExportDataThread
         End Set
     End Property
 
-    Private m_WhereStr As String
+    Friend m_WhereStr As String
     Public Property set_m_whereStr() As String
         Get
             set_m_whereStr = m_WhereStr
@@ -29,7 +29,7 @@ Public Class clsExportDataThread
         End Set
     End Property
 
-    Private m_WhereDs As DataSet
+    Friend m_WhereDs As DataSet
     Public Property set_m_whereDs() As DataSet
         Get
             set_m_whereDs = m_WhereDs
@@ -38,7 +38,7 @@ Public Class clsExportDataThread
             m_WhereDs = Value
         End Set
     End Property
-    Private m_WhereDsSubWhereStr As String
+    Friend m_WhereDsSubWhereStr As String
 
 
     Public Property set_m_WhereDsSubWhereStr() As String
@@ -60,7 +60,7 @@ Public Class clsExportDataThread
             m_CustViewName = Value
         End Set
     End Property
-    Private m_SQLStr As String
+    Friend m_SQLStr As String
     Public Property set_m_SQLStr() As String
         Get
             set_m_SQLStr = m_SQLStr
@@ -70,7 +70,7 @@ Public Class clsExportDataThread
         End Set
     End Property
 
-    Private m_GroupKey As String
+    Friend m_GroupKey As String
     Public Property set_m_groupKey() As String
         Get
             set_m_groupKey = m_GroupKey
@@ -79,7 +79,7 @@ Public Class clsExportDataThread
             m_GroupKey = Value
         End Set
     End Property
-    Private m_OrderKey As String
+    Friend m_OrderKey As String
     Public Property set_m_orderKey() As String
         Get
             set_m_orderKey = m_OrderKey
@@ -88,7 +88,7 @@ Public Class clsExportDataThread
             m_OrderKey = Value
         End Set
     End Property
-    Private m_Filename As String
+    Friend m_Filename As String
     Public Property set_m_filename() As String
         Get
             set_m_filename = m_Filename
@@ -97,7 +97,7 @@ Public Class clsExportDataThread
             m_Filename = Value
         End Set
     End Property
-    Private m_ThreadId As String
+    Friend m_ThreadId As String
     Public Property set_m_ThreadId() As String
         Get
             set_m_ThreadId = m_ThreadId
@@ -108,7 +108,7 @@ Public Class clsExportDataThread
     End Property
 
 
-    Private m_ExportDs As DataSet
+    Friend m_ExportDs As DataSet
     Public Property set_m_ExportDs() As DataSet
         Get
             set_m_ExportDs = m_ExportDs

@@ -6,7 +6,7 @@ Option Explicit On
 ''' </summary>
 Public Class clsImportInventoryProcess
 
-    Private m_FileName As String
+    Friend m_FileName As String
     Public Property set_m_FileName() As String
         Get
             set_m_FileName = m_FileName
@@ -16,7 +16,7 @@ Public Class clsImportInventoryProcess
         End Set
     End Property
 
-    Private m_SheetName As String
+    Friend m_SheetName As String
     Public Property set_m_SheetName() As String
         Get
             set_m_SheetName = m_SheetName
@@ -26,7 +26,7 @@ Public Class clsImportInventoryProcess
         End Set
     End Property
 
-    Private m_invDs As DataSet
+    Friend m_invDs As DataSet
     Public Property set_m_invDs() As DataSet
         Get
             set_m_invDs = m_invDs
@@ -36,7 +36,7 @@ Public Class clsImportInventoryProcess
         End Set
     End Property
 
-    Private m_ThreadId As String
+    Friend m_ThreadId As String
     Public Property set_m_ThreadId() As String
         Get
             set_m_ThreadId = m_ThreadId

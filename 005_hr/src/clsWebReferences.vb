@@ -177,8 +177,8 @@ Public Class clsWebReferences
             Parameters = New CompilerParameters
             Parameters.GenerateExecutable = False
             Parameters.OutputAssembly = Dllstr
-            Parameters.ReferencedAssemblies.Add("system.dll")
-            Parameters.ReferencedAssemblies.Add("System.XML.dll")
+            Parameters.ReferencedAssemblies.Add("System.dll")
+            Parameters.ReferencedAssemblies.Add("System.Xml.dll")
             Parameters.ReferencedAssemblies.Add("System.Web.Services.dll")
             Parameters.ReferencedAssemblies.Add("System.Data.dll")
 

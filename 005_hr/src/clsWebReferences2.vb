@@ -7,7 +7,7 @@ Imports System.Net
 Imports System.Xml.Serialization
 
 Public Class clsWebReferences2
-    Private m_serverName1 As String
+    Friend m_serverName1 As String
     Public Property set_m_serverName1() As String
         Get
             Return m_serverName1
@@ -16,7 +16,7 @@ Public Class clsWebReferences2
             m_serverName1 = Value
         End Set
     End Property
-    Private m_serverName2 As String
+    Friend m_serverName2 As String
     Public Property set_m_serverName2() As String
         Get
             Return m_serverName2
@@ -26,7 +26,7 @@ Public Class clsWebReferences2
         End Set
     End Property
 
-    Private m_IISName1 As String
+    Friend m_IISName1 As String
     Public Property set_m_IISName1() As String
         Get
             Return m_IISName1
@@ -36,7 +36,7 @@ Public Class clsWebReferences2
         End Set
     End Property
 
-    Private m_IISName2 As String
+    Friend m_IISName2 As String
     Public Property set_m_IISName2() As String
         Get
             Return m_IISName2
@@ -46,7 +46,7 @@ Public Class clsWebReferences2
         End Set
     End Property
 
-    Private m_dllName1 As String
+    Friend m_dllName1 As String
     Public Property set_m_dllName1() As String
         Get
             Return m_dllName1
@@ -56,7 +56,7 @@ Public Class clsWebReferences2
         End Set
     End Property
 
-    Private m_dllName2 As String
+    Friend m_dllName2 As String
     Public Property set_m_dllName2() As String
         Get
             Return m_dllName2
@@ -66,7 +66,7 @@ Public Class clsWebReferences2
         End Set
     End Property
 
-    Private m_asmxName1 As String
+    Friend m_asmxName1 As String
     Public Property set_m_asmxName1() As String
         Get
             Return m_asmxName1
@@ -76,7 +76,7 @@ Public Class clsWebReferences2
         End Set
     End Property
 
-    Private m_asmxName2 As String
+    Friend m_asmxName2 As String
     Public Property set_m_asmxName2() As String
         Get
             Return m_asmxName2
@@ -86,7 +86,7 @@ Public Class clsWebReferences2
         End Set
     End Property
 
-    Private m_ThreadId As String
+    Friend m_ThreadId As String
     Public Property set_m_ThreadId() As String
         Get
             Return m_ThreadId
@@ -173,8 +173,8 @@ Public Class clsWebReferences2
             Parameters = New CompilerParameters
             Parameters.GenerateExecutable = False
             Parameters.OutputAssembly = Dllstr
-            Parameters.ReferencedAssemblies.Add("system.dll")
-            Parameters.ReferencedAssemblies.Add("System.XML.dll")
+            Parameters.ReferencedAssemblies.Add("System.dll")
+            Parameters.ReferencedAssemblies.Add("System.Xml.dll")
             Parameters.ReferencedAssemblies.Add("System.Web.Services.dll")
             Parameters.ReferencedAssemblies.Add("System.Data.dll")
 

@@ -205,7 +205,7 @@ Public Class frmBankInOutAdd
 
         Try
             TableName = "bankinout"
-            DllPath = pub_DllPath & "Insertservice.dll"
+            DllPath = pub_DllPath & "insertservice.dll"
             objAssembly = Assembly.LoadFrom(DllPath)
             classType = objAssembly.GetType("InsertData")
             classInstance = Activator.CreateInstance(classType)

@@ -342,4 +342,9 @@ Partial Public Class frmCardCntDt
             MsgBox(Err.Description)
         End Try
     End Sub
+
+    ' Declared for btnSave_Click; saves nothing yet and returns the message to show.
+    Private Function UpdateDftArrangeTime(ByVal CalDate As DateTime) As String
+        Return ""
+    End Function
 End Class

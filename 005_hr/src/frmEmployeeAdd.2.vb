@@ -81,6 +81,10 @@ Partial Public Class frmEmployeeAdd
         Dispose()
     End Sub
 
+    ' Declared for the form's Load; empty until the form's record loading is written.
+    Private Sub GetEmployeeValue()
+    End Sub
+
     Private Sub GetDftSetting()
         Dim obj As clsMDBCommon
         obj = New clsMDBCommon

@@ -1033,6 +1033,10 @@ Partial Public Class frmMainMenu
         f.Show()
     End Sub
 
+    ' Declared for GetDefaultSetting; empty until the refresh of the service proxy is written.
+    Private Sub RefreshNetTongService()
+    End Sub
+
     ''' <summary>
     ''' Starts a background thread that rebuilds the client proxies for two web services on the same
     ''' server: the common service (service.asmx, built into cyladexservice.dll) and the product

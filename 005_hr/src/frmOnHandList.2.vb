@@ -682,7 +682,7 @@ Partial Public Class frmOnHandList
                 If Val(mValue) = 0 Then
                     e.Value = ""
                 Else
-                    If Right(UCase(FieldArr(mCol)), 3) = "QTY" Then
+                    If Strings.Right(UCase(FieldArr(mCol)), 3) = "QTY" Then
                         e.Value = Math.Round(e.Value, DotLen)
                     End If
                 End If

@@ -3,6 +3,25 @@ Imports System.Threading
 Partial Public Class frmOnHandList
     Inherits System.Windows.Forms.Form
 
+    ' Declared for the form's code; empty until the form's data loading is written.
+    Private Sub GetGridList()
+    End Sub
+    Private Sub GetPageStatus()
+    End Sub
+    Private Sub GetPageCount()
+    End Sub
+    Private Sub GetInOutList()
+    End Sub
+    Private Function GetWhereStr() As String
+        Return ""
+    End Function
+    Private Sub GetDefaultView()
+    End Sub
+    Private Sub DealGridList(ByVal ds As DataSet)
+    End Sub
+    Private Sub DealPageCount(ByVal ds As DataSet)
+    End Sub
+
     Private Sub inGV_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs)
         Dim colIndex As Integer = e.ColumnIndex
         Dim pub_DotLen As Integer = mdlPublic.pub_DotLen

@@ -25,6 +25,33 @@ Partial Public Class frmShipAdd
     ''' </summary>
     Private RightStr As String
 
+    ' Declared for the form's code; the Subs stay empty until its save, approve and print jobs are written.
+    Private components As System.ComponentModel.IContainer
+    Private GetDs As New clsCommonDataSet
+    Private headDs As DataSet
+    Private CurrentShipNo, FeedBackSeqid, FeedBackOdrNo, SkipSeqId, SkipOdrNo, CostRightStr, ViewSQLStr As String
+    Private IsReady As Boolean
+    Private CurrentPageSize, OnhandColIdx As Integer
+
+    Private Sub IniReportList(ByVal TargetName As String)
+    End Sub
+    Private Sub SaveOrder()
+    End Sub
+    Private Sub DeleteOrder()
+    End Sub
+    Private Sub ApproveOrder()
+    End Sub
+    Private Sub ReApproveOrder()
+    End Sub
+    Private Sub PrintReport()
+    End Sub
+    Private Sub DealSaveOrder(ByVal result As String)
+    End Sub
+    Private Sub DealApprove(ByVal result As String)
+    End Sub
+    Private Sub DealReApprove(ByVal result As String)
+    End Sub
+
     Private Sub DisabledMenuBar()
         s_menu_add.Enabled = False
         s_menu_edit.Enabled = False

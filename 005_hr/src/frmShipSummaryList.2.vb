@@ -154,7 +154,7 @@ Partial Public Class frmShipSummaryList
         Call GetPageCount()
     End Sub
 
-    Private Sub btnFindSwitch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindToggle.Click
+    Private Sub btnFindSwitch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindSwitch.Click
         panFind.Visible = True
 
     End Sub
