@@ -65,21 +65,23 @@ Partial Class frmLogin
         '
         Me.btnOK.Location = New System.Drawing.Point(60, 92)
         Me.btnOK.Name = "btnOK"
-        Me.btnOK.Size = New System.Drawing.Size(89, 22)
+        Me.btnOK.Size = New System.Drawing.Size(89, 26)
         Me.btnOK.TabIndex = 4
         Me.btnOK.Text = "确认(&O)"
+        Me.btnOK.UseVisualStyleBackColor = True
         '
         'btnCancel
         '
         Me.btnCancel.Location = New System.Drawing.Point(165, 92)
         Me.btnCancel.Name = "btnCancel"
-        Me.btnCancel.Size = New System.Drawing.Size(89, 22)
+        Me.btnCancel.Size = New System.Drawing.Size(89, 26)
         Me.btnCancel.TabIndex = 5
         Me.btnCancel.Text = "取消(&C)"
+        Me.btnCancel.UseVisualStyleBackColor = True
         '
         'lblMsg
         '
-        Me.lblMsg.Location = New System.Drawing.Point(10, 124)
+        Me.lblMsg.Location = New System.Drawing.Point(10, 128)
         Me.lblMsg.Name = "lblMsg"
         Me.lblMsg.Size = New System.Drawing.Size(280, 40)
         Me.lblMsg.TabIndex = 6
