@@ -1,5 +1,8 @@
 Imports System.Diagnostics
 
+' Starting programs while another test shows forms in the test host now and then crashed the host under Mono.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Starts a built program of the suite under Mono, from a folder the test made, on the test run's X display.
 ''' </summary>
@@ -11,10 +14,11 @@ Public Module ProgramRun
     Return dir
   End Function
 
-  ''' <summary>Copies the program and the libraries beside it in the test's bin folder into dir.</summary>
+  ''' <summary>Copies the program, its .config and the libraries beside it in the test's bin folder into dir.</summary>
   Public Sub CopyProgram(ByVal exeName As String, ByVal dir As String)
     Dim bin = AppDomain.CurrentDomain.BaseDirectory
     File.Copy(Path.Combine(bin, exeName), Path.Combine(dir, exeName))
+    If File.Exists(Path.Combine(bin, exeName & ".config")) Then File.Copy(Path.Combine(bin, exeName & ".config"), Path.Combine(dir, exeName & ".config"))
     For Each f In Directory.GetFiles(bin, "System.*.dll")
       File.Copy(f, Path.Combine(dir, Path.GetFileName(f)), True)
     Next
