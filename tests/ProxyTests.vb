@@ -3,7 +3,7 @@
 ''' </summary>
 Public Class ProxyTests
 
-  Const Server = "http://127.0.0.1:8089/hr_service/"
+  ReadOnly Server As String = "http://" & Setting("ServerName") & "/" & Setting("IISName") & "/"
   Const User = "admin", Pw = "admin123"
 
   Private Function Proxy(Of T As {Web.Services.Protocols.SoapHttpClientProtocol, New})(ByVal asmx As String) As T

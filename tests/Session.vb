@@ -21,12 +21,11 @@ Public Module Session
     Dim dir = NewFolder()
     Directory.SetCurrentDirectory(dir)
     hr.pub_DllPath = dir & Path.DirectorySeparatorChar
-    Dim config = ConfigurationManager.OpenExeConfiguration(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "hr.exe")).AppSettings.Settings
     Dim web As New hr.clsWebReferences
-    web.set_m_serverName = config("ServerName").Value
-    web.set_m_IISName = config("IISName").Value
-    web.set_m_serverName2 = config("ServerName2").Value
-    web.set_m_IISName2 = config("IISName2").Value
+    web.set_m_serverName = Setting("ServerName")
+    web.set_m_IISName = Setting("IISName")
+    web.set_m_serverName2 = Setting("ServerName2")
+    web.set_m_IISName2 = Setting("IISName2")
     web.set_m_ThreadId = New hr.clsCommon().GetEmptyThreadLine()
     web.ProcessCreateWebReferences()
     hr.ThreadIsLock(CInt(web.set_m_ThreadId)) = False
@@ -39,6 +38,11 @@ Public Module Session
     Assert.True(refused Is Nothing, refused)
     signedIn = True
   End Sub
+
+  ''' <summary>A setting of hr.exe.config (the server the client is pointed at).</summary>
+  Public Function Setting(ByVal key As String) As String
+    Return ConfigurationManager.OpenExeConfiguration(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "hr.exe")).AppSettings.Settings(key).Value
+  End Function
 
   ''' <summary>Runs the message loop until done returns True or the seconds run out.</summary>
   Public Function Pump(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 30) As Boolean
