@@ -1024,7 +1024,7 @@ Partial Class frmMainMenu
         Me.m_menu.BackColor = System.Drawing.SystemColors.Control
         Me.m_menu.BackgroundImage = CType(resources.GetObject("m_menu.BackgroundImage"), System.Drawing.Image)
         Me.m_menu.GripStyle = System.Windows.Forms.ToolStripGripStyle.Visible
-        Me.m_menu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.m_system, Me.m_emp, Me.m_card, Me.m_chk, Me.m_salary, Me.m_store, Me.m_help})
+        Me.m_menu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.m_system, Me.m_emp, Me.m_card, Me.m_chk, Me.m_salary, Me.m_store, Me.m_acc, Me.m_help})
         Me.m_menu.Location = New System.Drawing.Point(0, 0)
         Me.m_menu.Name = "m_menu"
         Me.m_menu.RenderMode = System.Windows.Forms.ToolStripRenderMode.Professional

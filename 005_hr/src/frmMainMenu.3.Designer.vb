@@ -61,7 +61,7 @@ Partial Class frmMainMenu
         '
         'm_emp
         '
-        Me.m_emp.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.m_emp_vacant, Me.m_emp_employee, Me.m_emp_retire, Me.m_emp_sp1, Me.m_emp_dept, Me.m_emp_pos, Me.m_emp_compact, Me.m_emp_dorm, Me.m_emp_bonus, Me.m_emp_sp2, Me.m_emp_empbrow, Me.m_emp_expriedate, Me.m_emp_sp3, Me.m_emp_emprpt, Me.m_emp_retirerpt, Me.m_emp_sp4, Me.m_emp_empsummary})
+        Me.m_emp.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.m_emp_vacant, Me.m_emp_employee, Me.m_emp_retire, Me.m_emp_sp1, Me.m_emp_dept, Me.m_emp_pos, Me.m_emp_compact, Me.m_emp_dorm, Me.m_emp_bonus, Me.m_emp_empgroup, Me.m_emp_sp2, Me.m_emp_empbrow, Me.m_emp_expriedate, Me.m_emp_sp3, Me.m_emp_emprpt, Me.m_emp_retirerpt, Me.m_emp_sp4, Me.m_emp_empsummary})
         Me.m_emp.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.m_emp.Name = "m_emp"
         Me.m_emp.Size = New System.Drawing.Size(65, 21)
@@ -164,6 +164,12 @@ Partial Class frmMainMenu
         Me.m_emp_empsummary.Name = "m_emp_empsummary"
         Me.m_emp_empsummary.Size = New System.Drawing.Size(190, 22)
         Me.m_emp_empsummary.Text = "在职员工综合统计查询"
+        '
+        'm_emp_empgroup
+        '
+        Me.m_emp_empgroup.Name = "m_emp_empgroup"
+        Me.m_emp_empgroup.Size = New System.Drawing.Size(190, 22)
+        Me.m_emp_empgroup.Text = "自定义成员组设置"
         '
         'm_card
         '
@@ -471,7 +477,7 @@ Partial Class frmMainMenu
         '
         'm_store
         '
-        Me.m_store.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.m_store_rec, Me.m_store_prdin, Me.m_store_mr, Me.m_store_strchg, Me.m_store_prdspt, Me.m_store_sp1, Me.m_store_recbw, Me.m_store_prdinbw, Me.m_store_mrbw, Me.m_store_strchgbw, Me.m_store_prdsptbw, Me.m_store_sp2, Me.m_store_onhand, Me.m_store_inouthis, Me.m_store_monthlyonhand, Me.m_store_sp3, Me.m_store_recrpt, Me.m_store_prdinrpt, Me.m_store_mrrpt, Me.m_store_strchgrpt, Me.m_store_prdsptrpt, Me.m_store_sp4, Me.m_store_ProcessCount})
+        Me.m_store.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.m_store_rec, Me.m_store_prdin, Me.m_store_mr, Me.m_store_strchg, Me.m_store_prdspt, Me.m_store_sp1, Me.m_store_recbw, Me.m_store_prdinbw, Me.m_store_mrbw, Me.m_store_strchgbw, Me.m_store_prdsptbw, Me.m_store_sp2, Me.m_store_onhand, Me.m_store_inouthis, Me.m_store_monthlyonhand, Me.m_store_sp3, Me.m_store_recrpt, Me.m_store_prdinrpt, Me.m_store_mrrpt, Me.m_store_strchgrpt, Me.m_store_prdsptrpt, Me.m_store_sp4, Me.m_store_ProcessCount, Me.m_store_sp5, Me.m_store_invproperty, Me.m_store_invtypetransfer, Me.m_store_brandprice, Me.m_store_matchitem, Me.m_store_invcost, Me.m_store_sp6, Me.m_store_monthlyjxc, Me.m_store_shiptopsale})
         Me.m_store.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.m_store.Name = "m_store"
         Me.m_store.Size = New System.Drawing.Size(65, 21)
@@ -610,6 +616,124 @@ Partial Class frmMainMenu
         Me.m_store_ProcessCount.Name = "m_store_ProcessCount"
         Me.m_store_ProcessCount.Size = New System.Drawing.Size(178, 22)
         Me.m_store_ProcessCount.Text = "结存统计"
+        '
+        'm_store_sp5
+        '
+        Me.m_store_sp5.Name = "m_store_sp5"
+        Me.m_store_sp5.Size = New System.Drawing.Size(175, 6)
+        '
+        'm_store_invproperty
+        '
+        Me.m_store_invproperty.Name = "m_store_invproperty"
+        Me.m_store_invproperty.Size = New System.Drawing.Size(178, 22)
+        Me.m_store_invproperty.Text = "商品属性设置"
+        '
+        'm_store_invtypetransfer
+        '
+        Me.m_store_invtypetransfer.Name = "m_store_invtypetransfer"
+        Me.m_store_invtypetransfer.Size = New System.Drawing.Size(178, 22)
+        Me.m_store_invtypetransfer.Text = "迁移商品所属分类"
+        '
+        'm_store_brandprice
+        '
+        Me.m_store_brandprice.Name = "m_store_brandprice"
+        Me.m_store_brandprice.Size = New System.Drawing.Size(178, 22)
+        Me.m_store_brandprice.Text = "品牌批量调价"
+        '
+        'm_store_matchitem
+        '
+        Me.m_store_matchitem.Name = "m_store_matchitem"
+        Me.m_store_matchitem.Size = New System.Drawing.Size(178, 22)
+        Me.m_store_matchitem.Text = "编辑商品配对"
+        '
+        'm_store_invcost
+        '
+        Me.m_store_invcost.Name = "m_store_invcost"
+        Me.m_store_invcost.Size = New System.Drawing.Size(178, 22)
+        Me.m_store_invcost.Text = "商品成本价管理"
+        '
+        'm_store_sp6
+        '
+        Me.m_store_sp6.Name = "m_store_sp6"
+        Me.m_store_sp6.Size = New System.Drawing.Size(175, 6)
+        '
+        'm_store_monthlyjxc
+        '
+        Me.m_store_monthlyjxc.Name = "m_store_monthlyjxc"
+        Me.m_store_monthlyjxc.Size = New System.Drawing.Size(178, 22)
+        Me.m_store_monthlyjxc.Text = "商品月度进销存统计查询"
+        '
+        'm_store_shiptopsale
+        '
+        Me.m_store_shiptopsale.Name = "m_store_shiptopsale"
+        Me.m_store_shiptopsale.Size = New System.Drawing.Size(178, 22)
+        Me.m_store_shiptopsale.Text = "送货单销售排行"
+        '
+        'm_acc
+        '
+        Me.m_acc.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.m_acc_pay, Me.m_acc_rec, Me.m_acc_payment, Me.m_acc_paymentsummary, Me.m_acc_sp1, Me.m_acc_bank, Me.m_acc_bankinout, Me.m_acc_sp2, Me.m_acc_summary, Me.m_acc_acctype})
+        Me.m_acc.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.m_acc.Name = "m_acc"
+        Me.m_acc.Size = New System.Drawing.Size(65, 21)
+        Me.m_acc.Text = "账务管理"
+        '
+        'm_acc_pay
+        '
+        Me.m_acc_pay.Name = "m_acc_pay"
+        Me.m_acc_pay.Size = New System.Drawing.Size(166, 22)
+        Me.m_acc_pay.Text = "应付款对账单"
+        '
+        'm_acc_rec
+        '
+        Me.m_acc_rec.Name = "m_acc_rec"
+        Me.m_acc_rec.Size = New System.Drawing.Size(166, 22)
+        Me.m_acc_rec.Text = "应收款对账单"
+        '
+        'm_acc_payment
+        '
+        Me.m_acc_payment.Name = "m_acc_payment"
+        Me.m_acc_payment.Size = New System.Drawing.Size(166, 22)
+        Me.m_acc_payment.Text = "往来客户结账管理"
+        '
+        'm_acc_paymentsummary
+        '
+        Me.m_acc_paymentsummary.Name = "m_acc_paymentsummary"
+        Me.m_acc_paymentsummary.Size = New System.Drawing.Size(166, 22)
+        Me.m_acc_paymentsummary.Text = "往来客户结账汇总"
+        '
+        'm_acc_sp1
+        '
+        Me.m_acc_sp1.Name = "m_acc_sp1"
+        Me.m_acc_sp1.Size = New System.Drawing.Size(163, 6)
+        '
+        'm_acc_bank
+        '
+        Me.m_acc_bank.Name = "m_acc_bank"
+        Me.m_acc_bank.Size = New System.Drawing.Size(166, 22)
+        Me.m_acc_bank.Text = "现金银行管理"
+        '
+        'm_acc_bankinout
+        '
+        Me.m_acc_bankinout.Name = "m_acc_bankinout"
+        Me.m_acc_bankinout.Size = New System.Drawing.Size(166, 22)
+        Me.m_acc_bankinout.Text = "银行存取款登记"
+        '
+        'm_acc_sp2
+        '
+        Me.m_acc_sp2.Name = "m_acc_sp2"
+        Me.m_acc_sp2.Size = New System.Drawing.Size(163, 6)
+        '
+        'm_acc_summary
+        '
+        Me.m_acc_summary.Name = "m_acc_summary"
+        Me.m_acc_summary.Size = New System.Drawing.Size(166, 22)
+        Me.m_acc_summary.Text = "摘要内容管理"
+        '
+        'm_acc_acctype
+        '
+        Me.m_acc_acctype.Name = "m_acc_acctype"
+        Me.m_acc_acctype.Size = New System.Drawing.Size(166, 22)
+        Me.m_acc_acctype.Text = "会计科目"
         '
         'm_help
         '

@@ -13,6 +13,27 @@ Partial Class frmMainMenu
     Friend WithEvents m_store_prdinbw As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_store_mrbw As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_help As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_emp_empgroup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_store_sp5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents m_store_invproperty As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_store_invtypetransfer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_store_brandprice As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_store_matchitem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_store_invcost As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_store_sp6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents m_store_monthlyjxc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_store_shiptopsale As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_acc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_acc_pay As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_acc_rec As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_acc_payment As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_acc_paymentsummary As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_acc_sp1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents m_acc_bank As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_acc_bankinout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_acc_sp2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents m_acc_summary As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_acc_acctype As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_store_strchgbw As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_store_prdsptbw As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_store_prdinrpt As System.Windows.Forms.ToolStripMenuItem

@@ -841,6 +841,102 @@ Partial Public Class frmMainMenu
 
     End Sub
 
+    '自定义成员组设置
+    Private Sub m_emp_empgroup_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_emp_empgroup.Click
+        Dim f As New frmCustEmpGroup
+        f.Show()
+    End Sub
+
+    '商品属性设置
+    Private Sub m_store_invproperty_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_store_invproperty.Click
+        Dim f As New frmInvType_Property
+        f.Show()
+    End Sub
+
+    '迁移商品所属分类
+    Private Sub m_store_invtypetransfer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_store_invtypetransfer.Click
+        Dim f As New frmInvTypeTransfer
+        f.Show()
+    End Sub
+
+    '品牌批量调价
+    Private Sub m_store_brandprice_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_store_brandprice.Click
+        Dim f As New frmBrandBatchPrice
+        f.Show()
+    End Sub
+
+    '编辑商品配对
+    Private Sub m_store_matchitem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_store_matchitem.Click
+        Dim f As New frmMatchItem
+        f.Show()
+    End Sub
+
+    '商品成本价管理
+    Private Sub m_store_invcost_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_store_invcost.Click
+        Dim f As New frmInvCost
+        f.Show()
+    End Sub
+
+    '商品月度进销存统计查询
+    Private Sub m_store_monthlyjxc_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_store_monthlyjxc.Click
+        Dim f As New frmMonthlyJXCList
+        f.Show()
+    End Sub
+
+    '送货单销售排行
+    Private Sub m_store_shiptopsale_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_store_shiptopsale.Click
+        Dim f As New frmShipSumTopSale
+        f.Show()
+    End Sub
+
+    '应付款对账单
+    Private Sub m_acc_pay_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_acc_pay.Click
+        Dim f As New frmClientPayList
+        f.Show()
+    End Sub
+
+    '应收款对账单
+    Private Sub m_acc_rec_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_acc_rec.Click
+        Dim f As New frmClientRecList
+        f.Show()
+    End Sub
+
+    '往来客户结账管理
+    Private Sub m_acc_payment_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_acc_payment.Click
+        Dim f As New frmClientPaymentList
+        f.Show()
+    End Sub
+
+    '往来客户结账汇总
+    Private Sub m_acc_paymentsummary_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_acc_paymentsummary.Click
+        Dim f As New frmClientPaymentSummary
+        f.Show()
+    End Sub
+
+    '现金银行管理
+    Private Sub m_acc_bank_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_acc_bank.Click
+        Dim f As New frmCashBankList
+        f.Show()
+    End Sub
+
+    '银行存取款登记
+    Private Sub m_acc_bankinout_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_acc_bankinout.Click
+        Dim f As New frmBankInOutAdd
+        f.Show()
+    End Sub
+
+    '摘要内容管理
+    Private Sub m_acc_summary_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_acc_summary.Click
+        Dim f As New frmSummaryList
+        f.Show()
+    End Sub
+
+    '会计科目
+    Private Sub m_acc_acctype_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_acc_acctype.Click
+        Dim f As New frmAccType
+        f.Show()
+    End Sub
+
     'Mouse Leave
     Private Sub PicMouseLeave(ByVal obj As PictureBox, ByVal objs As Panel)
         ' Puts an icon back to its resting size of 41 x 35 and restores the resting frame image on
