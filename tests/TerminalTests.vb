@@ -23,13 +23,7 @@ Public Class TerminalTests
   End Function
 
   Private Function OpenDevices() As hr.frmEcardDevice
-    Session.SignIn()
-    Session.AnswerMessages()
-    Messages.Clear()
-    Using menu As New hr.frmMainMenu
-      menu.m_card_IcId.PerformClick()
-    End Using
-    Return Application.OpenForms.OfType(Of hr.frmEcardDevice).Last
+    Return OpenFromMenu(Of hr.frmEcardDevice)(Function(m) m.m_card_IcId)
   End Function
 
   Private Function RowOf(ByVal f As hr.frmEcardDevice, ByVal sn As String) As DataGridViewRow
