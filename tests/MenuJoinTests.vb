@@ -69,4 +69,27 @@ Public Class MenuJoinTests
     OpenFromMenu(Of hr.frmClientPaymentSummary)(Function(m) m.m_acc_paymentsummary).Dispose()
   End Sub
 
+  <Fact>
+  Public Sub BrandPricesAreMovedForTheBrandAskedFor()
+    Dim w = NewName(), code = ""
+    Insert("brand", "code,brand", {w, "品牌" & w})
+    Insert("inventory", "itemno,brandscode,price", {w & "a", w, "10"}, {w & "b", w, "20"})
+    Session.Answer(Of Form)(Sub(box)
+                              If box.Text <> "品牌批量调价" Then Return
+                              box.Controls.OfType(Of TextBox).Single.Text = code
+                              box.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                            End Sub)
+    Dim f = OpenFromMenu(Of hr.frmBrandBatchPrice)(Function(m) m.m_store_brandprice)
+    f.btnEdit.PerformClick()
+    Assert.Equal({"没有选择品牌信息！"}, Messages)
+    f.Dispose()
+    code = w
+    f = OpenFromMenu(Of hr.frmBrandBatchPrice)(Function(m) m.m_store_brandprice)
+    Assert.Equal("品牌" & w, f.lblBrand.Text)
+    f.txtPrice1.Text = "5"
+    f.btnEdit.PerformClick()
+    Assert.Equal("40", New hr.clsCommon().ReturnValue("inventory", "sum(price)", "brandscode='" & w & "'"))
+    f.Dispose()
+  End Sub
+
 End Class

@@ -861,6 +861,8 @@ Partial Public Class frmMainMenu
 
     '品牌批量调价
     Private Sub m_store_brandprice_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_store_brandprice.Click
+        ' The screen adjusts the brand whose code it finds in pub_tmpId.
+        pub_tmpId = InputBox("品牌编号:", "品牌批量调价")
         Dim f As New frmBrandBatchPrice
         f.Show()
     End Sub
