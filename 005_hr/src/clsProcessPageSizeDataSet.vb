@@ -77,6 +77,17 @@ Public Class clsProcessPageSizeDataSet
     Public Event ProcessComplete_GetPageDataSet_SeqId(ByVal e As String, ByVal ThreadId As Integer)
 
     Public Sub ProcessGetPageDataset_SeqId()
-        Throw New NotImplementedException
+        Dim mThreadId As Integer = Val(Me.m_ThreadId)
+        Try
+            '先清空传递的数据集
+            ThreadDs(mThreadId) = New DataSet
+            Dim MobjClass As Type = Reflection.Assembly.LoadFrom(pub_DllPath & "viewservice.dll").GetType("ViewData")
+            Dim MobjCivils() As Object = New Object() {pub_UserName, pub_Password, Me.m_ViewSQLStr, Me.m_tbNameStr, Me.m_whereStr, Me.m_whereDs, Me.m_orderKey, Me.m_Page, Me.m_PageSize}
+            '获取完数据集，传递到主线程
+            ThreadDs(mThreadId) = MobjClass.GetMethod("GetPageDataSetBySeqId").Invoke(Activator.CreateInstance(MobjClass), MobjCivils)
+            RaiseEvent ProcessComplete_GetPageDataSet_SeqId("OK", mThreadId)
+        Catch ex As Exception
+            RaiseEvent ProcessComplete_GetPageDataSet_SeqId(ex.ToString, mThreadId)
+        End Try
     End Sub
 End Class
