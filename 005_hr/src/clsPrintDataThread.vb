@@ -58,7 +58,22 @@ Public Class clsPrintDataThread
     End Property
     Public Event ProcessComplete_PrintData(ByVal e As String, ByVal ds As DataSet, ByVal ReportFileName As String, ByVal ThreadId As Integer)
 
+    ''' <summary>
+    ''' Runs the m_procedureName report procedure of the print service; the rows go to ThreadDs and to the
+    ''' event, whose first argument is "OK", or "N" and the reason when the rows can't be had.
+    ''' </summary>
     Public Sub PrintData()
-        Throw New NotImplementedException
+        Dim mThreadId As Integer = Val(Me.m_ThreadId)
+        Dim mDS As New DataSet
+        Try
+            ThreadDs(mThreadId) = New DataSet
+            Dim MobjClass As Type = Reflection.Assembly.LoadFrom(pub_DllPath & "printservice.dll").GetType("PrintData")
+            Dim MobjCivils() As Object = New Object() {pub_UserName, pub_Password, Me.m_procedureName, Me.m_whereStr, Me.m_whereDs, Me.m_WhereDsSubWhereStr}
+            mDS = MobjClass.GetMethod("GetPrintDataSet").Invoke(Activator.CreateInstance(MobjClass), MobjCivils)
+            ThreadDs(mThreadId) = mDS
+            RaiseEvent ProcessComplete_PrintData("OK", mDS, Me.m_reportfilename, mThreadId)
+        Catch ex As Exception
+            RaiseEvent ProcessComplete_PrintData("N " & ex.GetBaseException.Message, mDS, Me.m_reportfilename, mThreadId)
+        End Try
     End Sub
 End Class

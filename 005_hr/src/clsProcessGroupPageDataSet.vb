@@ -15,6 +15,16 @@ Public Class clsProcessGroupPageDataSet
     Public Event ProcessComplete_GetGroupPageDataSet(ByVal e As String, ByVal ThreadId As Integer)
 
     Public Sub ProcessGetGroupPageDataset()
-        Throw New NotImplementedException
+        Dim mThreadId As Integer = Val(Me.m_ThreadId)
+        Try
+            '先清空传递的数据集
+            ThreadDs(mThreadId) = New DataSet
+            Dim MobjClass As Type = Reflection.Assembly.LoadFrom(pub_DllPath & "viewservice.dll").GetType("ViewData")
+            Dim MobjCivils() As Object = New Object() {pub_UserName, pub_Password, Me.m_ViewSQLStr, Me.m_tbNameStr, Me.m_whereStr, Me.m_whereDs, Me.m_idkey, Me.m_groupKey, Me.m_orderKey, Me.m_Page, Me.m_PageSize}
+            ThreadDs(mThreadId) = MobjClass.GetMethod("GetGroupPageDataSet").Invoke(Activator.CreateInstance(MobjClass), MobjCivils)
+            RaiseEvent ProcessComplete_GetGroupPageDataSet("OK", mThreadId)
+        Catch ex As Exception
+            RaiseEvent ProcessComplete_GetGroupPageDataSet(ex.ToString, mThreadId)
+        End Try
     End Sub
 End Class

@@ -114,7 +114,7 @@ Public Class frmCardList
             AlignArr(8) = 16      'DataGridViewContentAlignment.MiddleLeft
 
             ReDim WidthArr(8)
-            WidthArr(0) = 0
+            WidthArr(0) = 5
             WidthArr(1) = 50
             WidthArr(2) = 50
             WidthArr(3) = 90

@@ -78,7 +78,7 @@ Public Class frmClient
             AlignArr(10) = 16
 
             ReDim WidthArr(14)
-            WidthArr(0) = 0 'SeqId
+            WidthArr(0) = 5 'SeqId
             WidthArr(1) = 40
             WidthArr(2) = 40
             WidthArr(3) = 100

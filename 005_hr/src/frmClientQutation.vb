@@ -116,7 +116,7 @@ Public Class frmClientQutation
 
             ReDim WidthArr(6)
             ' Width 0 goes with the seqid column, which DealGridList hides.
-            WidthArr(0) = 0
+            WidthArr(0) = 5
             WidthArr(1) = 40
             WidthArr(2) = 45
             WidthArr(3) = 80
@@ -904,7 +904,7 @@ Public Class frmClientQutation
             Exit Sub
         End If
 
-        ProcedureName = "Print_StrOnhand"
+        ProcedureName = "Print_ClientPrice"
         reportfilename = rptname
 
         Dim whereStr As String
@@ -921,7 +921,7 @@ Public Class frmClientQutation
         If CustWhereDs.Tables.Count > 0 Then
             whereStr = ""
             whereDs = CustWhereDs
-            SubWhereStr = "A.itemno=B.itemno and A.unit=B.unit and A.strid=C.strid and B.typecode=D.code "
+            SubWhereStr = "A.areacode=B.code "
         End If
 
         Try

@@ -141,7 +141,7 @@ Public Class frmCompactList
 
             ReDim WidthArr(13)
 
-            WidthArr(0) = 0
+            WidthArr(0) = 5
             WidthArr(1) = 50
             WidthArr(2) = 50
             WidthArr(3) = 75

@@ -114,7 +114,7 @@ Public Class frmEmpVacant
             AlignArr(15) = 16
 
             ReDim WidthArr(15)
-            WidthArr(0) = 0
+            WidthArr(0) = 5
             WidthArr(1) = 40
             WidthArr(2) = 45
             WidthArr(3) = 80

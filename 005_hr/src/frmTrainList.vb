@@ -149,7 +149,7 @@ Public Class frmTrainList
             '列宽度
             ReDim WidthArr(10)
             ' Column 0 is hidden in GetGridList, so its width is never seen.
-            WidthArr(0) = 0                                  '隐藏列，无须定义列宽
+            WidthArr(0) = 5                                  '隐藏列，无须定义列宽
             WidthArr(1) = 40                                 'selitem
             WidthArr(2) = 45
             WidthArr(3) = 200

@@ -3,7 +3,7 @@ using System.Data;
 using System.Web.Services;
 
 [WebService(Namespace = "http://tempuri.org/")]
-public class PrintData : WebService
+public partial class PrintData : WebService
 {
     // The rows to export; WhereDsSubWhereStr joins the tables when WhereDs carries the conditions.
     [WebMethod]

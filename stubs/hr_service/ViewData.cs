@@ -4,21 +4,13 @@ using System.Data;
 using System.Web.Services;
 
 [WebService(Namespace = "http://tempuri.org/")]
-public class ViewData : WebService
+public partial class ViewData : WebService
 {
-    // One page: the first table's seqid, selitem (false), seq (row number over the order), then SQLStr.
+    // One page with the first table's seqid as its id (ViewData.Paging.cs).
     [WebMethod]
     public DataSet GetPageDataSetBySeqId(string UserId, string Password, string SQLStr, string TableStr, string WhereStr, DataSet CustWhereDs, string OrderKey, string PageNo, string pageSize)
     {
-        return Db.Run(UserId, Password, c =>
-        {
-            string lead = Db.Alias(TableStr) + ".seqid as seqid,row_number() over(" + (Db.Blank(OrderKey) ? "" : "order by " + OrderKey) + ") as seq";
-            var t = Db.Select(c, TableStr, SQLStr, WhereStr, null, OrderKey, CustWhereDs, null, lead, Math.Max(1, int.Parse(PageNo)), int.Parse(pageSize));
-            var sel = new DataColumn("selitem", typeof(bool)) { DefaultValue = false, AllowDBNull = false };
-            t.Columns.Add(sel);
-            sel.SetOrdinal(1);
-            return Db.Set(t);
-        });
+        return Page(UserId, Password, Db.Alias(TableStr) + ".seqid as seqid", SQLStr, TableStr, WhereStr, CustWhereDs, null, OrderKey, PageNo, pageSize);
     }
 
     [WebMethod]
