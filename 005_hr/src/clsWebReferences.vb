@@ -136,6 +136,11 @@ Public Class clsWebReferences
             tmp_dllName = "processorderservice.dll"
             tmp_str = CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName)
 
+            '创建软件版本更新WEB服务访问点
+            tmp_asmxName = "softwareversion.asmx"
+            tmp_dllName = "versionservice.dll"
+            tmp_str = CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName)
+
             '创建回传图片到网站
             If Len(mServerName2) > 0 Then
                 tmp_asmxName = "webjxc_service.asmx"

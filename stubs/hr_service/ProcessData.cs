@@ -5,7 +5,7 @@ using System.IO;
 using System.Web.Services;
 
 [WebService(Namespace = "http://tempuri.org/")]
-public class ProcessData : WebService
+public partial class ProcessData : WebService
 {
     // Locks (approve) or unlocks (reapprove) the salary or checkin data of a month.
     [WebMethod]

@@ -111,3 +111,5 @@ create table ship (seqid integer primary key, shipno text unique, shipdate datet
 create table ship_s (seqid integer primary key, itemnoid integer, shipno text, seq integer default 0, itemno text, descn text, qty float default 0,
   rejqty float default 0, unit text, price float default 0, lastprice float default 0, discount float default 100, amount float default 0,
   purprice float default 0, gain float default 0, remks text);
+create table inventory_matchitem (seqid integer primary key, itemno text, matchitemno text, issameitem bit not null default 0);
+create table softversion (seqid integer primary key, softwareid text, ver text, filename text);

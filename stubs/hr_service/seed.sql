@@ -75,3 +75,5 @@ insert into ReportFiles (fmName,RptName,seq) values
   ('summary','summary.rpt',1);
 insert into acctype (code,typeid,type) values ('01','1','资产'),('02','2','负债'),('03','3','权益'),('04','4','成本'),('05','5','收入'),('06','6','费用');
 insert into saltype (saltype) values ('月薪'),('计时');
+-- The client's versions and their files (served from update/<ver>/); hr.exe is 1.0.0.
+insert into softversion (softwareid,ver,filename) values ('hr_version001','1.0.0','readme.txt'),('hr_version001','1.0.1','readme.txt'),('hr_version001','1.0.1','whatsnew.txt');
