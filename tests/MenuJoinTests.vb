@@ -7,6 +7,13 @@ Public Module MenuJoin
     Return "t" & Guid.NewGuid.ToString("N").Substring(0, 8)
   End Function
 
+  ' The program's own proxy in pub_DllPath: the checked-in one of the same name would take its place in the process.
+  Private Function Insertion(ByVal method As String, ByVal ParamArray args() As Object) As String
+    Session.SignIn()
+    Dim t = Assembly.LoadFrom(hr.pub_DllPath & "insertservice.dll").GetType("InsertData")
+    Return t.GetMethod(method).Invoke(Activator.CreateInstance(t), New Object() {"admin", "admin123"}.Concat(args).ToArray)
+  End Function
+
   ''' <summary>One row per array of values, in the order of the comma-separated cols, through the server's InsertData.</summary>
   Public Sub Insert(ByVal table As String, ByVal cols As String, ByVal ParamArray rows()() As String)
     Dim ds As New DataSet
@@ -17,14 +24,32 @@ Public Module MenuJoin
     For Each r In rows
       t.Rows.Add(r)
     Next
-    Dim svc As New InsertData With {.Url = "http://" & Setting("ServerName") & "/" & Setting("IISName") & "/insertdata.asmx"}
-    Assert.Equal("OK", svc.InsertRecords("admin", "admin123", table, ds))
+    Assert.Equal("OK", Insertion("InsertRecords", table, ds))
+  End Sub
+
+  ''' <summary>A new top-level node of a tree table named name in nameCol; its code.</summary>
+  Public Function NewNode(ByVal table As String, ByVal nameCol As String, ByVal name As String) As String
+    Return Insertion("InsertTreeNodes", table, "code", "", nameCol, "'" & name & "'")
+  End Function
+
+  ''' <summary>A value as the program reads one (clsCommon.ReturnValue).</summary>
+  Public Function Value(ByVal table As String, ByVal field As String, ByVal where As String) As String
+    Return New hr.clsCommon().ReturnValue(table, field, where)
+  End Function
+
+  ''' <summary>The text the program's InputBox of each caption is answered with (OK).</summary>
+  Public ReadOnly Inputs As New Dictionary(Of String, String)
+
+  Private Sub AnswerInput(ByVal box As Form)
+    If Not Inputs.ContainsKey(box.Text) Then Return
+    box.Controls.OfType(Of TextBox).Single.Text = Inputs(box.Text)
+    box.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
   End Sub
 
   ''' <summary>Clicks the main menu's item as the user does; the form it opened (Messages emptied).</summary>
   Public Function OpenFromMenu(Of T As Form)(ByVal item As Func(Of hr.frmMainMenu, ToolStripMenuItem)) As T
     Session.SignIn()
-    Session.AnswerMessages()
+    Session.Answer(Of Form)(AddressOf AnswerInput)
     Messages.Clear()
     Using menu As New hr.frmMainMenu
       item(menu).PerformClick()
@@ -32,7 +57,7 @@ Public Module MenuJoin
     Return Application.OpenForms.OfType(Of T).Last
   End Function
 
-  ''' <summary>A mouse event with no PerformClick (e.g. "OnClick", "OnDoubleClick") on the control.</summary>
+  ''' <summary>A control's event that has no PerformClick (e.g. "OnClick", "OnDoubleClick").</summary>
   Public Sub Raise(ByVal c As Control, ByVal onEvent As String)
     GetType(Control).GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
   End Sub
@@ -71,24 +96,109 @@ Public Class MenuJoinTests
 
   <Fact>
   Public Sub BrandPricesAreMovedForTheBrandAskedFor()
-    Dim w = NewName(), code = ""
+    Dim w = NewName()
     Insert("brand", "code,brand", {w, "品牌" & w})
     Insert("inventory", "itemno,brandscode,price", {w & "a", w, "10"}, {w & "b", w, "20"})
-    Session.Answer(Of Form)(Sub(box)
-                              If box.Text <> "品牌批量调价" Then Return
-                              box.Controls.OfType(Of TextBox).Single.Text = code
-                              box.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
-                            End Sub)
+    Inputs("品牌批量调价") = ""
     Dim f = OpenFromMenu(Of hr.frmBrandBatchPrice)(Function(m) m.m_store_brandprice)
     f.btnEdit.PerformClick()
     Assert.Equal({"没有选择品牌信息！"}, Messages)
     f.Dispose()
-    code = w
+    Inputs("品牌批量调价") = w
     f = OpenFromMenu(Of hr.frmBrandBatchPrice)(Function(m) m.m_store_brandprice)
     Assert.Equal("品牌" & w, f.lblBrand.Text)
     f.txtPrice1.Text = "5"
     f.btnEdit.PerformClick()
-    Assert.Equal("40", New hr.clsCommon().ReturnValue("inventory", "sum(price)", "brandscode='" & w & "'"))
+    Assert.Equal("40", Value("inventory", "sum(price)", "brandscode='" & w & "'"))
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub ItemsArePairedWithTheItemFound()
+    Dim w = NewName(), type = NewNode("invtype", "type", w)
+    Insert("inventory", "itemno,typecode,descn", {w & "a", type, "甲"}, {w & "b", type, "乙"}, {w & "c", type, "丙"})
+    Inputs("编辑商品配对") = Value("inventory", "seqid", "itemno='" & w & "a'") & ":" & Value("inventory", "seqid", "itemno='" & w & "b'")
+    Dim f = OpenFromMenu(Of hr.frmMatchItem)(Function(m) m.m_store_matchitem)
+    f.btnSave.PerformClick()
+    Assert.Equal({"请选择要配对的商品信息"}, Messages)
+    f.txtItemNo.Text = w & "c"
+    f.btnFind.PerformClick()
+    Assert.Equal("丙", f.lblDescn.Text)
+    f.rdSameItem.Checked = True
+    f.btnSave.PerformClick()
+    Assert.True(Pump(Function() Messages.Contains("商品配对成功。")))
+    Assert.Equal("2", Value("inventory_matchitem", "count(*)", "itemno='" & w & "c' and issameitem=1"))
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub ItemsMoveToAnotherCategory()
+    Dim w = NewName(), from = NewNode("invtype", "type", w & "a"), dest = NewNode("invtype", "type", w & "b")
+    Insert("inventory", "itemno,typecode", {w & "a", from}, {w & "b", from})
+    Dim f = OpenFromMenu(Of hr.frmInvTypeTransfer)(Function(m) m.m_store_invtypetransfer)
+    f.btnOK.PerformClick()
+    Assert.Equal({"请选择原分类信息"}, Messages)
+    For Each pick In {Tuple.Create(f.txtsType, from), Tuple.Create(f.txtdType, dest)}
+      pick.Item1.DroppedDown = True
+      f.tv.SelectedNode = f.tv.Nodes.Cast(Of TreeNode).Single(Function(n) n.Tag = pick.Item2)
+      Raise(f.lblOk, "OnClick")
+    Next
+    f.chkIsDel.Checked = True
+    f.btnOK.PerformClick()
+    Assert.True(Pump(Function() Messages.Contains("商品移移成功。")))
+    Assert.Equal("2", Value("inventory", "count(*)", "typecode='" & dest & "' and itemno like '" & w & "%'"))
+    Assert.Equal("", Value("invtype", "code", "code='" & from & "'"))
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub ItemPropertiesAreAddedRenamedAndDeleted()
+    Dim w = NewName()
+    Dim f = OpenFromMenu(Of hr.frmInvType_Property)(Function(m) m.m_store_invproperty)
+    f.TV.SelectedNode = f.TV.Nodes(0)
+    f.btnAdd.PerformClick()
+    Assert.Equal({"请输入属性名称！"}, Messages)
+    For Each s In {"a", "b"}
+      f.txtDescn.Text = w & s
+      f.btnAdd.PerformClick()
+    Next
+    Dim nodes = f.TV.Nodes(0).Nodes.Cast(Of TreeNode).Where(Function(n) n.Text.StartsWith(w)).ToList
+    Assert.Equal({w & "a", w & "b"}, nodes.Select(Function(n) n.Text))
+    f.TV.SelectedNode = nodes(1)
+    Assert.Equal(w & "b", f.txtDescn.Text)
+    f.txtDescn.Text = w & "c"
+    f.btnEdit.PerformClick()
+    Assert.Equal(w & "c", Value("invtype_property", "descn", "code='" & nodes(1).Tag & "'"))
+    f.TV.SelectedNode = nodes(0)
+    f.btnDel.PerformClick()
+    Assert.Equal("", Value("invtype_property", "descn", "code='" & nodes(0).Tag & "'"))
+    Assert.DoesNotContain(nodes(0), f.TV.Nodes(0).Nodes.Cast(Of TreeNode))
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub AccountSubjectsAreAddedRenamedAndDeleted()
+    Dim w = NewName()
+    Dim f = OpenFromMenu(Of hr.frmAccType)(Function(m) m.m_acc_acctype)
+    Dim assets = f.TV.Nodes.Cast(Of TreeNode).Single(Function(n) n.Tag = "01")
+    f.TV.SelectedNode = assets
+    f.txtTypeId.Text = ""
+    f.btnAdd.PerformClick()
+    Assert.Equal({"请输入科目编号！"}, Messages)
+    For Each s In {"a", "b"}
+      f.txtTypeId.Text = "1" & s
+      f.txtType.Text = w & s
+      f.btnAdd.PerformClick()
+    Next
+    Dim subs = assets.Nodes.Cast(Of TreeNode).Where(Function(n) n.Text.StartsWith(w)).ToList
+    Assert.Equal({w & "a", w & "b"}, subs.Select(Function(n) n.Text))
+    f.TV.SelectedNode = subs(1)
+    f.txtType.Text = w & "c"
+    f.btnEdit.PerformClick()
+    Assert.Equal(w & "c", Value("acctype", "type", "code='" & subs(1).Tag & "'"))
+    f.TV.SelectedNode = subs(0)
+    f.btnDel.PerformClick()
+    Assert.Equal("", Value("acctype", "type", "code='" & subs(0).Tag & "'"))
     f.Dispose()
   End Sub
 

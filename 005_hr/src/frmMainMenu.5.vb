@@ -869,6 +869,8 @@ Partial Public Class frmMainMenu
 
     '编辑商品配对
     Private Sub m_store_matchitem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_store_matchitem.Click
+        ' The screen pairs the items whose seqids it finds in pub_tmpValue.
+        pub_tmpValue = InputBox("商品序号(以:分隔):", "编辑商品配对")
         Dim f As New frmMatchItem
         f.Show()
     End Sub
