@@ -1,5 +1,5 @@
 ''' <summary>
-''' Puts the columns of m_GridView in the order and captions of the custom view m_ViewName.
+''' Keeps the column order and widths a user gives a list in its custom view.
 ''' </summary>
 Public Class clsProcessGridViewColumns
     Friend m_ViewName As String
@@ -49,7 +49,41 @@ Public Class clsProcessGridViewColumns
     End Property
     Public Event ProcessComplete_GridviewColumns(ByVal e As String)
 
+    ''' <summary>
+    ''' Saves the order and widths of m_GridView's columns into the fields of the custom view m_ViewName
+    ''' (custview_s seq and fieldwidth, a column is the field whose fielddescn is its name), so the view
+    ''' loads so next time. A view with no stored fields (the default view) saves nothing.
+    ''' </summary>
     Public Sub SetColumnsSequence()
-        Throw New NotImplementedException
+        Try
+            ' The grid belongs to the UI thread, so its columns are read there.
+            Dim mNames As New List(Of String), mOrder As New List(Of Integer), mWidths As New List(Of Integer)
+            m_GridView.Invoke(New MethodInvoker(Sub()
+                                                    For Each mCol As DataGridViewColumn In m_GridView.Columns
+                                                        mNames.Add(mCol.Name)
+                                                        mOrder.Add(mCol.DisplayIndex)
+                                                        mWidths.Add(mCol.Width)
+                                                    Next
+                                                End Sub))
+            Dim mType As Type = Reflection.Assembly.LoadFrom(pub_DllPath & "searchservice.dll").GetType("SearchData")
+            Dim ds As DataSet = mType.GetMethod("GetSQLDataSetByOrderKey").Invoke(Activator.CreateInstance(mType), New Object() {m_UserId, m_Password, "custview_s", "seqid,fielddescn", "viewname='" & Replace(m_ViewName & "", "'", "''") & "'", "seq"})
+            Dim mSave As New DataSet
+            Dim mTable As DataTable = mSave.Tables.Add("custview_s")
+            mTable.Columns.Add("seqid")
+            mTable.Columns.Add("seq")
+            mTable.Columns.Add("fieldwidth")
+            For Each dr As DataRow In ds.Tables(0).Rows
+                Dim i As Integer = mNames.IndexOf(dr("fielddescn") & "")
+                If i >= 0 Then mTable.Rows.Add(dr("seqid"), mOrder(i), mWidths(i))
+            Next
+            Dim mMsg As String = "OK"
+            If mTable.Rows.Count > 0 Then
+                mType = Reflection.Assembly.LoadFrom(pub_DllPath & "updateservice.dll").GetType("UpdateData")
+                mMsg = mType.GetMethod("UpdateRecords").Invoke(Activator.CreateInstance(mType), New Object() {m_UserId, m_Password, "custview_s", mSave})
+            End If
+            RaiseEvent ProcessComplete_GridviewColumns(mMsg)
+        Catch ex As Exception
+            RaiseEvent ProcessComplete_GridviewColumns(ex.ToString)
+        End Try
     End Sub
 End Class

@@ -115,7 +115,7 @@ Public Class frmClientQutation
             AlignArr(6) = DataGridViewContentAlignment.MiddleLeft
 
             ReDim WidthArr(6)
-            ' Width 0 goes with the seqid column, which DealGridList hides.
+            ' The narrowest width Mono takes (5) goes with the seqid column, which DealGridList hides.
             WidthArr(0) = 5
             WidthArr(1) = 40
             WidthArr(2) = 45
@@ -533,7 +533,7 @@ Public Class frmClientQutation
         DtAlignArr(8) = DataGridViewContentAlignment.MiddleRight
 
         ReDim DtWidthArr(8)
-        DtWidthArr(0) = 0
+        DtWidthArr(0) = 5
         DtWidthArr(1) = 40
         DtWidthArr(2) = 100
         DtWidthArr(3) = 180
