@@ -151,8 +151,8 @@ Public Class frmBasicSalaryEdit
             AlignArr(12) = 32
 
             ReDim WidthArr(12)
-            ' Width 0 goes with the hidden seqid column.
-            WidthArr(0) = 0
+            ' The hidden seqid column gets the least width a grid column takes (5).
+            WidthArr(0) = 5
             WidthArr(1) = 58
             WidthArr(2) = 60
             WidthArr(3) = 90
@@ -449,8 +449,8 @@ Public Class frmBasicSalaryEdit
             MsgBox(ex.ToString, vbQuestion, "信息提示")
         End Try
     End Sub
-    Private Sub GV_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GV.CellValidated
-        If IsChanged Then
+    Private Sub GV_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GV.CellValidated, GV.CellEndEdit
+        If IsChanged AndAlso GV.Rows(CurrentRowIndex).Cells(CurrentColIndex).Value.ToString <> OldValue Then
             UpdateSalaryData()
         End If
     End Sub
@@ -460,11 +460,12 @@ Public Class frmBasicSalaryEdit
         Dim RowCount As Integer = GV.Rows.Count - 1
         Dim ColCount As Integer = GV.Columns.Count - 1
         Try
-            ' Zero is shown blank. Other numbers are rounded to pub_AmtDotLen places with halves
-            ' to even, so 0.125 at 2 places shows 0.12. On error the value is left as it was.
+            ' Zero is shown blank, but in the current cell, whose edit box must parse back. Other
+            ' numbers are rounded to pub_AmtDotLen places with halves to even, so 0.125 at 2
+            ' places shows 0.12. On error the value is left as it was.
             ShowStr = e.Value & ""
             If IsNumeric(ShowStr) Then
-                If Val(ShowStr) = 0 Then
+                If Val(ShowStr) = 0 AndAlso GV.CurrentCellAddress <> New Point(e.ColumnIndex, e.RowIndex) Then
                     e.Value = ""
                 Else
                     e.Value = Math.Round(e.Value, AmtDotLen)

@@ -249,7 +249,7 @@ Public Class frmCheckInEdit
             AlignArr(25) = DataGridViewContentAlignment.MiddleRight
 
             ReDim WidthArr(25)
-            WidthArr(0) = 0
+            WidthArr(0) = 5
             WidthArr(1) = 58
             WidthArr(2) = 60
             WidthArr(3) = 55
@@ -711,19 +711,20 @@ Public Class frmCheckInEdit
     End Sub
 
     ''' <summary>
-    ''' An edit is committed when the cell is validated on leaving it, not on each keystroke.
-    ''' IsChanged, set by CellValueChanged, gates it, so merely visiting a cell sends nothing.
+    ''' An edit is committed when the cell is left (validated, or its edit ended: Mono commits the
+    ''' value after validating), not on each keystroke. IsChanged, set by CellValueChanged, and a
+    ''' value other than OldValue gate it, so merely visiting a cell sends nothing.
     ''' </summary>
-    Private Sub GV_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GV.CellValidated
-        If IsChanged = True Then
+    Private Sub GV_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GV.CellValidated, GV.CellEndEdit
+        If IsChanged = True AndAlso GV.Rows(CurrentRowIndex).Cells(CurrentColIndex).Value.ToString() <> OldValue Then
             Call UpdateCheckInData()
         End If
     End Sub
 
     ''' <summary>
-    ''' Display only: numeric zeros show blank and other numbers are rounded to pub_DotLen places,
-    ''' while the bound value is untouched. Formatting errors are swallowed, so the raw value is
-    ''' shown.
+    ''' Display only: numeric zeros show blank (but in the current cell, whose edit box must parse
+    ''' back) and other numbers are rounded to pub_DotLen places, while the bound value is
+    ''' untouched. Formatting errors are swallowed, so the raw value is shown.
     ''' </summary>
     Private Sub GV_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles GV.CellFormatting
         Dim rowcount As Integer = GV.Rows.Count - 1
@@ -735,7 +736,7 @@ Public Class frmCheckInEdit
             valuestr = e.Value & ""
 
             If IsNumeric(valuestr) = True Then
-                If Val(valuestr) = 0 Then
+                If Val(valuestr) = 0 AndAlso GV.CurrentCellAddress <> New Point(e.ColumnIndex, e.RowIndex) Then
                     e.Value = ""
                 Else
                     e.Value = Math.Round(e.Value, SetDot)

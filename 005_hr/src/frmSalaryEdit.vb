@@ -162,7 +162,7 @@ Public Class frmSalaryEdit
             AlignArr(17) = DataGridViewContentAlignment.MiddleLeft
 
             ReDim WidthArr(17)
-            WidthArr(0) = 0
+            WidthArr(0) = 5
             WidthArr(1) = 58
             WidthArr(2) = 60
             WidthArr(3) = 55
@@ -483,8 +483,8 @@ Public Class frmSalaryEdit
         End Try
     End Sub
 
-    Private Sub GV_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GV.CellValidated
-        If IsChanged Then
+    Private Sub GV_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GV.CellValidated, GV.CellEndEdit
+        If IsChanged AndAlso GV.Rows(CurrentRowIndex).Cells(CurrentColIndex).Value.ToString <> OldValue Then
             UpdateSalaryData()
         End If
     End Sub
@@ -497,7 +497,7 @@ Public Class frmSalaryEdit
         Try
             valstr = e.Value & ""
             If IsNumeric(valstr) = True Then
-                If Val(valstr) = 0 Then
+                If Val(valstr) = 0 AndAlso GV.CurrentCellAddress <> New Point(e.ColumnIndex, e.RowIndex) Then
                     e.Value = ""
                 Else
                     e.Value = Math.Round(e.Value, DotLen)

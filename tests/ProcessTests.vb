@@ -1,0 +1,136 @@
+Imports System.Windows.Forms
+
+''' <summary>
+''' The jobs of the settings, attendance, salary and month-end screens, each opened as its main menu item opens it.
+''' </summary>
+Public Class ProcessTests
+
+  <Fact>
+  Public Sub J44HolidaysAreAddedAndDeleted()
+    Session.SignIn()
+    Session.AnswerMessages()
+    Dim f As New hr.frmDailyHoliday : f.Show()
+    Dim before = f.GV.Rows.Count
+    f.txtHdType.Text = "春节"
+    f.btnOk.PerformClick()
+    Assert.Contains("假期类型请选择'法定假'或'年假'!", Messages)
+    Assert.Equal(before, f.GV.Rows.Count)
+    For Each type In {"法定假", "年假"}
+      f.txtHdType.Text = type
+      f.txtHdDate.Value = New Date(2031, 10, 1)
+      f.btnOk.PerformClick()
+    Next
+    Assert.Equal(before + 2, f.GV.Rows.Count)
+    Dim last = f.GV.Rows(f.GV.Rows.Count - 1)
+    Assert.Equal(New Date(2031, 10, 1), CDate(last.Cells(2).Value))
+    f.GV.CurrentCell = last.Cells(1)
+    f.btnDel.PerformClick()
+    Assert.Equal(before + 1, f.GV.Rows.Count)
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub J09CustomCaptionsAreSavedAndShownAgain()
+    Session.SignIn()
+    Session.AnswerMessages()
+    Dim name = Guid.NewGuid.ToString("N").Substring(0, 8)
+    Dim f As New hr.frmCustField : f.Show()
+    f.txtCust_i.Text = "身高" & name
+    f.txtIssue_i.Text = "罚款" & name
+    f.btnOK.PerformClick()
+    Assert.Contains("系统默认设置已保存！", Messages)
+    f.Dispose()
+    Dim again As New hr.frmCustField : again.Show()
+    Assert.Equal("身高" & name, again.txtCust_i.Text)
+    Assert.Equal("罚款" & name, again.txtIssue_i.Text)
+    again.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub J27ContractTemplateIsSavedAndLoadedAgain()
+    Session.SignIn()
+    Session.AnswerMessages()
+    Dim html = "<p>第一条 " & Guid.NewGuid.ToString("N") & "</p><p>第二条 试用期三个月</p>"
+    Dim f As New hr.frmCompactSampleEdit : f.Show()
+    f.edit1.DocumentHTML = ""
+    f.btnSave.PerformClick()
+    Assert.Contains("请输入合同样本内容!", Messages)
+    f.edit1.DocumentHTML = html
+    f.btnSave.PerformClick()
+    Assert.Contains("合同样本已保存", Messages)
+    f.Dispose()
+    Dim again As New hr.frmCompactSampleEdit : again.Show()
+    Assert.Equal(html, again.edit1.DocumentHTML)
+    again.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub J50SalaryFiguresAreEditedAndARecordDeleted()
+    Dim names = TwoSalaries(1)
+    Dim f As New hr.frmSalaryEdit : f.Show()
+    ShowMonth(f.txtYear, f.txtMonth, 1, f.lblTotEmpRec)
+    Dim a = RowOf(f.GV, names(0)), b = RowOf(f.GV, names(1))
+    Dim count = f.GV.Rows.Count
+    f.menu_deleterec.PerformClick()
+    Assert.Equal(count, f.GV.Rows.Count)
+    Edit(f.GV, a.Cells(5), "3200.5")
+    f.GV.CurrentCell = b.Cells(8)
+    Edit(f.GV, b.Cells(4), "19")
+    Assert.Equal("3200.5", Salary(names(0), "basicsalaryA"))
+    Assert.Equal("19", Salary(names(1), "workday"))
+    f.menu_deleterec.PerformClick()
+    Assert.Contains("记录已删除", Messages)
+    Pump(Function() f.GV.Rows.Count = count - 1)
+    Assert.Equal("", Salary(names(1), "seqid"))
+    f.Dispose()
+  End Sub
+
+  ''' <summary>Two employees of department 01, each with a salary row of the month (of next year); their names.</summary>
+  Private Function TwoSalaries(ByVal month As Integer) As String()
+    Session.SignIn()
+    Session.AnswerMessages()
+    Dim tag = Guid.NewGuid.ToString("N").Substring(0, 6)
+    Dim names = {"甲" & tag, "乙" & tag}
+    For Each n In names
+      Add("employee", "empid", n, "workno", n, "name", n, "deptcode", "01")
+      Add("salary", "empid", n, "salyear", Now.Year + 1, "salmonth", month, "deptcode", "01", "workno", n, "name", n, "workday", 21, "basicsalaryA", 3000, "basicsalaryA_bak", 3000)
+    Next
+    Return names
+  End Function
+
+  Private Sub Add(ByVal table As String, ByVal ParamArray cols() As Object)
+    Dim ds As New DataSet
+    Dim t = ds.Tables.Add(table)
+    For i = 0 To cols.Length - 1 Step 2
+      t.Columns.Add(CStr(cols(i)))
+    Next
+    t.Rows.Add(Enumerable.Range(0, t.Columns.Count).Select(Function(i) cols(2 * i + 1)).ToArray())
+    Dim p As New InsertData With {.Url = "http://" & Setting("ServerName") & "/" & Setting("IISName") & "/insertdata.asmx"}
+    Assert.Equal("OK", p.InsertRecords(hr.pub_UserName, hr.pub_Password, table, ds))
+  End Sub
+
+  ''' <summary>Picks the month of next year in the list screen's boxes and waits for its list.</summary>
+  Private Sub ShowMonth(ByVal year As ComboBox, ByVal month As ComboBox, ByVal m As Integer, ByVal total As Label)
+    For Each pick In {Sub() year.SelectedIndex = 3, Sub() month.SelectedIndex = m - 1}
+      total.Text = ""
+      pick()
+      Assert.True(Pump(Function() total.Text <> ""), "no list")
+    Next
+  End Sub
+
+  Private Function RowOf(ByVal gv As DataGridView, ByVal name As String) As DataGridViewRow
+    Return gv.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = name)
+  End Function
+
+  ''' <summary>Types the text into the cell and leaves it, as a user does.</summary>
+  Private Sub Edit(ByVal gv As DataGridView, ByVal cell As DataGridViewCell, ByVal text As String)
+    gv.CurrentCell = cell
+    gv.EditingControl.Text = text
+    gv.CurrentCell = gv.Rows(cell.RowIndex).Cells(1)
+  End Sub
+
+  Private Function Salary(ByVal name As String, ByVal field As String) As String
+    Return New hr.clsCommon().ReturnValue("salary", field, "name='" & name & "'")
+  End Function
+
+End Class
