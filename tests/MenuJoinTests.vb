@@ -61,6 +61,12 @@ Public Module MenuJoin
   Public Sub Raise(ByVal c As Control, ByVal onEvent As String)
     GetType(Control).GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
   End Sub
+  ''' <summary>Types the text into the grid's cell and leaves it, as a user does.</summary>
+  Public Sub Edit(ByVal gv As DataGridView, ByVal cell As DataGridViewCell, ByVal text As String)
+    gv.CurrentCell = cell
+    gv.EditingControl.Text = text
+    gv.CurrentCell = gv.Rows(cell.RowIndex).Cells(cell.ColumnIndex + 1)
+  End Sub
 End Module
 
 Public Class MenuJoinTests
@@ -199,6 +205,33 @@ Public Class MenuJoinTests
     f.TV.SelectedNode = subs(0)
     f.btnDel.PerformClick()
     Assert.Equal("", Value("acctype", "type", "code='" & subs(0).Tag & "'"))
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub ItemCostsAreListedEditedAndDeleted()
+    Dim w = NewName(), type = NewNode("invtype", "type", w)
+    Insert("inventory", "itemno,typecode,descn,unit", {w & "a", type, "甲", "个"}, {w & "b", type, "乙", "个"})
+    Insert("invcost", "itemno,unit,price", {w & "a", "个", "2"}, {w & "b", "个", "3"})
+    Insert("stronhand", "itemno,unit,strid,recqty", {w & "a", "个", "01", "10"}, {w & "b", "个", "01", "4"})
+    Dim f = OpenFromMenu(Of hr.frmInvCost)(Function(m) m.m_store_invcost)
+    Assert.True(Pump(Function() Not f.Timer1.Enabled))
+    f.txtFind.Text = w
+    f.btnFind.PerformClick()
+    Assert.True(Pump(Function() Not f.Timer1.Enabled))
+    Assert.Equal("2种商品", f.lblTotRec.Text)
+    Assert.Equal("32", f.txtTotCost.Text)
+    Edit(f.GV, f.GV.Rows(0).Cells(6), "2.5")
+    Assert.Equal("2.5", Value("invcost", "price", "itemno='" & w & "a'"))
+    f.GV.CurrentCell = f.GV.Rows(1).Cells(3)
+    MessageAnswer = DialogResult.No
+    f.t_menu_File_Del.PerformClick()
+    MessageAnswer = DialogResult.Yes
+    Assert.Equal("3", Value("invcost", "price", "itemno='" & w & "b'"))
+    f.t_menu_File_Del.PerformClick()
+    Assert.Contains("记录已删除", Messages)
+    Assert.True(Pump(Function() Not f.Timer1.Enabled))
+    Assert.Equal("1种商品", f.lblTotRec.Text)
     f.Dispose()
   End Sub
 

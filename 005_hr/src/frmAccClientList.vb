@@ -152,7 +152,7 @@ Public Class frmAccClientList
 
             ReDim WidthArr(15)
             ' Width 0 for the seqid column, which DealGridList also hides.
-            WidthArr(0) = 0
+            WidthArr(0) = 5
             WidthArr(1) = 40
             WidthArr(2) = 40
             WidthArr(3) = 78

@@ -106,7 +106,7 @@ Public Class frmCashBankList
             ReDim WidthArr(9)
             ' Width 0 for seqid matches DealGridList hiding column 0. The seqid is still read from
             ' it by GV_CellEnter through SeqidColIdx.
-            WidthArr(0) = 0 : WidthArr(1) = 40 : WidthArr(2) = 40 : WidthArr(3) = 78 : WidthArr(4) = 120
+            WidthArr(0) = 5 : WidthArr(1) = 40 : WidthArr(2) = 40 : WidthArr(3) = 78 : WidthArr(4) = 120
             WidthArr(5) = 150 : WidthArr(6) = 150 : WidthArr(7) = 78 : WidthArr(8) = 80 : WidthArr(9) = 80
             IsReset = True
             ' Clearing the data source together with IsReset makes the next DealGridList reapply

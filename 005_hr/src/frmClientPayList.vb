@@ -120,7 +120,7 @@ Public Class frmClientPayList
             AlignArr(12) = 16
             '列宽度初始化
             ReDim WidthArr(12)
-            WidthArr(0) = 0
+            WidthArr(0) = 5
             WidthArr(1) = 40
             WidthArr(2) = 40
             WidthArr(3) = 78

@@ -126,7 +126,7 @@ Public Class frmClientPaymentList
             AlignArr(13) = 16
 
             ReDim WidthArr(13)
-            WidthArr(0) = 0
+            WidthArr(0) = 5
             WidthArr(1) = 40
             WidthArr(2) = 40
             WidthArr(3) = 78

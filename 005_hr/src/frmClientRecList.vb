@@ -135,7 +135,7 @@ Public Class frmClientRecList
             AlignArr(11) = 32
             AlignArr(12) = 16
             ReDim WidthArr(12)
-            WidthArr(0) = 0
+            WidthArr(0) = 5
             WidthArr(1) = 40
             WidthArr(2) = 40
             WidthArr(3) = 78

@@ -133,7 +133,7 @@ Public Class frmInvCost
             AlignArr(11) = 16
 
             ReDim WidthArr(11)
-            WidthArr(0) = 0
+            WidthArr(0) = 5
             WidthArr(1) = 40
             WidthArr(2) = 40
             WidthArr(3) = 110
@@ -717,6 +717,8 @@ Public Class frmInvCost
             OldValue = GV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString
             CurrentRowIndex = e.RowIndex.ToString
             CurrentColIndex = e.ColumnIndex.ToString
+            ' The row the delete and edit menus act on.
+            mSeqId = GV.Rows(e.RowIndex).Cells(0).Value.ToString
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
@@ -724,7 +726,7 @@ Public Class frmInvCost
     End Sub
 
     '单元格的值更新完毕时
-    Private Sub GV_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GV.CellValidated
+    Private Sub GV_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GV.CellValidated, GV.CellEndEdit
         '更新新数据到表中
         If IsChanged Then
             Call UpdateColumnValue()

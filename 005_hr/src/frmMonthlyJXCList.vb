@@ -189,7 +189,7 @@ Public Class frmMonthlyJXCList
 
             ReDim WidthArr(26)
             ' Width 0 belongs to the hidden key column at index 0.
-            WidthArr(0) = 0
+            WidthArr(0) = 5
             WidthArr(1) = 50
             WidthArr(2) = 50
             WidthArr(3) = 60

@@ -104,7 +104,7 @@ Public Class frmSummaryList
             AlignArr(5) = DataGridViewContentAlignment.MiddleLeft
 
             ReDim WidthArr(5)
-            WidthArr(0) = 0
+            WidthArr(0) = 5
             WidthArr(1) = 40
             WidthArr(2) = 40
             WidthArr(3) = 80
