@@ -235,4 +235,25 @@ Public Class MenuJoinTests
     f.Dispose()
   End Sub
 
+  <Fact>
+  Public Sub MonthlyFiguresOfACategoryAreListedAndTotalled()
+    Dim w = NewName(), type = NewNode("invtype", "type", w)
+    Insert("inventory", "itemno,typecode,descn", {w & "a", type, "甲"}, {w & "b", type, "乙"})
+    Insert("monthlyacc", "period,itemno,shipqty,shipamount,shipgain", {"202401", w & "a", "2", "100", "30"}, {"202401", w & "b", "1", "50.5", "10"})
+    Dim f = OpenFromMenu(Of hr.frmMonthlyJXCList)(Function(m) m.m_store_monthlyjxc)
+    Assert.True(Pump(Function() Not f.Timer1.Enabled))
+    f.txtType.Text = w
+    Raise(f.txtType, "OnValidated")
+    Assert.Equal("", f.txtType.Text)
+    f.txtType.DroppedDown = True
+    f.tv.SelectedNode = f.tv.Nodes.Cast(Of TreeNode).Single(Function(n) n.Tag = type)
+    Raise(f.lblOk, "OnClick")
+    f.btnFind.PerformClick()
+    Assert.True(Pump(Function() Not f.Timer1.Enabled))
+    Assert.Equal("2条记录", f.lblTotRec.Text)
+    Assert.Equal("150.5", f.txtTotShipAmount.Text)
+    Assert.Equal({w & "a", w & "b"}, f.GV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("商品编号").Value))
+    f.Dispose()
+  End Sub
+
 End Class
