@@ -8,7 +8,11 @@ Imports System.Windows.Forms
 ''' </summary>
 Public Class ListTests
 
-  Private ReadOnly Ins As New InsertData With {.Url = "http://" & Setting("ServerName") & "/" & Setting("IISName") & "/insertdata.asmx"}
+  ''' <summary>A method of the server's InsertData, called as the program calls it.</summary>
+  Private Function Insert(ByVal method As String, ByVal ParamArray args() As Object) As String
+    Dim t = Assembly.LoadFrom(hr.pub_DllPath & "insertservice.dll").GetType("InsertData")
+    Return t.GetMethod(method).Invoke(Activator.CreateInstance(t), New Object() {hr.pub_UserName, hr.pub_Password}.Concat(args).ToArray())
+  End Function
 
   ''' <summary>Adds rows to a table through the server's InsertRecords; each row is pairs of column and value.</summary>
   Private Sub Add(ByVal table As String, ByVal ParamArray rows As String()())
@@ -20,14 +24,14 @@ Public Class ListTests
     For Each r In rows
       t.Rows.Add(Enumerable.Range(0, r.Length \ 2).Select(Function(i) CObj(r(2 * i + 1))).ToArray())
     Next
-    Assert.Equal("OK", Ins.InsertRecords(hr.pub_UserName, hr.pub_Password, table, ds))
+    Assert.Equal("OK", Insert("InsertRecords", table, ds))
   End Sub
 
   ''' <summary>Signs in; a new top-level node of a tree table as the tree editors add one (its code).</summary>
   Private Function NewNode(ByVal table As String, ByVal nameCol As String) As String
     SignIn()
     AnswerMessages()
-    Return Ins.InsertTreeNodes(hr.pub_UserName, hr.pub_Password, table, "code", "", nameCol, "'" & Unique() & "'")
+    Return Insert("InsertTreeNodes", table, "code", "", nameCol, "'" & Unique() & "'")
   End Function
 
   Private Shared Function Unique() As String
@@ -61,7 +65,7 @@ Public Class ListTests
   ''' Runs list f over its rows names (each starts with u, 3 or more), narrowed first to the top-level
   ''' node code of the drop-down tree in box: counted, paged 2 a page (or pageSize), searched, printed.
   ''' </summary>
-  Private Sub SearchPageAndPrint(ByVal f As Form, ByVal u As String, ByVal names As String(), Optional ByVal box As String = Nothing, Optional ByVal code As String = Nothing, Optional ByVal pageSize As Integer = 2)
+  Private Sub SearchPageAndPrint(ByVal f As Form, ByVal u As String, ByVal names As String(), Optional ByVal box As String = Nothing, Optional ByVal code As String = Nothing, Optional ByVal pageSize As Integer = 2, Optional ByVal found As Action = Nothing)
     Dim done = Function() Not Ctl(Of Timer)(f, "Timer1").Enabled
     Dim GV = Ctl(Of DataGridView)(f, "GV"), perPage = Ctl(Of ComboBox)(f, "txtPerPage"), find = If(Ctl(Of Button)(f, "btnFind"), Ctl(Of Button)(f, "btnSave"))
     f.Show()
@@ -90,12 +94,14 @@ Public Class ListTests
     find.PerformClick()
     Assert.True(Pump(done))
     Assert.Equal(1, Val(Ctl(Of Label)(f, "lblTotRec").Text))
+    If found IsNot Nothing Then found()
     Dim print = Ctl(Of ToolStripMenuItem)(f, "s_menu_print")
     hr.pub_tmpDs = New DataSet
-    print.DropDownItems(0).PerformClick()
+    If print.DropDownItems.Count > 0 Then print = print.DropDownItems(0)
+    print.PerformClick()
     Assert.True(Pump(Function() Application.OpenForms.OfType(Of hr.frmShowReport).Any()))
     Dim rpt = Application.OpenForms.OfType(Of hr.frmShowReport).Single()
-    Assert.Equal(print.DropDownItems(0).Text.ToLower, rpt.Text)
+    Assert.Equal(hr.pub_tmpRptName, rpt.Text)
     Assert.Contains(names(1), hr.pub_tmpDs.Tables(0).Rows.Cast(Of DataRow).Single().ItemArray)
     rpt.Dispose()
     f.Dispose()
@@ -126,5 +132,70 @@ Public Class ListTests
     Dim names = {u & "1", u & "2", u & "3"}
     Add("empvacant", names.Select(Function(n) {"name", n, "reqdate", "2024/5/" & n.Last(), "status", "面试"}).ToArray())
     SearchPageAndPrint(New hr.frmEmpVacant, u, names)
+  End Sub
+
+  <Fact>
+  Public Sub J29TrainingRecords()
+    SignIn()
+    AnswerMessages()
+    Dim u = Unique()
+    Dim names = {u & "1", u & "2", u & "3"}
+    Add("emp_train", names.Select(Function(n) {"descn", n, "startdate", "2024/6/" & n.Last(), "result", "合格"}).ToArray())
+    SearchPageAndPrint(New hr.frmTrainList, u, names)
+  End Sub
+
+  <Fact>
+  Public Sub J75MonthlyBalanceOfACategory()
+    Dim type = NewNode("invtype", "type"), u = Unique()
+    Dim names = {u & "1", u & "2", u & "3"}
+    Add("inventory", names.Select(Function(n) {"itemno", n, "descn", n, "typecode", type, "unit", "个"}).ToArray())
+    Add("monthlyacc", names.Select(Function(n) {"period", "202405", "itemno", n, "unit", "个", "onhandqty", "5"}).ToArray())
+    SearchPageAndPrint(New hr.frmMonthlyOnhandList, u, names, "txtType", type)
+  End Sub
+
+  <Fact>
+  Public Sub J70ClientsAddedAreListed()
+    SignIn()
+    AnswerMessages()
+    Dim u = Unique()
+    Dim names = {u & "1", u & "2", u & "3"}
+    Dim f As New hr.frmClient
+    ' The dialog is filled after the answerer's tick, so that the answerer closes its message boxes.
+    Answer(Of hr.frmClientAdd)(Sub(a) a.BeginInvoke(New MethodInvoker(
+      Sub()
+        Messages.Clear()
+        a.btnSave.PerformClick()
+        Assert.Equal({"请选择客户类型!"}, Messages)
+        For Each n In names
+          a.txtClientType.Text = "经销商"
+          a.txtCode.Text = n
+          a.txtShortName.Text = n
+          a.txtConame.Text = n & "公司"
+          a.btnSave.PerformClick()
+        Next
+        a.Close()
+      End Sub)))
+    f.Show()
+    f.s_menu_add.PerformClick()
+    Assert.Contains("客户信息已保存", Messages)
+    SearchPageAndPrint(f, u, names)
+  End Sub
+
+  <Fact>
+  Public Sub J72QuotationsOfTheClientsOfAnArea()
+    Dim area = NewNode("area", "area"), u = Unique()
+    Dim names = Enumerable.Range(10, 27).Select(Function(i) u & i).ToArray()
+    Add("client", names.Select(Function(n) {"code", n, "shortname", n, "coname", n, "areacode", area, "clienttype", "经销商"}).ToArray())
+    Add("inventory", {"itemno", u, "descn", u, "unit", "个"})
+    Add("invcost", {"itemno", u, "unit", "个", "price", "2"})
+    Add("clientprice", {"code", names(1), "itemno", u, "unit", "个", "price", "3"})
+    Dim f As New hr.frmClientQutation
+    SearchPageAndPrint(f, u, names, "txtArea", area, 25, Sub()
+                                                          Assert.True(Pump(Function() f.QutationGV.Rows.Count = 1))
+                                                          Assert.Equal(3.0, f.QutationGV.Rows(0).Cells("报价").Value)
+                                                          f.txtArea.Text = "不是区域"
+                                                          Fire(f.txtArea, "OnValidated")
+                                                          Assert.Equal(f.tv.SelectedNode.Text, f.txtArea.Text)
+                                                        End Sub)
   End Sub
 End Class

@@ -75,3 +75,5 @@ insert into ReportFiles (fmName,RptName,seq) values
   ('summary','summary.rpt',1);
 insert into acctype (code,typeid,type) values ('01','1','资产'),('02','2','负债'),('03','3','权益'),('04','4','成本'),('05','5','收入'),('06','6','费用');
 insert into saltype (saltype) values ('月薪'),('计时');
+insert into area (code,seq,area) values ('01',1,'本地');
+insert into clienttype (code,type) values ('01','经销商'),('02','零售商');
