@@ -85,6 +85,72 @@ Public Class ProcessTests
     f.Dispose()
   End Sub
 
+  <Fact>
+  Public Sub J46AttendanceFiguresAreEditedAndARecordDeleted()
+    Dim names = TwoSalaries(2)
+    Dim f As New hr.frmCheckInEdit : f.Show()
+    ShowMonth(f.txtYear, f.txtMonth, 2, f.lblTotEmpRec)
+    Dim a = RowOf(f.GV, names(0)), b = RowOf(f.GV, names(1))
+    Edit(f.GV, a.Cells(6), "3.5")
+    Edit(f.GV, b.Cells(9), "1")
+    Assert.Equal("3.5", Salary(names(0), "ot15"))
+    Assert.Equal("1", Salary(names(1), "leave"))
+    Dim count = f.GV.Rows.Count
+    MessageAnswer = DialogResult.No
+    f.t_menu_deleterec.PerformClick()
+    MessageAnswer = DialogResult.Yes
+    Assert.Equal(count, f.GV.Rows.Count)
+    f.t_menu_deleterec.PerformClick()
+    Assert.True(Pump(Function() f.GV.Rows.Count = count - 1))
+    Assert.Equal("", Salary(names(1), "seqid"))
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub J49BasicSalariesAreEditedForTheMonthAndTheEmployee()
+    Dim names = TwoSalaries(3)
+    Dim f As New hr.frmBasicSalaryEdit : f.Show()
+    ShowMonth(f.txtYear, f.txtMonth, 3, f.lblTotEmpRec)
+    Dim a = RowOf(f.GV, names(0)), b = RowOf(f.GV, names(1))
+    Edit(f.GV, a.Cells(5), "三千")
+    f.GV.CancelEdit()
+    Assert.Equal("3000", Salary(names(0), "basicsalaryA"))
+    f.chkIsUpdateEmployee.Checked = False
+    Edit(f.GV, a.Cells(5), "3500")
+    f.chkIsUpdateEmployee.Checked = True
+    Edit(f.GV, b.Cells(6), "800")
+    Assert.Equal("3500", Salary(names(0), "basicsalaryA"))
+    Assert.Equal("800", Salary(names(1), "basicsalaryB"))
+    Assert.Equal("800", New hr.clsCommon().ReturnValue("employee", "basicsalaryB", "empid='" & names(1) & "'"))
+    Assert.Equal("0", New hr.clsCommon().ReturnValue("employee", "basicsalaryA", "empid='" & names(0) & "'"))
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub J52ApprovedSalaryIsLockedUntilRestored()
+    TwoSalaries(4)
+    Dim f As New hr.frmSalaryApprove : f.Show()
+    f.txtYear.Text = ""
+    f.btnOK.PerformClick()
+    Assert.Contains("请选择要批核的工资年份。", Messages)
+    f.txtYear.Text = CStr(Now.Year + 1)
+    f.txtMonth.Text = "4"
+    f.btnOK.PerformClick()
+    Assert.Contains(Now.Year + 1 & "年4月份的工资已批核", Messages)
+    Dim list As New hr.frmSalaryEdit : list.Show()
+    ShowMonth(list.txtYear, list.txtMonth, 4, list.lblTotEmpRec)
+    Assert.Equal("当月工资已批核", list.lblApprove.Text)
+    f.rdReApprove.Checked = True
+    f.btnOK.PerformClick()
+    Assert.Contains(Now.Year + 1 & "年4月份的工资已还原批核", Messages)
+    list.lblTotEmpRec.Text = ""
+    list.btnFind.PerformClick()
+    Assert.True(Pump(Function() list.lblTotEmpRec.Text <> ""))
+    Assert.Equal("", list.lblApprove.Text)
+    list.Dispose()
+    f.Dispose()
+  End Sub
+
   ''' <summary>Two employees of department 01, each with a salary row of the month (of next year); their names.</summary>
   Private Function TwoSalaries(ByVal month As Integer) As String()
     Session.SignIn()
@@ -105,8 +171,8 @@ Public Class ProcessTests
       t.Columns.Add(CStr(cols(i)))
     Next
     t.Rows.Add(Enumerable.Range(0, t.Columns.Count).Select(Function(i) cols(2 * i + 1)).ToArray())
-    Dim p As New InsertData With {.Url = "http://" & Setting("ServerName") & "/" & Setting("IISName") & "/insertdata.asmx"}
-    Assert.Equal("OK", p.InsertRecords(hr.pub_UserName, hr.pub_Password, table, ds))
+    Dim t2 = Reflection.Assembly.LoadFrom(hr.pub_DllPath & "insertservice.dll").GetType("InsertData")
+    Assert.Equal("OK", t2.GetMethod("InsertRecords").Invoke(Activator.CreateInstance(t2), New Object() {hr.pub_UserName, hr.pub_Password, table, ds}))
   End Sub
 
   ''' <summary>Picks the month of next year in the list screen's boxes and waits for its list.</summary>
@@ -125,6 +191,7 @@ Public Class ProcessTests
   ''' <summary>Types the text into the cell and leaves it, as a user does.</summary>
   Private Sub Edit(ByVal gv As DataGridView, ByVal cell As DataGridViewCell, ByVal text As String)
     gv.CurrentCell = cell
+    gv.BeginEdit(True)
     gv.EditingControl.Text = text
     gv.CurrentCell = gv.Rows(cell.RowIndex).Cells(1)
   End Sub
