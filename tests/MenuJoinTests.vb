@@ -67,6 +67,13 @@ Public Module MenuJoin
     gv.EditingControl.Text = text
     gv.CurrentCell = gv.Rows(cell.RowIndex).Cells(cell.ColumnIndex + 1)
   End Sub
+
+  ''' <summary>Chooses the item whose value is value in the bound box, as a user leaves it (its list is filled on focus).</summary>
+  Public Sub Choose(ByVal box As ComboBox, ByVal value As String)
+    Raise(box, "OnGotFocus")
+    box.SelectedValue = value
+    Raise(box, "OnValidated")
+  End Sub
 End Module
 
 Public Class MenuJoinTests
@@ -253,6 +260,25 @@ Public Class MenuJoinTests
     Assert.Equal("2条记录", f.lblTotRec.Text)
     Assert.Equal("150.5", f.txtTotShipAmount.Text)
     Assert.Equal({w & "a", w & "b"}, f.GV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("商品编号").Value))
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub MoneyIsMovedBetweenTwoBanks()
+    Dim w = NewName()
+    Insert("bank", "banktype,bankname,billno,createdate,amount", {"银行", "甲" & w, w & "a", "2024/1/1", "500"}, {"银行", "乙" & w, w & "b", "2024/1/2", "100"})
+    Dim f = OpenFromMenu(Of hr.frmBankInOutAdd)(Function(m) m.m_acc_bankinout)
+    Choose(f.txtsBank, w & "a")
+    Choose(f.txtdBank, w & "a")
+    f.txtAmount.Text = "120"
+    f.btnSave.PerformClick()
+    Assert.Equal({"转出银行和转入银行不能相同!"}, Messages)
+    Choose(f.txtdBank, w & "b")
+    f.btnSave.PerformClick()
+    Assert.Contains("费用支出记录已保存", Messages)
+    Assert.Equal("380", Value("bank", "amount", "billno='" & w & "a'"))
+    Assert.Equal("220", Value("bank", "amount", "billno='" & w & "b'"))
+    Assert.Equal("系统管理员", Value("bankinout", "chargeuser", "sbillno='" & w & "a'"))
     f.Dispose()
   End Sub
 
