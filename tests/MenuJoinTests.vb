@@ -74,6 +74,11 @@ Public Module MenuJoin
     box.SelectedValue = value
     Raise(box, "OnValidated")
   End Sub
+
+  ''' <summary>The row of the list's grid whose column col shows value.</summary>
+  Public Function RowOf(ByVal gv As DataGridView, ByVal col As String, ByVal value As String) As DataGridViewRow
+    Return gv.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(col).Value) = value)
+  End Function
 End Module
 
 Public Class MenuJoinTests
@@ -279,6 +284,43 @@ Public Class MenuJoinTests
     Assert.Equal("380", Value("bank", "amount", "billno='" & w & "a'"))
     Assert.Equal("220", Value("bank", "amount", "billno='" & w & "b'"))
     Assert.Equal("系统管理员", Value("bankinout", "chargeuser", "sbillno='" & w & "a'"))
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub SettlementsAreApprovedShownAndDeleted()
+    Dim w = NewName(), today = Date.Today.ToString("yyyy/M/d")
+    Insert("client", "code,shortname,areacode", {w, "客户" & w, "01"})
+    Insert("accclienthis", "code,accdate,formnumber,accrec,accpay,paymentid", {w, today, w & "1", "100", "0", w & "p1"}, {w, today, w & "2", "0", "40", w & "p2"})
+    Insert("clientpaymenthis", "paymentid,ticketno,accrec", {w & "p1", "T1", "60"}, {w & "p1", "T2", "40"})
+    Dim f = OpenFromMenu(Of hr.frmClientPaymentList)(Function(m) m.m_acc_payment)
+    Assert.True(Pump(Function() Not f.Timer1.Enabled))
+    f.txtShortName.Text = w
+    f.btnFind.PerformClick()
+    Assert.True(Pump(Function() Not f.Timer1.Enabled))
+    Assert.Equal("2张账单", f.lblTotRec.Text)
+    f.t_menu_File_approve.PerformClick()
+    Assert.Equal({"没有选择要批核的对象！"}, Messages)
+    RowOf(f.GV, "凭证单号", w & "1").Cells(1).Value = True
+    f.t_menu_File_approve.PerformClick()
+    Assert.True(Pump(Function() Messages.Contains("结账记录已批核") AndAlso Not f.Timer1.Enabled))
+    Assert.Equal("admin", Value("accclienthis", "appuser", "formnumber='" & w & "1'"))
+
+    Dim total = ""
+    Session.Answer(Of hr.frmClientPaymentListDt)(Sub(d)
+                                                   Pump(Function() Not d.Timer1.Enabled)
+                                                   total = d.GV.Rows.Count & ":" & d.txtTotAccRec.Text
+                                                   d.Close()
+                                                 End Sub)
+    f.GV.CurrentCell = RowOf(f.GV, "凭证单号", w & "1").Cells(3)
+    f.t_menu_file_dt.PerformClick()
+    Assert.Equal("2:100", total)
+
+    RowOf(f.GV, "凭证单号", w & "2").Cells(1).Value = True
+    f.t_menu_File_del.PerformClick()
+    Assert.Contains("结账记录已删除", Messages)
+    Assert.True(Pump(Function() Not f.Timer1.Enabled))
+    Assert.Equal("1张账单", f.lblTotRec.Text)
     f.Dispose()
   End Sub
 

@@ -68,7 +68,7 @@ Public Class frmClientPaymentListDt
             AlignArr(9) = DataGridViewContentAlignment.MiddleLeft       'Operator
             ReDim WidthArr(9)          'ColCount
             ' Column 0 holds seqid and is hidden in DealGridList.
-            WidthArr(0) = 0
+            WidthArr(0) = 5
             WidthArr(1) = 40
             WidthArr(2) = 80
             WidthArr(3) = 90
