@@ -324,4 +324,46 @@ Public Class MenuJoinTests
     f.Dispose()
   End Sub
 
+  <Fact>
+  Public Sub CashAndBankAccountsAreListedAndDeleted()
+    Dim w = NewName()
+    Insert("bank", "banktype,bankname,billno,createdate,amount", {"现金类", "现金" & w, w & "a", "2024/1/1", "500"}, {"银行存款类", "银行" & w, w & "b", "2024/1/2", "100"})
+    Dim f = OpenFromMenu(Of hr.frmCashBankList)(Function(m) m.m_acc_bank)
+    Assert.True(Pump(Function() Not f.Timer1.Enabled))
+    f.txtFind.Text = w
+    f.btnFind.PerformClick()
+    Assert.True(Pump(Function() Not f.Timer1.Enabled))
+    Assert.Equal("2条记录", f.lblTotRec.Text)
+    f.t_menu_file_Del.PerformClick()
+    Assert.Equal({"没有选择要删除的对象！"}, Messages)
+    RowOf(f.GV, "银行账号", w & "a").Cells(1).Value = True
+    f.t_menu_file_Del.PerformClick()
+    Assert.Contains("现金银行信息已删除", Messages)
+    Assert.True(Pump(Function() Not f.Timer1.Enabled))
+    Assert.Equal("1条记录", f.lblTotRec.Text)
+    Assert.Equal("", Value("bank", "seqid", "billno='" & w & "a'"))
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub SummaryTextsAreListedAndDeleted()
+    Dim w = NewName()
+    Insert("summary", "summid,summary,acctypecode", {w & "a", "房租" & w, "01"}, {w & "b", "水电" & w, "02"})
+    Dim f = OpenFromMenu(Of hr.frmSummaryList)(Function(m) m.m_acc_summary)
+    Assert.True(Pump(Function() Not f.Timer1.Enabled))
+    f.txtFind.Text = w
+    f.btnFind.PerformClick()
+    Assert.True(Pump(Function() Not f.Timer1.Enabled))
+    Assert.Equal("2条记录", f.lblTotRec.Text)
+    Assert.Equal("2-负债", RowOf(f.GV, "编号", w & "b").Cells("对应科目").Value)
+    f.t_menu_file_Del.PerformClick()
+    Assert.Equal({"没有选择要删除的对象！"}, Messages)
+    RowOf(f.GV, "编号", w & "a").Cells(1).Value = True
+    f.t_menu_file_Del.PerformClick()
+    Assert.Contains("选择的摘要内容已删除", Messages)
+    Assert.True(Pump(Function() Not f.Timer1.Enabled))
+    Assert.Equal("1条记录", f.lblTotRec.Text)
+    f.Dispose()
+  End Sub
+
 End Class
