@@ -79,6 +79,15 @@ Public Module MenuJoin
   Public Function RowOf(ByVal gv As DataGridView, ByVal col As String, ByVal value As String) As DataGridViewRow
     Return gv.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(col).Value) = value)
   End Function
+
+  ''' <summary>Prints with the first report of the print menu; the rows frmShowReport was given.</summary>
+  Public Function Print(ByVal menu As ToolStripMenuItem) As DataTable
+    hr.pub_tmpDs = New DataSet
+    menu.DropDownItems(0).PerformClick()
+    Assert.True(Pump(Function() Application.OpenForms.OfType(Of hr.frmShowReport).Any()))
+    Application.OpenForms.OfType(Of hr.frmShowReport).First().Dispose()
+    Return hr.pub_tmpDs.Tables(0)
+  End Function
 End Module
 
 Public Class MenuJoinTests
@@ -363,6 +372,35 @@ Public Class MenuJoinTests
     Assert.Contains("选择的摘要内容已删除", Messages)
     Assert.True(Pump(Function() Not f.Timer1.Enabled))
     Assert.Equal("1条记录", f.lblTotRec.Text)
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub PayablesOfAClientAreListedShownAndPrinted()
+    Dim w = NewName(), today = Date.Today.ToString("yyyy/M/d")
+    Insert("client", "code,shortname,coname,areacode", {w, "客户" & w, "公司" & w, "01"})
+    Insert("accclient", "code,shortname,ticketno,accdate,descn,accpay,accpayed", {w, "客户" & w, w & "1", today, "货款", "100", "30"}, {w, "客户" & w, w & "2", today, "运费", "50", "0"})
+    Insert("accclient_s", "ticketno,seq,itemno,descn,totqty,amount", {w & "1", "1", "A1", "甲", "2", "60"}, {w & "1", "2", "A2", "乙", "1", "40"})
+    Dim f = OpenFromMenu(Of hr.frmClientPayList)(Function(m) m.m_acc_pay)
+    Assert.True(Pump(Function() Not f.Timer1.Enabled))
+    f.txtShortName.Text = w
+    f.btnFind.PerformClick()
+    Assert.True(Pump(Function() Not f.Timer1.Enabled))
+    Assert.Equal("2张账单", f.lblTotRec.Text)
+    Assert.Equal("120", f.txtTotAccBal.Text)
+    f.t_menu_File_add.PerformClick()
+    Assert.Equal({"没有选择付款对象！"}, Messages)
+
+    Dim lines = 0
+    Session.Answer(Of hr.frmClientPayListDt)(Sub(d)
+                                               Pump(Function() Not d.Timer1.Enabled)
+                                               lines = d.GV.Rows.Count
+                                               d.Close()
+                                             End Sub)
+    f.GV.CurrentCell = RowOf(f.GV, "摘要内容", "货款").Cells("发生日期")
+    f.t_menu_File_edit.PerformClick()
+    Assert.Equal(2, lines)
+    Assert.Equal({"公司" & w, "公司" & w}, Print(f.s_menu_print).Rows.Cast(Of DataRow).Select(Function(r) r("coname")))
     f.Dispose()
   End Sub
 

@@ -66,7 +66,7 @@ Public Class frmClientPayListDt
             AlignArr(6) = DataGridViewContentAlignment.MiddleRight
 
             ReDim WidthArr(6)
-            WidthArr(0) = 0         'seqid
+            WidthArr(0) = 5         'seqid
             WidthArr(1) = 40        'Seq
             WidthArr(2) = 100       'itemno
             WidthArr(3) = 340       'descn

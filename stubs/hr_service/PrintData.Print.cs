@@ -9,8 +9,8 @@ public partial class PrintData
     // Each procedure: its tables (the aliases the lists' where texts use), the columns a report gets, their order, and a join of its own.
     static readonly Dictionary<string, string[]> Procs = new Dictionary<string, string[]>(StringComparer.OrdinalIgnoreCase)
     {
-        { "Print_AccClient", new[] { "accclient as A,client as B", "A.*,B.coname", "A.code,A.accdate" } },
-        { "Print_AccClientHis", new[] { "accclienthis as A,client as B", "A.*,B.shortname,B.coname", "A.code,A.accdate" } },
+        { "Print_AccClient", new[] { "accclient as A,client as B,area as C", "A.*,B.coname", "A.code,A.accdate" } },
+        { "Print_AccClientHis", new[] { "accclienthis as A,client as B,area as C", "A.*,B.shortname,B.coname", "A.code,A.accdate", "B.areacode=C.code" } },
         { "Print_Bank", new[] { "bank as A", "A.*", "A.createdate" } },
         { "Print_Client", new[] { "client as A,area as B", "A.*,B.area", "A.areacode,A.code" } },
         { "Print_ClientPrice", new[] { "client as A,area as B,clientprice as P,inventory as I", "A.code,A.shortname,B.area,P.itemno,I.descn,I.norm,P.unit,P.price", "A.code,P.itemno", "P.code=A.code and I.itemno=P.itemno" } },
