@@ -404,4 +404,31 @@ Public Class MenuJoinTests
     f.Dispose()
   End Sub
 
+  <Fact>
+  Public Sub ReceivablesOfAClientAreListedAndShown()
+    Dim w = NewName(), today = Date.Today.ToString("yyyy/M/d")
+    Insert("client", "code,shortname,areacode", {w, "客户" & w, "01"})
+    Insert("accclient", "code,shortname,ticketno,accdate,descn,accrec,accreced", {w, "客户" & w, w & "1", today, "货款", "300", "100"}, {w, "客户" & w, w & "2", today, "运费", "20", "0"})
+    Insert("accclient_s", "ticketno,seq,itemno,descn,totqty,amount", {w & "1", "1", "A1", "甲", "3", "300"})
+    Dim f = OpenFromMenu(Of hr.frmClientRecList)(Function(m) m.m_acc_rec)
+    Assert.True(Pump(Function() Not f.Timer1.Enabled))
+    f.txtShortName.Text = w
+    f.btnFind.PerformClick()
+    Assert.True(Pump(Function() Not f.Timer1.Enabled))
+    Assert.Equal("2张账单", f.lblTotRec.Text)
+    Assert.Equal("220", f.txtTotAccBal.Text)
+    f.t_menu_File_add.PerformClick()
+    Assert.Equal({"没有选择收款对象！"}, Messages)
+    Dim lines = ""
+    Session.Answer(Of hr.frmClientRecListDt)(Sub(d)
+                                               Pump(Function() Not d.Timer1.Enabled)
+                                               lines = String.Join(",", d.GV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("商品名称").Value))
+                                               d.Close()
+                                             End Sub)
+    f.GV.CurrentCell = RowOf(f.GV, "摘要内容", "货款").Cells("发生日期")
+    f.t_menu_File_edit.PerformClick()
+    Assert.Equal("甲", lines)
+    f.Dispose()
+  End Sub
+
 End Class

@@ -72,7 +72,7 @@ Public Class frmClientRecListDt
             AlignArr(6) = 64
 
             ReDim WidthArr(6)
-            WidthArr(0) = 0
+            WidthArr(0) = 5
             WidthArr(1) = 40
             WidthArr(2) = 100
             WidthArr(3) = 340
