@@ -431,4 +431,25 @@ Public Class MenuJoinTests
     f.Dispose()
   End Sub
 
+  <Fact>
+  Public Sub ClientStatementIsReachedFromTheAccountListsAndBalanced()
+    Dim w = NewName(), today = Date.Today.ToString("yyyy/M/d")
+    Insert("client", "code,shortname,areacode", {w, "客户" & w, "01"})
+    Insert("accclient", "code,shortname,ticketno,accdate,descn,accrec,accreced,accpay,accpayed", {w, "客户" & w, w & "1", today, "货款", "300", "100", "0", "0"}, {w, "客户" & w, w & "2", today, "进货", "0", "0", "80", "0"})
+    Dim pay = OpenFromMenu(Of hr.frmClientPayList)(Function(m) m.m_acc_pay)
+    pay.m_guide_recpay.PerformClick()
+    Dim f = Application.OpenForms.OfType(Of hr.frmAccClientList).Last
+    Assert.True(Pump(Function() Not f.Timer1.Enabled AndAlso Not pay.Timer1.Enabled))
+    pay.Dispose()
+    f.txtShortName.Text = w
+    f.btnFind.PerformClick()
+    Assert.True(Pump(Function() Not f.Timer1.Enabled))
+    Assert.Equal("2张账单", f.lblTotRec.Text)
+    Assert.Equal("120", f.txtTotAccBal.Text)
+    f.t_menu_File_add.PerformClick()
+    Assert.Equal({"没有选择付款对象！"}, Messages)
+    Assert.Equal(2, Print(f.s_menu_print).Rows.Count)
+    f.Dispose()
+  End Sub
+
 End Class
