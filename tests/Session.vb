@@ -64,6 +64,8 @@ Public Module Session
   Private ReadOnly answered As New HashSet(Of Form)
 
   Private Sub AnswerOpenForms(ByVal sender As Object, ByVal e As EventArgs)
+    ' A dialog shown again (a default instance) is answered again.
+    answered.RemoveWhere(Function(f) Not f.Visible)
     For Each f In Application.OpenForms.Cast(Of Form).ToList()
       If Not f.Visible OrElse answered.Contains(f) Then Continue For
       If f.GetType().Name = "MessageBoxForm" Then
@@ -72,7 +74,9 @@ Public Module Session
         f.DialogResult = MessageAnswer
       ElseIf answers.ContainsKey(f.GetType()) Then
         answered.Add(f)
-        answers(f.GetType())(f)
+        ' Run from the message loop, not in this tick, so that message boxes the action opens are answered too.
+        Dim act = answers(f.GetType())
+        f.BeginInvoke(Sub() act(f))
       End If
     Next
   End Sub

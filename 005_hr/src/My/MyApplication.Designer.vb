@@ -15,5 +15,13 @@ Namespace My
             IO.Directory.SetCurrentDirectory(pub_DllPath)
             Me.MainForm = Global.hr.frmMainMenu
         End Sub
+
+        Protected Overrides Sub OnRun()
+            Try
+                MyBase.OnRun()
+            Catch ex As ObjectDisposedException When Me.MainForm Is Nothing OrElse Me.MainForm.IsDisposed
+                'frmMainMenu disposes itself in Load when the login fails; Mono then still shows it.
+            End Try
+        End Sub
     End Class
 End Namespace
