@@ -151,6 +151,52 @@ Public Class ProcessTests
     f.Dispose()
   End Sub
 
+  <Fact>
+  Public Sub J74MonthEndBalancesAreAnalysedApprovedAndCarried()
+    Session.SignIn()
+    Session.AnswerMessages()
+    Dim tag = Guid.NewGuid.ToString("N").Substring(0, 6)
+    Dim items = {"A" & tag, "B" & tag}
+    Add("stronhand", "itemno", items(0), "unit", "个", "strid", "01", "recqty", 10)
+    Add("stronhand", "itemno", items(1), "unit", "箱", "strid", "01", "recqty", 4)
+    Add("ship", "shipno", "S" & tag, "shipdate", "2031-05-10", "approve", True)
+    Add("ship_s", "shipno", "S" & tag, "itemno", items(0), "unit", "个", "qty", 3, "price", 10, "amount", 30, "gain", 6)
+    Dim f As New hr.frmMonthlySumProcess : f.Show()
+    f.txtDateFm.Value = New Date(2031, 5, 1)
+    f.txtDateTo.Value = New Date(2031, 5, 31)
+    f.rdProcess.Checked = True
+    f.txtPeriod.Text = "M1" & tag
+    f.txtPrevPeriod.Text = f.txtPeriod.Text
+    f.btnOK.PerformClick()
+    Assert.Contains("当前结存年月名称不能与上月名称相同", Messages)
+    f.txtPrevPeriod.Text = ""
+    RunMonthEnd(f, "OK")
+    Assert.Equal("3", Acc("M1" & tag, items(0), "shipqty"))
+    Assert.Equal("10", Acc("M1" & tag, items(0), "onhandqty"))
+    Assert.Equal("4", Acc("M1" & tag, items(1), "onhandqty"))
+    f.rdApprove.Checked = True
+    RunMonthEnd(f, "OK")
+    f.rdProcess.Checked = True
+    RunMonthEnd(f, "err:M1" & tag & " 已审批，不能再分析")
+    f.txtPeriod.Text = "M2" & tag
+    f.txtPrevPeriod.Text = "M1" & tag
+    RunMonthEnd(f, "OK")
+    Assert.Equal("10", Acc("M2" & tag, items(0), "prevonhandqty"))
+    f.Dispose()
+  End Sub
+
+  ''' <summary>Clicks OK, answers its question and waits for the answer of the month-end process.</summary>
+  Private Sub RunMonthEnd(ByVal f As hr.frmMonthlySumProcess, ByVal answer As String)
+    Messages.Clear()
+    f.btnOK.PerformClick()
+    Assert.True(Pump(Function() f.btnOK.Enabled AndAlso Messages.Count = 2), String.Join("|", Messages))
+    Assert.StartsWith(answer, Messages(1))
+  End Sub
+
+  Private Function Acc(ByVal period As String, ByVal item As String, ByVal field As String) As String
+    Return New hr.clsCommon().ReturnValue("monthlyacc", field, "period='" & period & "' and itemno='" & item & "'")
+  End Function
+
   ''' <summary>Two employees of department 01, each with a salary row of the month (of next year); their names.</summary>
   Private Function TwoSalaries(ByVal month As Integer) As String()
     Session.SignIn()
@@ -164,7 +210,8 @@ Public Class ProcessTests
     Return names
   End Function
 
-  Private Sub Add(ByVal table As String, ByVal ParamArray cols() As Object)
+  ''' <summary>Adds one row (column, value, ...) through the insert proxy the program built.</summary>
+  Friend Shared Sub Add(ByVal table As String, ByVal ParamArray cols() As Object)
     Dim ds As New DataSet
     Dim t = ds.Tables.Add(table)
     For i = 0 To cols.Length - 1 Step 2

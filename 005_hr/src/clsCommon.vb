@@ -271,8 +271,13 @@ Public Class clsCommon
         mThreadId = GetEmptyThreadLine()
         Return Len(mThreadId) = 0
     End Function
-    ' Declared for frmCardList's print; empty until the report table it clears is known.
+    ''' <summary>
+    ''' Drops the signed-in user's report data of the last print (pub_tmpDs, pub_tmpRptName), so a
+    ''' new print job that fails shows nothing old.
+    ''' </summary>
     Public Sub DeleteRptTmpData(ByVal userName As String)
+        pub_tmpDs = New DataSet
+        pub_tmpRptName = ""
     End Sub
     Public Function GetEmptyThreadLine() As String
         Dim ReturnStr As String = ""
