@@ -224,9 +224,10 @@ Public Class ProcessTests
 
   ''' <summary>Picks the month of next year in the list screen's boxes and waits for its list.</summary>
   Private Sub ShowMonth(ByVal year As ComboBox, ByVal month As ComboBox, ByVal m As Integer, ByVal total As Label)
-    For Each pick In {Sub() year.SelectedIndex = 3, Sub() month.SelectedIndex = m - 1}
+    For Each pick In {Tuple.Create(year, 3), Tuple.Create(month, m - 1)}
+      If pick.Item1.SelectedIndex = pick.Item2 Then Continue For
       total.Text = ""
-      pick()
+      pick.Item1.SelectedIndex = pick.Item2
       Assert.True(Pump(Function() total.Text <> ""), "no list")
     Next
   End Sub
