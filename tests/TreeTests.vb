@@ -7,7 +7,8 @@ Imports System.Windows.Forms
 Public Class TreeTests
 
   ' The editor's tree, name field and buttons; key: the code column of table.
-  Private Sub AddEditDelete(ByVal tv As TreeView, ByVal nameBox As TextBox, ByVal btns As Button(), ByVal emptyMsg As String, ByVal table As String, ByVal nameCol As String, Optional ByVal key As String = "code")
+  ' withNode: what else is done with the new top-level node (its code) while it is selected.
+  Private Sub AddEditDelete(ByVal tv As TreeView, ByVal nameBox As TextBox, ByVal btns As Button(), ByVal emptyMsg As String, ByVal table As String, ByVal nameCol As String, Optional ByVal key As String = "code", Optional ByVal withNode As Action(Of String) = Nothing)
     Dim name = "T" & DateTime.Now.Ticks Mod 100000000
     Dim rows = Function(where As String) New hr.clsCommon().GetCustomerDs(table, key & "," & nameCol & " as descn", where, key).Tables(0)
     tv.SelectedNode = tv.Nodes(0)
@@ -39,6 +40,7 @@ Public Class TreeTests
     Assert.Equal(name & "b", rows(key & "='" & code & "01'").Rows(0)("descn"))
 
     tv.SelectedNode = node
+    If withNode IsNot Nothing Then withNode(code)
     MessageAnswer = DialogResult.Yes
     btns(2).PerformClick()
     Assert.Equal(0, rows("left(" & key & ",2)='" & code & "'").Rows.Count)
@@ -52,6 +54,61 @@ Public Class TreeTests
     Dim f As New hr.frmArea
     f.Show()
     AddEditDelete(f.TV, f.txtArea, {f.btnAdd, f.btnEdit, f.btnDel}, "请输入区域名称！", "area", "area")
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub J25PositionsAreAddedEditedAndDeleted()
+    SignIn()
+    AnswerMessages()
+    Dim f As New hr.frmPos
+    f.Show()
+    AddEditDelete(f.TV, f.txtPos, {f.btnAdd, f.btnEdit, f.btnDel}, "请输入职位名称！", "pos", "pos")
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub J62CategoriesAreAddedEditedAndDeleted()
+    SignIn()
+    AnswerMessages()
+    Dim f As New hr.frmInvType
+    f.Show()
+    AddEditDelete(f.TV, f.txtType, {f.btnAdd, f.btnEdit, f.btnDel}, "请输入商品名称！", "invtype", "type")
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub J73WarehousesAreAddedEditedAndDeleted()
+    SignIn()
+    AnswerMessages()
+    Dim f As New hr.frmWrh
+    f.Show()
+    AddEditDelete(f.TV, f.txtWrh, {f.btnAdd, f.btnEdit, f.btnDel}, "请输入仓库名称！", "wrh", "wrh", "strid")
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub J11RolesAreAddedEditedAndDeletedAndGivenRights()
+    SignIn()
+    AnswerMessages()
+    Dim f As New hr.frmRoleRight
+    f.Show()
+    AddEditDelete(f.TV, f.txtRole, {f.btnAdd, f.btnEdit, f.btnDel}, "请输入角色名称！", "role", "role", withNode:=
+      Sub(code)
+        Messages.Clear()
+        f.btnSelRight.PerformClick()
+        Assert.Equal({"请选择源权限组!"}, Messages)
+        f.Stv.SelectedNode = f.Stv.Nodes.Cast(Of TreeNode).Single(Function(n) n.Tag = "02")
+        f.btnSelRight.PerformClick()
+        Assert.Equal("02", f.Dtv.Nodes.Cast(Of TreeNode).Single().Tag)
+        f.tabControl.SelectedIndex = 1
+        GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.tabControl, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+        Dim rights = New hr.clsCommon().GetCustomerDs("rolerights as A,role as B", "A.seqid,A.isview", "A.roleid=B.seqid and B.code='" & code & "'", "A.seqid").Tables(0)
+        Assert.Equal(rights.Rows.Count, f.dgRole.Rows.Count)
+        Assert.True(rights.Rows.Count > 1)
+        f.dgRole.Rows(0).Cells(3).Value = True
+        Assert.True(New hr.clsCommon().CheckExist("rolerights", "seqid=" & rights.Rows(0)("seqid") & " and isview=1"))
+      End Sub)
     f.Dispose()
   End Sub
 End Class
