@@ -198,4 +198,31 @@ Public Class ListTests
                                                           Assert.Equal(f.tv.SelectedNode.Text, f.txtArea.Text)
                                                         End Sub)
   End Sub
+
+  <Fact>
+  Public Sub ColumnsMovedAndWidenedInAViewComeBackSo()
+    SignIn()
+    AnswerMessages()
+    Dim v = Unique()
+    Add("custview", {"viewname", v, "viewtable", "empvacant", "isfilterheader", "0", "username", "admin"})
+    Add("custview_s", {"viewname", v, "fieldname", "A.name", "fielddescn", "姓名", "fieldwidth", "80", "seq", "1"}, {"viewname", v, "fieldname", "A.tel", "fielddescn", "电话", "fieldwidth", "80", "seq", "2"})
+    Dim saved = Function() New hr.clsCommon().GetCustomerDs("custview_s", "fielddescn,fieldwidth", "viewname='" & v & "'", "seq").Tables(0).Rows
+    For Each firstLoad In {True, False}
+      Dim f As New hr.frmEmpVacant
+      f.Show()
+      Assert.True(Pump(Function() Not f.Timer1.Enabled))
+      Fire(f.txtCustView, "OnGotFocus")
+      f.txtCustView.SelectedItem = v
+      Dim tel = f.GV.Columns("电话"), name = f.GV.Columns("姓名")
+      If firstLoad Then
+        ' Both changes are made before the saving thread reads the grid on this thread.
+        tel.Width = 123
+        tel.DisplayIndex = name.DisplayIndex - 1 ' Mono puts it after the column that has its index
+        Assert.True(Pump(Function() saved()(0)("fielddescn") = "电话" AndAlso saved()(0)("fieldwidth") = 123))
+      Else
+        Assert.True(tel.Index < name.Index)
+      End If
+      f.Dispose()
+    Next
+  End Sub
 End Class
