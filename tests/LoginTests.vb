@@ -31,7 +31,7 @@ Public Class LoginTests
     Dim t = ds.Tables.Add("pw")
     t.Columns.Add("username") : t.Columns.Add("password") : t.Columns.Add("canuse") : t.Columns.Add("roleid")
     t.Rows.Add(stopped, "pw1", "0", "1")
-    Dim insert As New InsertData With {.Url = "http://" & Setting("ServerName") & "/" & Setting("IISName") & "/insertdata.asmx"}
+    Dim insert = Activator.CreateInstance(Reflection.Assembly.LoadFrom(hr.pub_DllPath & "insertservice.dll").GetType("InsertData"))
     Assert.Equal("OK", insert.InsertRecords(hr.pub_UserName, hr.pub_Password, "pw", ds))
 
     hr.pub_IsLogin = False

@@ -64,8 +64,6 @@ Public Module Session
   Private ReadOnly answered As New HashSet(Of Form)
 
   Private Sub AnswerOpenForms(ByVal sender As Object, ByVal e As EventArgs)
-    ' A dialog shown again (a default instance) is answered again.
-    answered.RemoveWhere(Function(f) Not f.Visible)
     For Each f In Application.OpenForms.Cast(Of Form).ToList()
       If Not f.Visible OrElse answered.Contains(f) Then Continue For
       If f.GetType().Name = "MessageBoxForm" Then
@@ -74,11 +72,20 @@ Public Module Session
         f.DialogResult = MessageAnswer
       ElseIf answers.ContainsKey(f.GetType()) Then
         answered.Add(f)
+        AddHandler f.VisibleChanged, AddressOf Forget
         ' Run from the message loop, not in this tick, so that message boxes the action opens are answered too.
         Dim act = answers(f.GetType())
         f.BeginInvoke(Sub() act(f))
       End If
     Next
+  End Sub
+
+  ''' <summary>A dialog shown again (a default instance) is answered again.</summary>
+  Private Sub Forget(ByVal sender As Object, ByVal e As EventArgs)
+    Dim f = CType(sender, Form)
+    If f.Visible Then Return
+    answered.Remove(f)
+    RemoveHandler f.VisibleChanged, AddressOf Forget
   End Sub
 
   ''' <summary>Starts answering message boxes: their texts go to Messages.</summary>

@@ -4,6 +4,12 @@
 Public Class ProxyTests
 
   ReadOnly Server As String = "http://" & Setting("ServerName") & "/" & Setting("IISName") & "/"
+
+  ''' <summary>A setting of the client's config (the server it is pointed at), copied beside the tests.</summary>
+  Private Function Setting(ByVal key As String) As String
+    Dim map As New Configuration.ExeConfigurationFileMap With {.ExeConfigFilename = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "hr.exe.config")}
+    Return Configuration.ConfigurationManager.OpenMappedExeConfiguration(map, Configuration.ConfigurationUserLevel.None).AppSettings.Settings(key).Value
+  End Function
   Const User = "admin", Pw = "admin123"
 
   Private Function Proxy(Of T As {Web.Services.Protocols.SoapHttpClientProtocol, New})(ByVal asmx As String) As T
