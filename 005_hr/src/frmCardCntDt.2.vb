@@ -72,11 +72,11 @@ Partial Public Class frmCardCntDt
         Return WhereStr
     End Function
 
-    Private Sub txtDateFm_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDateFm_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDateFm.ValueChanged
         AssingDateList()
     End Sub
 
-    Private Sub txtDateTo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDateTo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDateTo.ValueChanged
         AssingDateList()
     End Sub
 
@@ -99,19 +99,19 @@ Partial Public Class frmCardCntDt
     End Sub
 
 
-    Private Sub Lst_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Lst_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lst.SelectedIndexChanged
         If isReady Then
             GetCardCnt_TimeName()
         End If
     End Sub
 
-    Private Sub rdNormal_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub rdNormal_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdNormal.CheckedChanged
         If isReady Then
             GetCardCnt_TimeName()
         End If
     End Sub
 
-    Private Sub txtTimeName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtTimeName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTimeName.SelectedIndexChanged
         If isReady Then
             ' Empty text is skipped, so clearing the combo box does not start a lookup.
             If Len(txtTimeName.Text) > 0 Then
@@ -301,7 +301,7 @@ Partial Public Class frmCardCntDt
         End Try
     End Sub
 
-    Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
         ' A shift whose validity start equals its end is refused before asking to confirm.
         If Me.txtTimeFm.Text = Me.txtTimeTo.Text Then
             MsgBox("上班有效期时间不能相同")

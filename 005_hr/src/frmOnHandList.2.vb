@@ -147,14 +147,14 @@ Partial Public Class frmOnHandList
     End Sub
 #End Region
 #Region "菜单功能函数"
-    Private Sub s_menu_close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s_menu_close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s_menu_close.Click
         Me.Dispose()
     End Sub
 
-    Private Sub t_menu_record_SetLoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub t_menu_record_SetLoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_menu_record_SetLoc.Click
         SetLoc()
     End Sub
-    Private Sub s_menu_SetLoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s_menu_SetLoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s_menu_SetLoc.Click
         SetLoc()
     End Sub
     Private Sub SetLoc()
@@ -169,10 +169,10 @@ Partial Public Class frmOnHandList
         pub_tmpValue = ""
     End Sub
 
-    Private Sub s_menu_search_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s_menu_search_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s_menu_search.Click
         CustSearchRecords()
     End Sub
-    Private Sub t_menu_record_Search_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub t_menu_record_Search_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_menu_record_Search.Click
         CustSearchRecords()
     End Sub
     Private Sub CustSearchRecords()
@@ -191,7 +191,7 @@ Partial Public Class frmOnHandList
         End If
     End Sub
 
-    Private Sub txtType_DropDown(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtType_DropDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtType.DropDown
         GetTreeViewList()
         Dim clsCom As New clsProcessTree
         clsCom.DealTVPositions(tvPanel, 325, 75, 250, 300)
@@ -205,7 +205,7 @@ Partial Public Class frmOnHandList
         tvPanel.Focus()
     End Sub
 
-    Private Sub TV_AfterSelect_1(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+    Private Sub TV_AfterSelect_1(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles tv.AfterSelect
         Dim selectStr As String = ""
         Dim clsCom As New clsProcessTree
         Dim tagStr As String = ""
@@ -223,7 +223,7 @@ Partial Public Class frmOnHandList
         End Try
     End Sub
 
-    Private Sub lblOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lblOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblOk.Click
         Dim MCode As String = ""
         Dim Mname As String = ""
         Try
@@ -236,7 +236,7 @@ Partial Public Class frmOnHandList
         End Try
     End Sub
 
-    Private Sub lblClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lblClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblClose.Click
         tvPanel.Visible = False
     End Sub
     Private Sub AssignDropDownValue(ByVal Code As String, ByVal Name As String)
@@ -245,7 +245,7 @@ Partial Public Class frmOnHandList
         mTypeName = Name
     End Sub
 
-    Private Sub txtType_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtType_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtType.Validated
         ' Clearing the box also clears the type code. Typed text is otherwise put back to the last
         ' name picked in the tree, so the code and the name never drift apart.
         If Len(txtType.Text) = 0 Then
@@ -256,18 +256,18 @@ Partial Public Class frmOnHandList
         txtType.Text = mTypeName
     End Sub
 
-    Private Sub txtDateType_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtDateType_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDateType.Validated
         If Len(txtDateType.Text) = 0 Then
             ' An empty date type falls back to "录入日期".
             txtDateType.Text = "录入日期"
         End If
     End Sub
 
-    Private Sub txtDateFm_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtDateFm_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDateFm.GotFocus
         GetDateValue(1)
     End Sub
 
-    Private Sub txtDateFm_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtDateFm_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDateFm.Validated
         If Len(txtDateFm.Text) > 0 Then
             Dim clsCom As New clsCommon
             txtDateFm.Text = clsCom.GetDateFormat(txtDateFm.Text)
@@ -275,11 +275,11 @@ Partial Public Class frmOnHandList
         End If
     End Sub
 
-    Private Sub txtDateTo_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtDateTo_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDateTo.GotFocus
         GetDateValue(2)
     End Sub
 
-    Private Sub txtDateTo_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtDateTo_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDateTo.Validated
         If Len(txtDateTo.Text) > 0 Then
             Dim clsCom As New clsCommon
             txtDateTo.Text = clsCom.GetDateFormat(txtDateTo.Text)
@@ -299,7 +299,7 @@ Partial Public Class frmOnHandList
         DatePos = mDatePos
         Calendar.Visible = True
     End Sub
-    Private Sub Calendar_DateSelected(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs)
+    Private Sub Calendar_DateSelected(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles Calendar.DateSelected
         If DatePos = 1 Then
             txtDateFm.Text = Calendar.SelectionStart.Date
         Else
@@ -308,35 +308,35 @@ Partial Public Class frmOnHandList
         Calendar.Visible = False
     End Sub
 
-    Private Sub Calendar_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Calendar_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Calendar.MouseLeave
         Calendar.Visible = False
     End Sub
-    Private Sub t_menu_record_top_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub t_menu_record_top_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_menu_record_Top.Click
         mPage = 1
         GetPageStatus()
         GetGridList()
     End Sub
-    Private Sub s_menu_top_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s_menu_top_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s_menu_top.Click
         mPage = 1
         GetPageStatus()
         GetGridList()
     End Sub
 
-    Private Sub t_menu_record_preview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub t_menu_record_preview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_menu_record_Preview.Click
         mPage = mPage - 1
         ' Paging is clamped to the range 1 to mPageCount before the status and grid refresh.
         If mPage < 1 Then mPage = 1
         GetPageStatus()
         GetGridList()
     End Sub
-    Private Sub s_menu_preview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s_menu_preview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s_menu_preview.Click
         mPage = mPage - 1
         If mPage < 1 Then mPage = 1
         GetPageStatus()
         GetGridList()
     End Sub
 
-    Private Sub t_menu_record_next_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub t_menu_record_next_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_menu_record_Next.Click
         mPage = mPage + 1
         ' Paging is clamped to the range 1 to mPageCount before the status and grid refresh.
         If mPage >= mPageCount Then mPage = mPageCount
@@ -344,27 +344,27 @@ Partial Public Class frmOnHandList
         GetGridList()
     End Sub
 
-    Private Sub s_menu_next_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s_menu_next_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s_menu_next.Click
         mPage = mPage + 1
         If mPage >= mPageCount Then mPage = mPageCount
         GetPageStatus()
         GetGridList()
     End Sub
 
-    Private Sub t_menu_record_last_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub t_menu_record_last_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_menu_record_Last.Click
         mPage = mPageCount
         GetPageStatus()
         GetGridList()
     End Sub
-    Private Sub s_menu_last_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s_menu_last_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s_menu_last.Click
         mPage = mPageCount
         GetPageStatus()
         GetGridList()
     End Sub
 
-    Private Sub t_menu_record_Print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub t_menu_record_Print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_menu_record_Print.Click
     End Sub
-    Private Sub s_menu_print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s_menu_print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s_menu_print.Click
     End Sub
     Private Sub IniReportList(ByVal TargetName As String)
         Dim clsCom As New clsCommon
@@ -472,10 +472,10 @@ Partial Public Class frmOnHandList
         End If
     End Sub
 
-    Private Sub t_menu_record_Export_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub t_menu_record_Export_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_menu_record_Export.Click
         ExportRecords()
     End Sub
-    Private Sub s_menu_export_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s_menu_export_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s_menu_export.Click
         ExportRecords()
     End Sub
     Private Sub ExportRecords()
@@ -542,12 +542,12 @@ Partial Public Class frmOnHandList
         ThreadIsBegin(ThreadId) = False
         MsgBox(e.ToString)
     End Sub
-    Private Sub t_menu_record_SelAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub t_menu_record_SelAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_menu_record_SelAll.Click
         Dim clsCom As New clsCommon
         clsCom.SetGvSelection(GV, 1, True)
         clsCom = Nothing
     End Sub
-    Private Sub t_menu_record_DeSelAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub t_menu_record_DeSelAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_menu_record_DeSelAll.Click
         Dim clsCom As New clsCommon
         clsCom.SetGvSelection(GV, 1, False)
         clsCom = Nothing
@@ -560,13 +560,13 @@ Partial Public Class frmOnHandList
         Dim frm As New frmInventory
         frm.Show()
     End Sub
-    Private Sub m_help_HelpTopic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub m_help_HelpTopic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_help_HelpTopic.Click
     End Sub
-    Private Sub m_help_AboutHr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub m_help_AboutHr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_help_AboutHr.Click
         Dim frm As New frmAboutHR
         frm.Show()
     End Sub
-    Private Sub m_help_OnlineHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub m_help_OnlineHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_help_OnlineHelp.Click
         System.Diagnostics.Process.Start("http://www.vendor.example")
     End Sub
 #End Region
@@ -645,7 +645,7 @@ Partial Public Class frmOnHandList
     ''' New-row placeholders carry no data and are skipped. Cell 0 holds the seq id, cell 7 the
     ''' warehouse, and cells 4 and 3 the description and its code.
     ''' </summary>
-    Private Sub GV_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub GV_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GV.RowEnter
         Dim newrow As Boolean = GV.Rows(e.RowIndex).IsNewRow
         Try
             If newrow = False Then
@@ -668,7 +668,7 @@ Partial Public Class frmOnHandList
 
     End Sub
 
-    Private Sub GV_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs)
+    Private Sub GV_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles GV.CellFormatting
         Dim mCol As Integer = e.ColumnIndex
         Dim DotLen As Integer = pub_DotLen
         Dim AmtDotLen As Integer = pub_AmtDotLen

@@ -22,7 +22,7 @@ Partial Public Class frmOnHandList
     Private Sub DealPageCount(ByVal ds As DataSet)
     End Sub
 
-    Private Sub inGV_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs)
+    Private Sub inGV_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles inGV.CellFormatting
         Dim colIndex As Integer = e.ColumnIndex
         Dim pub_DotLen As Integer = mdlPublic.pub_DotLen
         Dim pub_AmtDotLen As Integer = mdlPublic.pub_AmtDotLen
@@ -56,7 +56,7 @@ Partial Public Class frmOnHandList
 
         End Try
     End Sub
-    Private Sub outGV_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs)
+    Private Sub outGV_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles outGV.CellFormatting
         Dim colIndex As Integer = e.ColumnIndex
         Dim pub_DotLen As Integer = mdlPublic.pub_DotLen
         Dim pub_AmtDotLen As Integer = mdlPublic.pub_AmtDotLen
@@ -82,7 +82,7 @@ Partial Public Class frmOnHandList
 
         End Try
     End Sub
-    Private Sub inoutGV_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs)
+    Private Sub inoutGV_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles inoutGV.CellFormatting
         Dim colIndex As Integer = e.ColumnIndex
         Dim pub_DotLen As Integer = mdlPublic.pub_DotLen
         Dim pub_AmtDotLen As Integer = mdlPublic.pub_AmtDotLen
@@ -109,12 +109,12 @@ Partial Public Class frmOnHandList
         End Try
     End Sub
 
-    Private Sub txtCustView_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCustView_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCustView.GotFocus
         If IsGetCustView = False Then
             RefreshUserCustView()
         End If
     End Sub
-    Private Sub txtCustView_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCustView_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCustView.SelectedIndexChanged
         Try
             ReadyChangeColumns = False
             ' If the box is cleared, the current view name is put back instead of loading an empty
@@ -189,7 +189,7 @@ Partial Public Class frmOnHandList
         End Try
     End Sub
 
-    Private Sub picSelCustView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub picSelCustView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picSelCustView.Click
         pub_tmpValue = "stronhand"
         pub_tmpId = ""
         frmCustView.ShowDialog()
@@ -232,7 +232,7 @@ Partial Public Class frmOnHandList
         ReadyChangeColumns = True
     End Sub
 
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         If Len(PageCountThreadId) > 0 Then
             picProgress.Visible = True
             picProgress.Top = GV.Top + 100

@@ -445,7 +445,7 @@ Partial Public Class frmShipSummaryList
         clsTv.ReturnTreeViewNodeList(tv, FocusID, NodeFieldList, "", "", "seq")
         tvPanel.Focus()
     End Sub
-    Private Sub TV_AfterSelect_1(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+    Private Sub TV_AfterSelect_1(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles tv.AfterSelect
         Dim NodeFieldList As String = ""
         Dim clsTv = New clsProcessTree
         Dim tagstr As String = ""
@@ -553,7 +553,7 @@ Partial Public Class frmShipSummaryList
         Calendar.Visible = True
     End Sub
 
-    Private Sub Calendar_DateSelected(ByVal sender As Object, ByVal e As System.Windows.Forms.DateRangeEventArgs)
+    Private Sub Calendar_DateSelected(ByVal sender As Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles Calendar.DateSelected
         If DatePos = 1 Then
             txtDateFm.Text = Calendar.SelectionStart.Date
         Else
@@ -561,7 +561,7 @@ Partial Public Class frmShipSummaryList
         End If
         Calendar.Visible = False
     End Sub
-    Private Sub Calendar_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Calendar_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Calendar.MouseLeave
         Calendar.Visible = False
     End Sub
 

@@ -1,7 +1,7 @@
 Partial Public Class frmShipSummaryList
     Inherits System.Windows.Forms.Form
 
-    Private Sub s_menu_next_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s_menu_next_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s_menu_next.Click
         mPage = mPage + 1
         ' The page is clamped so Next never goes past mPageCount.
         If mPage >= mPageCount Then mPage = mPageCount
@@ -9,31 +9,31 @@ Partial Public Class frmShipSummaryList
         GetGridList()
     End Sub
 
-    Private Sub t_menu_record_last_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub t_menu_record_last_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_menu_record_Last.Click
         mPage = mPageCount
         GetPageStatus()
         GetGridList()
     End Sub
-    Private Sub s_menu_last_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s_menu_last_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s_menu_last.Click
         mPage = mPageCount
         GetPageStatus()
         GetGridList()
     End Sub
-    Private Sub m_guide_Ship_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub m_guide_Ship_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_guide_Ship.Click
         Dim FormX As New frmShipList
         FormX.Show()
     End Sub
-    Private Sub m_guide_shipitem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub m_guide_shipitem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_guide_shipitem.Click
         Dim FormX As New frmShipListByItem
         FormX.Show()
     End Sub
-    Private Sub m_guide_ShipRpt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub m_guide_ShipRpt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_guide_ShipRpt.Click
         Dim FormX As New frmShipRpt
         FormX.Show()
     End Sub
-    Private Sub t_menu_record_Print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub t_menu_record_Print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_menu_record_Print.Click
     End Sub
-    Private Sub s_menu_print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s_menu_print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s_menu_print.Click
     End Sub
     Private Sub IniReportList(ByVal TargetName As String)
         Dim clsCommon As New clsCommon
@@ -149,10 +149,10 @@ Partial Public Class frmShipSummaryList
             IsPrintRec = False
         End If
     End Sub
-    Private Sub t_menu_record_Export_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub t_menu_record_Export_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_menu_record_Export.Click
         ExportRecords()
     End Sub
-    Private Sub s_menu_export_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub s_menu_export_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s_menu_export.Click
         ExportRecords()
     End Sub
 
@@ -218,15 +218,15 @@ Partial Public Class frmShipSummaryList
         ThreadIsBegin(ThreadId) = False
         MsgBox(resultValue.ToString)
     End Sub
-    Private Sub m_help_HelpTopic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub m_help_HelpTopic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_help_HelpTopic.Click
 
     End Sub
-    Private Sub m_help_AboutJXC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub m_help_AboutJXC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_help_AboutJXC.Click
         Dim aboutJXCForm As New frmAboutHR
 
         aboutJXCForm.Show()
     End Sub
-    Private Sub m_help_OnlineHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub m_help_OnlineHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_help_OnlineHelp.Click
         System.Diagnostics.Process.Start("http://www.vendor.example")
     End Sub
     Private Sub DisabledMenuBar()
@@ -301,7 +301,7 @@ Partial Public Class frmShipSummaryList
             s_menu_export.Enabled = False
         End If
     End Sub
-    Private Sub GV_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub GV_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GV.RowEnter
         ' The new-row placeholder has no data, so mSeqId keeps the last real row's value.
         Dim blnIsNewRow As Boolean = GV.Rows(e.RowIndex).IsNewRow
         Try
@@ -312,7 +312,7 @@ Partial Public Class frmShipSummaryList
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
     End Sub
-    Private Sub GV_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs)
+    Private Sub GV_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles GV.CellFormatting
         Dim j As Integer, rowNum As Integer, tmp As String, count As Integer
         j = e.ColumnIndex
         ' rowNum holds the quantity decimal places and count holds the amount decimal places,
@@ -362,7 +362,7 @@ Partial Public Class frmShipSummaryList
     ''' handling the result. Because the id is cleared first, a later tick cannot pick up the same
     ''' result twice.
     ''' </summary>
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         If Len(PageCountThreadId) > 0 Then
             picProgress.Visible = True
             If ThreadIsBegin(PageCountThreadId) = False Then
@@ -430,7 +430,7 @@ Partial Public Class frmShipSummaryList
             picProgress.Visible = False
         End If
     End Sub
-    Private Sub GV_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub GV_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GV.CellContentClick
 
     End Sub
 End Class
