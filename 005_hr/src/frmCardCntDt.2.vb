@@ -343,8 +343,128 @@ Partial Public Class frmCardCntDt
         End Try
     End Sub
 
-    ' Declared for btnSave_Click; saves nothing yet and returns the message to show.
+    Private Sub frmCardCntDt_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' The opener hands over the employee (pub_tmpId, the empid) and the day to show (pub_tmpValue).
+        CurrentEmpId = pub_tmpId
+        currentDate = pub_tmpValue
+        ' As in frmCheckInEdit: pub_isNormal keeps the normal data; pub_HideNormal forces the sample.
+        rdNormal.Checked = True
+        If pub_isNormal Or pub_HideNormal Then
+            ShowSample = Not pub_isNormal
+            plNormal.Visible = False
+        End If
+        For Each cbo As ComboBox In New ComboBox() {txtMon, txtTue, txtWed, txtThu, txtFri, txtSat, txtSun}
+            cbo.Items.AddRange(New Object() {mNormal, mOt1, mOt2, mOt3})
+        Next
+        Dim clsTree As New clsProcessTree
+        clsTree.AssignComBomList("defaulttime", "timename as descn", "", "seqid", txtTimeName, "")
+        clsTree = Nothing
+        ' The month of the day handed over is listed, that day selected.
+        Dim d As DateTime = If(IsDate(currentDate), CDate(currentDate), DateTime.Now.Date)
+        txtDateFm.Value = d.AddDays(1 - d.Day)
+        txtDateTo.Value = txtDateFm.Value.AddMonths(1).AddDays(-1)
+        GetDefaultView2()
+        GetCardList2()
+        If Len(CurrentEmpId) > 0 Then Lst.SelectedIndex = d.Day - 1
+    End Sub
+
+    Private Sub frmCardCntDt_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        ' A list still loading gives its thread slot back.
+        DsThreadId2 = MyCommon.ReleaseThreadLine(DsThreadId2)
+    End Sub
+
+    Private Sub GetDefaultView2()
+        ' Column 0 is the hidden seqid and column 2 the empid (标识); CardCntListProcess2 reads 工号, 标识, 姓名.
+        ViewSQLStr2 = "B.workno as '工号',B.empid as '标识',B.name as '姓名',A.cardtime as '刷卡时间',datename(weekday,A.cardtime) as '星期',A.isadd as '补刷卡',A.idatetime as '补卡时间'"
+        FieldArr2 = Split("A.seqid,B.workno,B.empid,A.name,A.cardtime,A.weekday,A.isadd,A.idatetime", ",")
+        AlignArr2 = Split("16,16,16,16,16,16,32,16", ",")
+        WidthArr2 = Split("0,70,0,80,130,70,60,130", ",")
+        IsReset2 = True
+    End Sub
+
+    Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
+        GetCardList2()
+    End Sub
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Me.Dispose()
+    End Sub
+
+    Private Sub GetCardList2()
+        DsThreadId2 = MyCommon.ReleaseThreadLine(DsThreadId2)
+        Dim ThreadId As String = MyCommon.GetEmptyThreadLine
+        If Len(ThreadId) = 0 Then
+            MsgBox("线程已用尽，请稍候再试！", MsgBoxStyle.Information, "信息提示")
+            Exit Sub
+        End If
+        Try
+            Dim clsData As New clsCommonDataSet
+            With clsData
+                .m_tbNameStr = "ecard as A,employee as B,dept as C"
+                .m_IDName = "A.seqid"
+                .m_whereStr = GetWhereStr2()
+                .m_orderKey = "A.cardtime"
+                .m_SQLStr = ViewSQLStr2
+                .m_ThreadId = ThreadId
+            End With
+            AddHandler clsData.ProcessComplete_GetSQLDataSetWithIDName, AddressOf ProcessCompleteGetDataset2
+            Dim t As New System.Threading.Thread(AddressOf clsData.ProcessGetSQLDatasetWithIDname)
+            DsThreadId2 = ThreadId
+            t.Start()
+            Timer1.Enabled = True
+            picProgress.Visible = True
+        Catch ex As Exception
+            MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
+        End Try
+    End Sub
+    Private Sub ProcessCompleteGetDataset2(ByVal ProcessResult As String, ByVal ThreadId As Integer)
+        ThreadIsBegin(ThreadId) = False
+        If ProcessResult <> "OK" Then MsgBox(ProcessResult)
+    End Sub
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        If Len(DsThreadId2) > 0 AndAlso ThreadIsBegin(DsThreadId2) = False Then
+            Timer1.Enabled = False
+            CardCntListProcess2(ThreadDs(DsThreadId2))
+            ThreadDs(DsThreadId2) = New DataSet
+            ThreadIsLock(DsThreadId2) = False
+            DsThreadId2 = ""
+            picProgress.Visible = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Saves the shift shown for CurrentEmpId on CalDate into cardcnt (cardcnt_s for the sample data):
+    ''' the day's row is changed, or added when the day has none. Returns the message to show.
+    ''' </summary>
     Private Function UpdateDftArrangeTime(ByVal CalDate As DateTime) As String
-        Return ""
+        Dim TbName As String = IIf(ShowSample Or rdSample.Checked, "cardcnt_s", "cardcnt")
+        Dim DayStr As String = Format(CalDate, "yyyy-MM-dd")
+        Dim Ds As New DataSet
+        Dim Tb As DataTable = Ds.Tables.Add(TbName)
+        For Each f As String In Split("seqid,empid,carddate,timename,timefm,timeto,time1,time2,time2s,time3,time4,time4s,time5,time6," & _
+            "spacetime,issueworkday,startabsent,startearly,startot,issueot,mon,tue,wed,thu,fri,sat,sun,maxworkday1,maxworkday2", ",")
+            Tb.Columns.Add(f)
+        Next
+        Tb.Rows.Add(MyCommon.ReturnValue(TbName, "seqid", "empid='" & Replace(CurrentEmpId, "'", "''") & "' and carddate='" & DayStr & "'"), _
+            CurrentEmpId, DayStr, txtTimeName.Text, txtTimeFm.Text, txtTimeTo.Text, txtTime1.Text, txtTime2.Text, txtTime2s.Text, _
+            txtTime3.Text, txtTime4.Text, txtTime4s.Text, txtTime5.Text, txtTime6.Text, Val(txtSpaceTime.Text), Val(txtIssueWorkDay.Text), _
+            Val(txtStartAbsent.Text), Val(txtStartEarly.Text), Val(txtStartOt.Text), Val(txtIssueOt.Text), DayCode(txtMon.Text), _
+            DayCode(txtTue.Text), DayCode(txtWed.Text), DayCode(txtThu.Text), DayCode(txtFri.Text), DayCode(txtSat.Text), _
+            DayCode(txtSun.Text), Val(txtMaxWorkDay1.Text), Val(txtMaxWorkDay2.Text))
+        Dim Result As String = ""
+        Try
+            Dim UpdateType As Type = [Assembly].LoadFrom(pub_DllPath & "updateservice.dll").GetType("UpdateData")
+            Result = UpdateType.GetMethod("UpdateRecords").Invoke(Activator.CreateInstance(UpdateType), New Object() {pub_UserName, pub_Password, TbName, Ds})
+        Catch ex As Exception
+            Result = ex.ToString
+        End Try
+        Ds.Dispose()
+        Return IIf(Mid(Result, 1, 2) = "OK", DayStr & " 排班内容已更新", Result)
+    End Function
+    ''' <summary>
+    ''' The weekday code (A to D) of the name shown for it, as GetTimeNameDetail reads it back.
+    ''' </summary>
+    Private Function DayCode(ByVal DayName As String) As String
+        Dim i As Integer = Array.IndexOf(New String() {mNormal, mOt1, mOt2, mOt3}, DayName)
+        Return IIf(Len(DayName) = 0 Or i < 0, "", Chr(65 + i))
     End Function
 End Class

@@ -3,23 +3,254 @@ Imports System.Threading
 Partial Public Class frmOnHandList
     Inherits System.Windows.Forms.Form
 
-    ' Declared for the form's code; empty until the form's data loading is written.
-    Private Sub GetGridList()
+    Private Sub frmOnHandList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim clsLogin As New clsLoginChecking
+        RightStr = clsLogin.GetUserRight("strinout", True)
+        If Len(RightStr) = 0 Then
+            Me.Dispose()
+            Exit Sub
+        End If
+        clsLogin = Nothing
+        ' An empty warehouse box means every warehouse.
+        Dim clsTree As New clsProcessTree
+        clsTree.AssignComBomList("wrh", "wrh as descn", "", "seq", txtStrId, "")
+        clsTree = Nothing
+        txtOnHandType.Items.AddRange(New Object() {"所有库存", "有库存", "零库存", "负库存"})
+        txtOnHandType.Text = "所有库存"
+        txtInvType.Items.Add("产品分类")
+        txtInvType.Text = "产品分类"
+        txtDateType.Items.AddRange(New Object() {"单据日期", "录入日期"})
+        txtDateType.Text = "单据日期"
+
+        GetDefaultView()
+        CustViewName = dftCustViewName
+        OldCustViewName = dftCustViewName
+        txtCustView.Items.Add(CustViewName)
+        txtCustView.Text = CustViewName
+        IsReady = True
+        IniReportList("stronhand")
+        getDefaultCustView("stronhand")
+        GetPageCount()
     End Sub
-    Private Sub GetPageStatus()
-    End Sub
-    Private Sub GetPageCount()
-    End Sub
-    Private Sub GetInOutList()
-    End Sub
-    Private Function GetWhereStr() As String
-        Return ""
-    End Function
+
     Private Sub GetDefaultView()
+        ' Columns 0 to 2 are the seqid, the selection box and the row number that the page query puts
+        ' first; GV_RowEnter reads the item (3, 4) and the warehouse (7).
+        ViewSQLStr = "B.itemno as '产品编号',B.descn as '产品名称',B.norm as '规格',A.unit as '单位',C.wrh as '仓库',A.recqty as '库存数量',D.type as '产品类别'"
+        FieldArr = Split("A.seqid,selitem,seq,B.itemno,B.descn,B.norm,A.unit,C.wrh,A.recqty,D.type", ",")
+        AlignArr = Split("16,32,32,16,16,16,32,16,64,16", ",")
+        WidthArr = Split("0,40,40,100,150,100,55,90,90,90", ",")
+        IsReset = True
+        GV.DataSource = Nothing
     End Sub
-    Private Sub DealGridList(ByVal ds As DataSet)
+
+    Private Sub btnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFind.Click
+        CustWhereDs = New DataSet
+        GetPageCount()
+    End Sub
+    Private Sub btnFindSwitch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindSwitch.Click
+        panFind.Visible = True
+    End Sub
+
+    Private Sub GetPageCount()
+        Dim clsCom As New clsCommon
+        PageCountThreadId = clsCom.ReleaseThreadLine(PageCountThreadId)
+        Dim mThreadId As String = clsCom.GetEmptyThreadLine
+        If Len(mThreadId) = 0 Then
+            MsgBox("线程已用尽，请稍候再试！", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "信息提示")
+            Exit Sub
+        End If
+        clsCom = Nothing
+        Try
+            Dim clsThread As New clsCommonDataSet
+            With clsThread
+                .m_tbNameStr = "stronhand as A,inventory as B,wrh as C,invtype as D"
+                .m_whereStr = GetWhereStr()
+                .m_whereDs = CustWhereDs
+                .m_SQLStr = "count(*) as totrec"
+                .m_orderKey = ""
+                .m_ThreadId = mThreadId
+            End With
+            AddHandler clsThread.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetData
+            Dim thread1 As New Thread(AddressOf clsThread.ProcessGetSQLDatasetWithCustWhereDs)
+            PageCountThreadId = mThreadId
+            thread1.Start()
+            Timer1.Enabled = True
+        Catch ex As Exception
+            MsgBox(ex.ToString, MsgBoxStyle.Question + MsgBoxStyle.OkOnly, "信息提示")
+        End Try
+    End Sub
+    ''' <summary>
+    ''' The slot is only marked finished here; Timer1_Tick takes the result on the form's thread.
+    ''' </summary>
+    Private Sub ProcessCompleteGetData(ByVal e As String, ByVal ThreadId As Integer)
+        ThreadIsBegin(ThreadId) = False
+        If e <> "OK" Then MsgBox(e)
     End Sub
     Private Sub DealPageCount(ByVal ds As DataSet)
+        mTotRec = 0
+        If ds.Tables.Count > 0 Then
+            mTotRec = ds.Tables(0).Rows(0).Item("totrec")
+        Else
+            MsgBox("出错啦！无法返回表!")
+        End If
+        ' A new count starts again at page 1; 26 records at 25 a page make 2 pages.
+        mPage = 1
+        mPageCount = (mTotRec + mPageSize - 1) \ mPageSize
+        GetPageStatus()
+        GetGridList()
+    End Sub
+    Private Sub GetPageStatus()
+        lblPage.Text = mPage & "页"
+        txtGo.Text = mPage
+        lblTotPage.Text = mPageCount & "页"
+        lblTotRec.Text = mTotRec & "条记录"
+        SetMenuStatus()
+    End Sub
+
+    Private Sub GetGridList()
+        Dim clsCom As New clsCommon
+        OnhandThreadId = clsCom.ReleaseThreadLine(OnhandThreadId)
+        Dim mThreadId As String = clsCom.GetEmptyThreadLine
+        If Len(mThreadId) = 0 Then
+            MsgBox("线程已用尽，请稍候再试！", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "信息提示")
+            Exit Sub
+        End If
+        clsCom = Nothing
+        If CustWhereDs.Tables.Count > 0 Then panFind.Visible = False
+        ReadyChangeColumns = False
+        Try
+            Dim clsThread As New clsProcessPageSizeDataSet
+            With clsThread
+                .m_tbNameStr = "stronhand as A,inventory as B,wrh as C,invtype as D"
+                .m_whereStr = GetWhereStr()
+                .m_whereDs = CustWhereDs
+                .m_ViewSQLStr = ViewSQLStr
+                .m_orderKey = "B.typecode,B.itemno"
+                .m_Page = mPage.ToString
+                .m_PageSize = mPageSize.ToString
+                .m_ThreadId = mThreadId
+            End With
+            AddHandler clsThread.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGetData
+            Dim thread1 As New Thread(AddressOf clsThread.ProcessGetPageDataset_SeqId)
+            OnhandThreadId = mThreadId
+            thread1.Start()
+            Timer1.Enabled = True
+        Catch ex As Exception
+            MsgBox(ex.ToString, MsgBoxStyle.Question + MsgBoxStyle.OkOnly, "信息提示")
+        End Try
+    End Sub
+    Private Sub DealGridList(ByVal ds As DataSet)
+        If ds.Tables.Count > 0 Then
+            GV.DataSource = ds.Tables(0)
+            GV.AllowUserToAddRows = False
+            GV.Columns(0).Visible = False
+            ' Only the selection box (column 1) can be changed: it picks the rows for 设置卡位.
+            If IsReset Then
+                IsReset = False
+                For i As Integer = 0 To AlignArr.Length - 1
+                    GV.Columns(i).DefaultCellStyle.Alignment = AlignArr(i)
+                    GV.Columns(i).Width = WidthArr(i)
+                    GV.Columns(i).ReadOnly = (i <> 1)
+                Next
+            End If
+        Else
+            MsgBox("无法返回数据表信息", MsgBoxStyle.Question + MsgBoxStyle.OkOnly, "信息提示")
+        End If
+        ds = Nothing
+        OldCustViewName = CustViewName
+        ReadyChangeColumns = True
+        SetMenuStatus()
+    End Sub
+
+    Private Function GetWhereStr() As String
+        Dim mWhereStr As String = "A.itemno=B.itemno and A.unit=B.unit and A.strid=C.strid and B.typecode=D.code "
+        ' Conditions from the advanced search replace the quick ones.
+        If CustWhereDs.Tables.Count > 0 Then Return mWhereStr
+        If Len(txtStrId.Text) > 0 Then mWhereStr &= " and C.wrh='" & Replace(txtStrId.Text, "'", "''") & "'"
+        Select Case txtOnHandType.Text
+            Case "有库存" : mWhereStr &= " and A.recqty>0"
+            Case "零库存" : mWhereStr &= " and A.recqty=0"
+            Case "负库存" : mWhereStr &= " and A.recqty<0"
+        End Select
+        ' A category takes in its sub-categories: code "01" matches "0102".
+        If Len(MTypeCode) > 0 Then mWhereStr &= " and left(B.typecode," & Len(MTypeCode) & ")='" & Replace(MTypeCode, "'", "''") & "'"
+        If Len(txtFind.Text) > 0 Then
+            Dim mFind As String = "'%" & Replace(txtFind.Text, "'", "''") & "%'"
+            mWhereStr &= " and (A.itemno like " & mFind & " or B.descn like " & mFind & " or B.norm like " & mFind & " or B.barcode like " & mFind & ")"
+        End If
+        Return mWhereStr
+    End Function
+
+    Private Sub TabControl_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl.SelectedIndexChanged
+        GetInOutList()
+    End Sub
+    Private Sub btnFindDt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindDt.Click
+        isGetIn = False
+        isGetOut = False
+        isGetInOut = False
+        GetInOutList()
+    End Sub
+    ''' <summary>
+    ''' Loads the movements of the current on-hand row (its item, unit and warehouse) into the grid of
+    ''' the tab shown, once per row and tab; the date boxes above the tabs narrow them.
+    ''' </summary>
+    Private Sub GetInOutList()
+        tabID = TabControl.SelectedIndex
+        OldSeqId = mSeqId
+        If Len(mSeqId) = 0 Then Exit Sub
+        Dim mQtyStr As String
+        Dim mWhereStr As String = "A.itemno=B.itemno and A.unit=B.unit and A.strid=B.strid and B.seqid=" & Val(mSeqId)
+        Select Case tabID
+            Case 0
+                If isGetIn Then Exit Sub
+                isGetIn = True
+                mQtyStr = "A.inqty as '入库数量',convert(nvarchar(10),A.formdate,120) as '单据日期'"
+                mWhereStr &= " and A.inqty<>0"
+            Case 1
+                If isGetOut Then Exit Sub
+                isGetOut = True
+                mQtyStr = "A.outqty as '出库数量',convert(nvarchar(10),A.formdate,120) as '单据日期'"
+                mWhereStr &= " and A.outqty<>0"
+            Case Else
+                If isGetInOut Then Exit Sub
+                isGetInOut = True
+                mQtyStr = "convert(nvarchar(10),A.formdate,120) as '单据日期',A.inqty as '入库数量',A.outqty as '出库数量'"
+        End Select
+        Dim mDateField As String = IIf(txtDateType.Text = "录入日期", "A.idate", "A.formdate")
+        If IsDate(txtDateFm.Text) Then mWhereStr &= " and " & mDateField & ">='" & Format(CDate(txtDateFm.Text), "yyyy-MM-dd") & "'"
+        If IsDate(txtDateTo.Text) Then mWhereStr &= " and " & mDateField & "<'" & Format(CDate(txtDateTo.Text).AddDays(1), "yyyy-MM-dd") & "'"
+        ' The quantity is column 3 of the 入库 and 出库 grids and columns 4 and 5 of the 入(出)库 grid,
+        ' where SumInOutListAmount adds it up.
+        DtAlignArr = Split(IIf(tabID = 2, "16,32,16,16,64,64,16,16,16", "16,32,16,64,16,16,16,16"), ",")
+        DtWidthArr = Split(IIf(tabID = 2, "0,40,110,90,90,90,80,80,150", "0,40,110,90,90,80,80,150"), ",")
+
+        Dim clsCom As New clsCommon
+        InOutThreadId = clsCom.ReleaseThreadLine(InOutThreadId)
+        Dim mThreadId As String = clsCom.GetEmptyThreadLine
+        If Len(mThreadId) = 0 Then
+            MsgBox("线程已用尽，请稍候再试！", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "信息提示")
+            Exit Sub
+        End If
+        clsCom = Nothing
+        Try
+            Dim clsThread As New clsCommonDataSet
+            With clsThread
+                .m_tbNameStr = "strinout as A,stronhand as B"
+                .m_IDName = "A.seqid"
+                .m_whereStr = mWhereStr
+                .m_orderKey = "A.formdate,A.seqid"
+                .m_SQLStr = "row_number() over(order by A.formdate,A.seqid) as '序号',A.formno as '单号'," & mQtyStr & ",A.formtype as '单据类型',A.username as '经手人',A.remk as '备注'"
+                .m_ThreadId = mThreadId
+            End With
+            AddHandler clsThread.ProcessComplete_GetSQLDataSetWithIDName, AddressOf ProcessCompleteGetData
+            Dim thread1 As New Thread(AddressOf clsThread.ProcessGetSQLDatasetWithIDname)
+            InOutThreadId = mThreadId
+            thread1.Start()
+            Timer1.Enabled = True
+        Catch ex As Exception
+            MsgBox(ex.ToString, MsgBoxStyle.Question + MsgBoxStyle.OkOnly, "信息提示")
+        End Try
     End Sub
 
     Private Sub inGV_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles inGV.CellFormatting

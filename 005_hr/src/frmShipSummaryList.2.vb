@@ -1,6 +1,82 @@
 Partial Public Class frmShipSummaryList
     Inherits System.Windows.Forms.Form
 
+    Private Sub frmShipSummaryList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim clsLogin As New clsLoginChecking
+        RightStr = clsLogin.GetUserRight("ship", True)
+        If Len(RightStr) = 0 Then
+            Me.Dispose()
+            Exit Sub
+        End If
+        ' Gains are shown only to those who may see costs (GV_CellFormatting).
+        CostRightStr = clsLogin.GetUserRight("invcost", False)
+        IsInvCost = (Mid(CostRightStr, 1, 1) = "1")
+        clsLogin = Nothing
+        txtPerPage.Items.AddRange(New Object() {"25", "30", "40", "60", "80"})
+        txtPerPage.Text = mPageSize
+        txtDateType.Items.AddRange(New Object() {"送货日期", "交货日期", "录入日期"})
+        txtDateType.Text = "送货日期"
+        txtBusinType.Items.AddRange(New Object() {"所属业务员", "直属业务员"})
+        txtBusinType.Text = "所属业务员"
+        txtDateFm.Text = Format(DateTime.Now.Date.AddDays(1 - DateTime.Now.Day), "yyyy-MM-dd")
+        txtDateTo.Text = Format(DateTime.Now.Date, "yyyy-MM-dd")
+        Lst.Items.AddRange(New Object() {"按产品统计", "按产品类别统计", "按客户统计", "按所属业务员统计", "按直属业务员统计"})
+        IsReady = True
+        IniReportList("ship")
+        ' Choosing the first way of summing loads the list.
+        Lst.SelectedIndex = 0
+    End Sub
+
+    Private Sub Lst_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lst.SelectedIndexChanged
+        If Lst.SelectedIndex < 0 Or Lst.SelectedIndex = oldlstID Then Exit Sub
+        oldlstID = Lst.SelectedIndex
+        lblSumType.Text = Lst.Text
+        GetSumView(oldlstID)
+        GetPageCount()
+    End Sub
+    ''' <summary>
+    ''' The grouped columns of the chosen way of summing, then the same sums for each. Code columns
+    ''' (typecode, busincode, dirbusincode) are grouped on but hidden by DealGridList.
+    ''' </summary>
+    Private Sub GetSumView(ByVal SumType As Integer)
+        Dim GroupArr() As String = Split(Choose(SumType + 1, _
+            "B.itemno:产品编号,C.descn:产品名称,C.norm:规格,B.unit:单位", _
+            "C.typecode:类别编号,D.type:产品类别", _
+            "A.code:客户编号,E.shortname:客户名称", _
+            "E.busincode:业务员编号,E.business:所属业务员", _
+            "E.dirbusincode:直属业务员编号,E.dirbusiness:直属业务员"), ",")
+        Dim SumStr As String = "sum(B.qty) as '送货数量',sum(B.rejqty) as '退货数量',sum(B.amount) as '送货金额',sum(B.amount-(B.rejqty*B.price)) as '实际金额',sum(B.gain) as '毛利',sum(B.gain-(B.rejqty*(B.price-B.purprice))) as '实际毛利'"
+        Dim n As Integer = GroupArr.Length
+        ReDim FieldArr(n + 6)
+        ReDim AlignArr(n + 6)
+        ReDim WidthArr(n + 6)
+        FieldArr(0) = "seq"
+        AlignArr(0) = 32
+        WidthArr(0) = 40
+        mGroupKey = ""
+        ViewSQLStr = ""
+        For i As Integer = 1 To n
+            Dim f() As String = Split(GroupArr(i - 1), ":")
+            mGroupKey &= IIf(i > 1, ",", "") & f(0)
+            ViewSQLStr &= f(0) & " as '" & f(1) & "',"
+            FieldArr(i) = f(0)
+            AlignArr(i) = 16
+            WidthArr(i) = 100
+        Next
+        ViewSQLStr &= SumStr
+        ' Quantities, amounts and gains: the endings GV_CellFormatting rounds by.
+        Dim SumFields() As String = Split("qty,rejqty,amount,actamount,gain,actgain", ",")
+        For i As Integer = 0 To 5
+            FieldArr(n + 1 + i) = SumFields(i)
+            AlignArr(n + 1 + i) = 64
+            WidthArr(n + 1 + i) = 90
+        Next
+        mIDKey = Split(mGroupKey, ",")(0)
+        mOrderKey = mGroupKey
+        IsReset = True
+        GV.DataSource = Nothing
+    End Sub
+
     Private Sub txtPerPage_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPerPage.SelectedIndexChanged
         If IsReady = False Then Exit Sub
         If Len(txtPerPage.Text) > 0 Then

@@ -304,13 +304,14 @@ public static class Db
         }
     }
 
-    // A date written as 2024/3/5, 2024-3-5 or 2024年3月5日 (and a time or not) as "2024-03-05 00:00:00"; else null.
+    // A date written as 2024/3/5, 2024-3-5, 2024年3月5日 or 3/5/2024 (the invariant culture's order), and a time or not,
+    // as "2024-03-05 00:00:00"; else null.
     public static string NormDate(string v)
     {
-        var m = Regex.Match(v ?? "", @"^\s*(\d{4})[-/.年](\d{1,2})[-/.月](\d{1,2})日?(?:\s+(\d{1,2}):(\d{1,2})(?::(\d{1,2}))?)?\s*$");
+        var m = Regex.Match(v ?? "", @"^\s*(?:(?<y>\d{4})[-/.年](?<m>\d{1,2})[-/.月](?<d>\d{1,2})日?|(?<m>\d{1,2})/(?<d>\d{1,2})/(?<y>\d{4}))(?:\s+(?<h>\d{1,2}):(?<n>\d{1,2})(?::(?<s>\d{1,2}))?)?\s*$");
         if (!m.Success) return null;
-        Func<int, string> g = i => m.Groups[i].Success ? m.Groups[i].Value.PadLeft(2, '0') : "00";
-        return m.Groups[1].Value + "-" + g(2) + "-" + g(3) + " " + g(4) + ":" + g(5) + ":" + g(6);
+        Func<string, string> g = k => m.Groups[k].Success ? m.Groups[k].Value.PadLeft(2, '0') : "00";
+        return m.Groups["y"].Value + "-" + g("m") + "-" + g("d") + " " + g("h") + ":" + g("n") + ":" + g("s");
     }
 
     // Columns of a table and their declared types; fails for a table that isn't there.

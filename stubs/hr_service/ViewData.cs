@@ -4,7 +4,7 @@ using System.Data;
 using System.Web.Services;
 
 [WebService(Namespace = "http://tempuri.org/")]
-public class ViewData : WebService
+public partial class ViewData : WebService
 {
     // One page: the first table's seqid, selitem (false), seq (row number over the order), then SQLStr.
     [WebMethod]

@@ -111,3 +111,6 @@ create table ship (seqid integer primary key, shipno text unique, shipdate datet
 create table ship_s (seqid integer primary key, itemnoid integer, shipno text, seq integer default 0, itemno text, descn text, qty float default 0,
   rejqty float default 0, unit text, price float default 0, lastprice float default 0, discount float default 100, amount float default 0,
   purprice float default 0, gain float default 0, remks text);
+-- the stock movements of a warehouse's item (frmOnHandList's 入库/出库 records): one line per document line
+create table strinout (seqid integer primary key, formtype text, formno text, formdate datetime, idate datetime, itemno text, unit text, strid text,
+  inqty float default 0, outqty float default 0, username text, remk text);
