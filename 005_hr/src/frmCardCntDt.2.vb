@@ -378,7 +378,7 @@ Partial Public Class frmCardCntDt
         ViewSQLStr2 = "B.workno as '工号',B.empid as '标识',B.name as '姓名',A.cardtime as '刷卡时间',datename(weekday,A.cardtime) as '星期',A.isadd as '补刷卡',A.idatetime as '补卡时间'"
         FieldArr2 = Split("A.seqid,B.workno,B.empid,A.name,A.cardtime,A.weekday,A.isadd,A.idatetime", ",")
         AlignArr2 = Split("16,16,16,16,16,16,32,16", ",")
-        WidthArr2 = Split("0,70,0,80,130,70,60,130", ",")
+        WidthArr2 = Split("50,70,50,80,130,70,60,130", ",")
         IsReset2 = True
     End Sub
 

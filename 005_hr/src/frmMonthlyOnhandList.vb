@@ -171,7 +171,7 @@ Public Class frmMonthlyOnhandList
             AlignArr(19) = 16
 
             ReDim WidthArr(19)
-            WidthArr(0) = 0
+            WidthArr(0) = 5 ' Mono's grid takes no column narrower than 5 (Windows widens it)
             WidthArr(1) = 50
             WidthArr(2) = 50
             WidthArr(3) = 60

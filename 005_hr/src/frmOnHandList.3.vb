@@ -39,7 +39,7 @@ Partial Public Class frmOnHandList
         ViewSQLStr = "B.itemno as '产品编号',B.descn as '产品名称',B.norm as '规格',A.unit as '单位',C.wrh as '仓库',A.recqty as '库存数量',D.type as '产品类别'"
         FieldArr = Split("A.seqid,selitem,seq,B.itemno,B.descn,B.norm,A.unit,C.wrh,A.recqty,D.type", ",")
         AlignArr = Split("16,32,32,16,16,16,32,16,64,16", ",")
-        WidthArr = Split("0,40,40,100,150,100,55,90,90,90", ",")
+        WidthArr = Split("50,40,40,100,150,100,55,90,90,90", ",")
         IsReset = True
         GV.DataSource = Nothing
     End Sub
@@ -223,7 +223,7 @@ Partial Public Class frmOnHandList
         ' The quantity is column 3 of the 入库 and 出库 grids and columns 4 and 5 of the 入(出)库 grid,
         ' where SumInOutListAmount adds it up.
         DtAlignArr = Split(IIf(tabID = 2, "16,32,16,16,64,64,16,16,16", "16,32,16,64,16,16,16,16"), ",")
-        DtWidthArr = Split(IIf(tabID = 2, "0,40,110,90,90,90,80,80,150", "0,40,110,90,90,80,80,150"), ",")
+        DtWidthArr = Split(IIf(tabID = 2, "50,40,110,90,90,90,80,80,150", "50,40,110,90,90,80,80,150"), ",")
 
         Dim clsCom As New clsCommon
         InOutThreadId = clsCom.ReleaseThreadLine(InOutThreadId)
