@@ -44,6 +44,15 @@ Public Class StockTests
     Assert.True(Pump(Function() f.txtTotInOutRec.Text = "3"))
     Assert.Equal({"60", "30"}, {f.txtTotInQtys.Text, f.txtTotOutQtys.Text})
 
+    ' A date that is no date is cleared; a real one narrows the records.
+    f.txtDateFm.Text = "2024-13-45"
+    f.ActiveControl = f.txtDateFm
+    f.ActiveControl = f.txtDateTo
+    Assert.Equal("", f.txtDateFm.Text)
+    f.txtDateFm.Text = "2024-03-04"
+    f.btnFindDt.PerformClick()
+    Assert.True(Pump(Function() f.txtTotInOutRec.Text = "2"))
+
     ' Only what is in stock: the nut with none is left out.
     f.txtOnHandType.Text = "有库存"
     f.btnFind.PerformClick()
