@@ -1,8 +1,54 @@
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+''' <summary>
+''' Item picker of the frmShipAdd grid: in, pub_tmpId = the grid row, pub_tmpSeqId = 1 for a new
+''' line, pub_tmpValue = the client code (its quoted prices are shown). The pick goes back through
+''' frmShipAdd.AddSearchItem_Ship; a price or discount left at 0 takes the item's own there.
+''' </summary>
 Public Class frmShipAddEdit
-    Inherits System.Windows.Forms.Form
-
-    Private Sub InitializeComponent()
-        Me.Text = "编辑送货单"
+    Dim mRow As Integer
+    Dim mCode As String = ""
+    Private Sub frmShipAddEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        mRow = CInt(Val(pub_tmpId & ""))
+        mCode = pub_tmpValue & ""
+        Call GetItemList()
+    End Sub
+    Private Sub frmShipAddEdit_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Me.Dispose()
+    End Sub
+    Private Sub GetItemList()
+        Dim f As String = "%" & Replace(txtFind.Text, "'", "''") & "%"
+        Dim ds As DataSet = New clsCommon().GetCustomerDs("inventory as A", _
+            "A.itemno as '商品编号',A.descn as '商品名称',A.norm as '规格',A.unit as '单位',A.units as '副单位',A.retailb as '零售价'," & _
+            "(select Z.price from clientprice as Z where Z.itemno=A.itemno and Z.unit=A.unit and Z.code='" & Replace(mCode, "'", "''") & "') as '客户报价'", _
+            "A.itemno like '" & f & "' or A.descn like '" & f & "' or A.pym like '" & f & "' or A.barcode like '" & f & "'", "A.itemno")
+        If ds.Tables.Count > 0 Then GV.DataSource = ds.Tables(0)
+    End Sub
+    Private Sub btnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFind.Click
+        Call GetItemList()
+    End Sub
+    Private Sub GV_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GV.SelectionChanged
+        ' The unit list holds the item's unit and its second unit.
+        txtUnit.Items.Clear()
+        If GV.CurrentRow Is Nothing Then Exit Sub
+        For Each i As Integer In New Integer() {3, 4}
+            If Len(GV.CurrentRow.Cells(i).Value & "") > 0 Then txtUnit.Items.Add(GV.CurrentRow.Cells(i).Value & "")
+        Next
+        If txtUnit.Items.Count > 0 Then txtUnit.SelectedIndex = 0
+    End Sub
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click, GV.CellDoubleClick
+        If GV.CurrentRow Is Nothing Then
+            MsgBox("请选择商品！", MsgBoxStyle.Information, "信息提示")
+            Exit Sub
+        End If
+        ' The delivery note that opened this picker is the open frmShipAdd.
+        Dim ship As frmShipAdd = Nothing
+        For Each f As Form In Application.OpenForms
+            If TypeOf f Is frmShipAdd Then ship = f
+        Next
+        If ship IsNot Nothing Then ship.AddSearchItem_Ship(mRow, GV.CurrentRow.Cells(0).Value & "", Val(txtQty.Text), txtUnit.Text, _
+            Val(txtPrice.Text), Val(txtDiscount.Text), txtRemk.Text)
+        Me.Close()
+    End Sub
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Me.Close()
     End Sub
 End Class

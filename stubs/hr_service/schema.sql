@@ -97,7 +97,7 @@ create table inventory (seqid integer primary key, itemno text unique, typecode 
   limitprice float default 0, limitprices float default 0, clientmodel text, onhand float default 0, onhands float default 0, remk text);
 create table invcost (seqid integer primary key, itemno text, unit text, price float default 0, lastprice float default 0, nowprice float default 0);
 create table clientprice (seqid integer primary key, code text, itemno text, unit text, price float default 0);
-create table stronhand (seqid integer primary key, itemno text, unit text, strid text, recqty float default 0);
+create table stronhand (seqid integer primary key, itemno text, unit text, strid text, recqty float default 0, strloc text);
 create table monthlyacc (seqid integer primary key, period text, itemno text, unit text,
   prevonhandqty float default 0, onhandqty float default 0, purqty float default 0, puramount float default 0, grqty float default 0, gramount float default 0,
   recqty float default 0, recamount float default 0, rejqty float default 0, rejamount float default 0, shipqty float default 0, shipamount float default 0,
