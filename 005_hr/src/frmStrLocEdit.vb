@@ -25,16 +25,7 @@ Public Class frmStrLocEdit
         For i As Integer = 1 To IdList.Length - 1
             ds.Tables(0).Rows.Add(CLng(Val(IdList(i))), txtStrLoc.Text)
         Next
-        Try
-            Dim ErrMsg As String = cls.SaveRecords("stronhand", ds, False)
-            If Mid(ErrMsg, 1, 2) <> "OK" Then
-                MsgBox(ErrMsg, MsgBoxStyle.Information, "信息提示")
-                Exit Sub
-            End If
-            Me.Close()
-        Catch ex As Exception
-            MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
-        End Try
+        If cls.SaveRecord("stronhand", ds, False) Then Me.Close()
     End Sub
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()

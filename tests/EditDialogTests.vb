@@ -1,0 +1,98 @@
+Imports System.Windows.Forms
+
+''' <summary>
+''' The add/edit dialogs as their list screens open them: a record added, found and edited, and a
+''' cancelled dialog that changes nothing.
+''' </summary>
+Public Class EditDialogTests
+
+  ''' <summary>A field of the first row of table tb matching where, as the server holds it.</summary>
+  Private Shared Function Held(ByVal tb As String, ByVal field As String, ByVal where As String) As String
+    Return New hr.clsCommon().GetCustomerDs2(tb, field, where).Tables(0).Rows(0)(0) & ""
+  End Function
+
+  ''' <summary>Enters the grid row whose cell col shows text, as a click on it does.</summary>
+  Private Shared Sub EnterRow(ByVal gv As DataGridView, ByVal col As Integer, ByVal text As String)
+    gv.CurrentCell = gv.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(col).Value & "" = text).Cells(col)
+  End Sub
+
+  <Fact>
+  Public Sub J20_RecruitmentRecordsAreAddedAndEdited()
+    Session.SignIn()
+    Dim name = "应聘" & Guid.NewGuid().ToString("N").Substring(0, 8)
+    Session.AnswerMessages()
+    Messages.Clear()
+    Dim f As New hr.frmEmpVacant
+    f.Show()
+    Session.Answer(Of hr.frmEmpVacantAdd)(Sub(d)
+                                            d.txtName.Text = name
+                                            d.txtReqPos.Text = "会计"
+                                            d.btnSave.PerformClick()
+                                          End Sub)
+    f.s_menu_add.PerformClick()
+    Assert.Equal("会计", Held("empvacant", "reqpos", "name='" & name & "'"))
+
+    f.txtFind.Text = name
+    f.btnSave.PerformClick()
+    EnterRow(f.GV, 4, name)
+    Dim shown = ""
+    Session.Answer(Of hr.frmEmpVacantAdd)(Sub(d)
+                                            shown = d.txtReqPos.Text
+                                            d.txtReqPos.Text = "出纳"
+                                            d.btnSave.PerformClick()
+                                          End Sub)
+    f.s_menu_edit.PerformClick()
+    Assert.Equal("会计", shown)
+    Assert.Equal("出纳", Held("empvacant", "reqpos", "name='" & name & "'"))
+
+    Session.Answer(Of hr.frmEmpVacantAdd)(Sub(d)
+                                            d.txtReqPos.Text = "经理"
+                                            d.btnClose.PerformClick()
+                                          End Sub)
+    f.s_menu_edit.PerformClick()
+    Assert.Equal("出纳", Held("empvacant", "reqpos", "name='" & name & "'"))
+    Assert.Empty(Messages)
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub J29_TrainingRecordsAreAddedAndEdited()
+    Session.SignIn()
+    Session.AnswerMessages()
+    Messages.Clear()
+    Dim descn = "培训" & Guid.NewGuid().ToString("N").Substring(0, 8)
+    Dim f As New hr.frmTrainList
+    f.Show()
+    Session.Answer(Of hr.frmTrainAdd)(Sub(d)
+                                        d.txtDescn.Text = descn
+                                        d.txtResult.Text = "合格"
+                                        d.btnSave.PerformClick()
+                                      End Sub)
+    f.s_menu_add.PerformClick()
+    Assert.Equal("合格", Held("emp_train", "result", "descn='" & descn & "'"))
+    Assert.Equal("admin", Held("emp_train", "iuser", "descn='" & descn & "'"))
+
+    f.txtFind.Text = descn
+    f.btnSave.PerformClick()
+    EnterRow(f.GV, 3, descn)
+    Dim shown = ""
+    Session.Answer(Of hr.frmTrainAdd)(Sub(d)
+                                        shown = d.txtResult.Text
+                                        d.txtResult.Text = "不合格"
+                                        d.btnSave.PerformClick()
+                                      End Sub)
+    f.s_menu_edit.PerformClick()
+    Assert.Equal("合格", shown)
+    Assert.Equal("不合格", Held("emp_train", "result", "descn='" & descn & "'"))
+
+    Session.Answer(Of hr.frmTrainAdd)(Sub(d)
+                                        d.txtResult.Text = "合格"
+                                        d.btnClose.PerformClick()
+                                      End Sub)
+    f.s_menu_edit.PerformClick()
+    Assert.Equal("不合格", Held("emp_train", "result", "descn='" & descn & "'"))
+    Assert.Empty(Messages)
+    f.Dispose()
+  End Sub
+
+End Class
