@@ -57,6 +57,16 @@ Public Class StockTests
     f.txtOnHandType.Text = "有库存"
     f.btnFind.PerformClick()
     Assert.True(Pump(Function() f.lblTotRec.Text = "1条记录" AndAlso f.GV.Rows.Count = 1 AndAlso Not f.Timer1.Enabled))
+
+    ' The ticked row gets its storage location (设置卡位).
+    f.GV.Rows(0).Cells(1).Value = True
+    Session.Answer(Of hr.frmStrLocEdit)(Sub(d)
+                                          d.txtStrLoc.Text = "A-01"
+                                          d.btnSave.PerformClick()
+                                        End Sub)
+    f.s_menu_SetLoc.PerformClick()
+    f.btnFind.PerformClick()
+    Assert.True(Pump(Function() f.GV.Rows.Count = 1 AndAlso "A-01".Equals(f.GV.Rows(0).Cells(9).Value) AndAlso Not f.Timer1.Enabled))
     f.Dispose()
   End Sub
 

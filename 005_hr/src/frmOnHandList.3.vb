@@ -36,10 +36,10 @@ Partial Public Class frmOnHandList
     Private Sub GetDefaultView()
         ' Columns 0 to 2 are the seqid, the selection box and the row number that the page query puts
         ' first; GV_RowEnter reads the item (3, 4) and the warehouse (7).
-        ViewSQLStr = "B.itemno as '产品编号',B.descn as '产品名称',B.norm as '规格',A.unit as '单位',C.wrh as '仓库',A.recqty as '库存数量',D.type as '产品类别'"
-        FieldArr = Split("A.seqid,selitem,seq,B.itemno,B.descn,B.norm,A.unit,C.wrh,A.recqty,D.type", ",")
-        AlignArr = Split("16,32,32,16,16,16,32,16,64,16", ",")
-        WidthArr = Split("50,40,40,100,150,100,55,90,90,90", ",")
+        ViewSQLStr = "B.itemno as '产品编号',B.descn as '产品名称',B.norm as '规格',A.unit as '单位',C.wrh as '仓库',A.recqty as '库存数量',A.strloc as '卡位',D.type as '产品类别'"
+        FieldArr = Split("A.seqid,selitem,seq,B.itemno,B.descn,B.norm,A.unit,C.wrh,A.recqty,A.strloc,D.type", ",")
+        AlignArr = Split("16,32,32,16,16,16,32,16,64,16,16", ",")
+        WidthArr = Split("50,40,40,100,150,100,55,90,90,80,90", ",")
         IsReset = True
         GV.DataSource = Nothing
     End Sub
