@@ -31,8 +31,7 @@ Public Class LoginTests
     Dim t = ds.Tables.Add("pw")
     t.Columns.Add("username") : t.Columns.Add("password") : t.Columns.Add("canuse") : t.Columns.Add("roleid")
     t.Rows.Add(stopped, "pw1", "0", "1")
-    Dim insert = Activator.CreateInstance(Reflection.Assembly.LoadFrom(hr.pub_DllPath & "insertservice.dll").GetType("InsertData"))
-    Assert.Equal("OK", insert.InsertRecords(hr.pub_UserName, hr.pub_Password, "pw", ds))
+    Assert.Equal("OK", Service("insertservice.dll", "InsertData").InsertRecords(hr.pub_UserName, hr.pub_Password, "pw", ds))
 
     hr.pub_IsLogin = False
     Session.Messages.Clear()

@@ -39,6 +39,11 @@ Public Module Session
     signedIn = True
   End Sub
 
+  ''' <summary>The client's own proxy of a service, as built into pub_DllPath (late bound).</summary>
+  Public Function Service(ByVal dll As String, ByVal typeName As String) As Object
+    Return Activator.CreateInstance(Assembly.LoadFrom(hr.pub_DllPath & dll).GetType(typeName))
+  End Function
+
   ''' <summary>A setting of hr.exe.config (the server the client is pointed at).</summary>
   Public Function Setting(ByVal key As String) As String
     Return ConfigurationManager.OpenExeConfiguration(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "hr.exe")).AppSettings.Settings(key).Value

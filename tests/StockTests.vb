@@ -15,8 +15,7 @@ Public Class StockTests
     For Each r In rows
       t.Rows.Add(r)
     Next
-    Dim p As New InsertData With {.Url = "http://" & Setting("ServerName") & "/" & Setting("IISName") & "/insertdata.asmx"}
-    Assert.Equal("OK", p.InsertRecords("admin", "admin123", table, ds))
+    Assert.Equal("OK", Service("insertservice.dll", "InsertData").InsertRecords(hr.pub_UserName, hr.pub_Password, table, ds))
   End Sub
 
   <Fact>
