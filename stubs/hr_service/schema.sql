@@ -97,7 +97,7 @@ create table inventory (seqid integer primary key, itemno text unique, typecode 
   limitprice float default 0, limitprices float default 0, clientmodel text, onhand float default 0, onhands float default 0, remk text);
 create table invcost (seqid integer primary key, itemno text, unit text, price float default 0, lastprice float default 0, nowprice float default 0);
 create table clientprice (seqid integer primary key, code text, itemno text, unit text, price float default 0);
-create table stronhand (seqid integer primary key, itemno text, unit text, strid text, recqty float default 0);
+create table stronhand (seqid integer primary key, itemno text, unit text, strid text, recqty float default 0, strloc text);
 create table monthlyacc (seqid integer primary key, period text, itemno text, unit text,
   prevonhandqty float default 0, onhandqty float default 0, purqty float default 0, puramount float default 0, grqty float default 0, gramount float default 0,
   recqty float default 0, recamount float default 0, rejqty float default 0, rejamount float default 0, shipqty float default 0, shipamount float default 0,
@@ -113,3 +113,6 @@ create table ship_s (seqid integer primary key, itemnoid integer, shipno text, s
   purprice float default 0, gain float default 0, remks text);
 create table inventory_matchitem (seqid integer primary key, itemno text, matchitemno text, issameitem bit not null default 0);
 create table softversion (seqid integer primary key, softwareid text, ver text, filename text);
+-- the stock movements of a warehouse's item (frmOnHandList's 入库/出库 records): one line per document line
+create table strinout (seqid integer primary key, formtype text, formno text, formdate datetime, idate datetime, itemno text, unit text, strid text,
+  inqty float default 0, outqty float default 0, username text, remk text);
