@@ -7,11 +7,10 @@ Public Module MenuJoin
     Return "t" & Guid.NewGuid.ToString("N").Substring(0, 8)
   End Function
 
-  ' The program's own proxy in pub_DllPath: the checked-in one of the same name would take its place in the process.
+  ''' <summary>A method of the server's InsertData, called through the program's own proxy.</summary>
   Private Function Insertion(ByVal method As String, ByVal ParamArray args() As Object) As String
     Session.SignIn()
-    Dim t = Assembly.LoadFrom(hr.pub_DllPath & "insertservice.dll").GetType("InsertData")
-    Return t.GetMethod(method).Invoke(Activator.CreateInstance(t), New Object() {"admin", "admin123"}.Concat(args).ToArray)
+    Return CallByName(Service("insertservice.dll", "InsertData"), method, CallType.Method, New Object() {"admin", "admin123"}.Concat(args).ToArray)
   End Function
 
   ''' <summary>One row per array of values, in the order of the comma-separated cols, through the server's InsertData.</summary>
@@ -61,6 +60,7 @@ Public Module MenuJoin
   Public Sub Raise(ByVal c As Control, ByVal onEvent As String)
     GetType(Control).GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
   End Sub
+
   ''' <summary>Types the text into the grid's cell and leaves it, as a user does.</summary>
   Public Sub Edit(ByVal gv As DataGridView, ByVal cell As DataGridViewCell, ByVal text As String)
     gv.CurrentCell = cell
