@@ -16,6 +16,11 @@ Public Class EditDialogTests
     gv.CurrentCell = gv.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(col).Value & "" = text).Cells(col)
   End Sub
 
+  ''' <summary>Raises an event of a control as a user's action does (OnDoubleClick).</summary>
+  Private Shared Sub Fire(ByVal c As Control, ByVal onEvent As String)
+    GetType(Control).GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+  End Sub
+
   <Fact>
   Public Sub J20_RecruitmentRecordsAreAddedAndEdited()
     Session.SignIn()
@@ -91,6 +96,63 @@ Public Class EditDialogTests
                                       End Sub)
     f.s_menu_edit.PerformClick()
     Assert.Equal("不合格", Held("emp_train", "result", "descn='" & descn & "'"))
+    Assert.Empty(Messages)
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub J72_AQuotationIsAddedForAPickedClientAndEdited()
+    Session.SignIn()
+    Session.AnswerMessages()
+    Messages.Clear()
+    Dim u = "Q" & Guid.NewGuid().ToString("N").Substring(0, 8), c As New hr.clsCommon
+    Assert.True(c.SaveRecord("client", c.RecordDs("client", "code,shortname,coname,areacode,clienttype", u, u, u, "01", "经销商"), True))
+    Assert.True(c.SaveRecord("inventory", c.RecordDs("inventory", "itemno,descn,unit,units", u, u, "个", "箱"), True))
+    Assert.True(c.SaveRecord("invcost", c.RecordDs("invcost", "itemno,unit,price", u, "个", "5"), True))
+    Dim price = Function() Held("clientprice", "price", "code='" & u & "' and itemno='" & u & "' and unit='个'")
+    Dim f As New hr.frmClientQutation
+    f.Show()
+    Assert.True(Pump(Function() Not f.Timer1.Enabled))
+
+    ' The client is picked in frmSelectClient once its list is in, as a user does.
+    Session.Answer(Of hr.frmSelectClient)(Sub(s) s.BeginInvoke(New MethodInvoker(
+      Sub()
+        s.txtFind.Text = u
+        s.btnRefresh.PerformClick()
+        Pump(Function() Not s.Timer1.Enabled)
+        s.GV.CurrentCell = s.GV.Rows(0).Cells(2)
+        s.btnSelect.PerformClick()
+      End Sub)))
+    Session.Answer(Of hr.frmClientQutationEdit)(Sub(d) d.BeginInvoke(New MethodInvoker(
+      Sub()
+        d.btnSelectClient.PerformClick()
+        d.txtItemNo.Text = u
+        d.txtPrice.Text = "8"
+        d.btnSave.PerformClick()
+      End Sub)))
+    f.s_menu_add.PerformClick()
+    Assert.Equal("8", price())
+
+    f.txtFind.Text = u
+    f.btnFind.PerformClick()
+    Assert.True(Pump(Function() Not f.Timer1.Enabled AndAlso f.QutationGV.Rows.Count = 1))
+    f.QutationGV.CurrentCell = f.QutationGV.Rows(0).Cells(2)
+    Dim shown = ""
+    Session.Answer(Of hr.frmClientQutationEdit)(Sub(d)
+                                                  shown = d.lblShortName.Text & "/" & d.txtUnit.Text & "/" & d.txtPrice.Text
+                                                  d.txtPrice.Text = "9"
+                                                  d.btnSave.PerformClick()
+                                                End Sub)
+    Fire(f.QutationGV, "OnDoubleClick")
+    Assert.Equal(u & "/个/8", shown)
+    Assert.Equal("9", price())
+
+    Session.Answer(Of hr.frmClientQutationEdit)(Sub(d)
+                                                  d.txtPrice.Text = "1"
+                                                  d.btnClose.PerformClick()
+                                                End Sub)
+    Fire(f.QutationGV, "OnDoubleClick")
+    Assert.Equal("9", price())
     Assert.Empty(Messages)
     f.Dispose()
   End Sub

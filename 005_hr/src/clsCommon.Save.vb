@@ -20,6 +20,8 @@ Partial Public Class clsCommon
             Dim v As String = ds.Tables(0).Rows(0)(i) & ""
             If TypeOf Boxes(i) Is DateTimePicker Then
                 If IsDate(v) Then CType(Boxes(i), DateTimePicker).Value = CDate(v)
+            ElseIf IsValueList(Boxes(i)) Then
+                CType(Boxes(i), ComboBox).SelectedValue = v
             Else
                 Boxes(i).Text = v
             End If
@@ -31,9 +33,37 @@ Partial Public Class clsCommon
         Dim v As New List(Of Object)
         v.Add(SeqId)
         For Each b As Control In Boxes
-            If TypeOf b Is DateTimePicker Then v.Add(CType(b, DateTimePicker).Value.ToString("yyyy-MM-dd")) Else v.Add(b.Text)
+            If TypeOf b Is DateTimePicker Then
+                v.Add(CType(b, DateTimePicker).Value.ToString("yyyy-MM-dd"))
+            ElseIf IsValueList(b) Then
+                v.Add(CType(b, ComboBox).SelectedValue & "")
+            Else
+                v.Add(b.Text)
+            End If
         Next
         Return RecordDs(tbName, "seqid," & Fields, v.ToArray)
+    End Function
+    ' A combo box filled by clsProcessTree.AssignComBomList_ByDataSet: it shows descn and holds idvalue.
+    Private Function IsValueList(ByVal b As Control) As Boolean
+        Return TypeOf b Is ComboBox AndAlso Len(CType(b, ComboBox).ValueMember) > 0
+    End Function
+    ' The name of item ItemNo in lblDescn and its unit and second unit in cboUnit; False when there is no such item.
+    Public Function GetItemUnits(ByVal ItemNo As String, ByVal lblDescn As Label, ByVal cboUnit As ComboBox) As Boolean
+        Dim u0 As String = cboUnit.Text
+        lblDescn.Text = ""
+        cboUnit.Items.Clear()
+        Dim ds As DataSet = GetCustomerDs2("inventory", "descn,unit,units", "itemno='" & Replace(ItemNo, "'", "''") & "'")
+        If ds.Tables.Count = 0 OrElse ds.Tables(0).Rows.Count = 0 Then Return False
+        lblDescn.Text = ds.Tables(0).Rows(0)("descn") & ""
+        For Each u As String In New String() {ds.Tables(0).Rows(0)("unit") & "", ds.Tables(0).Rows(0)("units") & ""}
+            If Len(u) > 0 Then cboUnit.Items.Add(u)
+        Next
+        If cboUnit.Items.Contains(u0) Then
+            cboUnit.Text = u0
+        ElseIf cboUnit.Items.Count > 0 Then
+            cboUnit.SelectedIndex = 0
+        End If
+        Return True
     End Function
     ' InsertRecords (IsNew) or UpdateRecords (by seqid) of the rows of ds; a reply other than "OK…" is shown.
     Public Function SaveRecord(ByVal tbName As String, ByVal ds As DataSet, ByVal IsNew As Boolean) As Boolean

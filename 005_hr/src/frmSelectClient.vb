@@ -60,7 +60,7 @@ Public Class frmSelectClient
             AlignArr(10) = DataGridViewContentAlignment.MiddleLeft
 
             ReDim WidthArr(10)
-            WidthArr(0) = 0
+            WidthArr(0) = 5
             WidthArr(1) = 60
             WidthArr(2) = 90
             WidthArr(3) = 90

@@ -58,7 +58,7 @@ Public Class frmSelectSummary
             AlignArr(4) = DataGridViewContentAlignment.MiddleLeft
             '--------------------------------------------
             ReDim WidthArr(4)
-            WidthArr(0) = 0
+            WidthArr(0) = 5
             WidthArr(1) = 60
             WidthArr(2) = 280
             ' This width has no effect because column 3 is hidden in SetGridViewList.

@@ -5,7 +5,7 @@ using System.Linq;
 using System.Web.Services;
 
 [WebService(Namespace = "http://tempuri.org/")]
-public class InsertData : WebService
+public partial class InsertData : WebService
 {
     // Adds a child of nodeValue ("" = top level) and answers its new code; SQLStr2 holds the SQL values of SQLStr1.
     [WebMethod]
