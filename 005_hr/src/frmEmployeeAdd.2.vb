@@ -81,8 +81,167 @@ Partial Public Class frmEmployeeAdd
         Dispose()
     End Sub
 
-    ' Declared for the form's Load; empty until the form's record loading is written.
+    ' The employee columns edited here; each is shown in the box txt<name> or the tick chk<name>.
+    Private Const EmpFields As String = "workno,name,ename,sex,wed,clan,native,nativetype,degree,born,id,idvalidity,wedvalidity," & _
+        "license,licensecode,post,tel,phone,address,cardno,cardno2,cardid,icid,bankno,bankno2,saltype,manager,avoidrent,rent," & _
+        "insure,insure2,basicsalaryA,basicsalaryB,basicsalaryC,basicsalaryD,basicsalaryE,basicsalaryA2,basicsalaryB2,basicsalaryC2," & _
+        "basicsalaryD2,basicsalaryE2,enterdate,enterdate2,testdate,comstart,comstop,comlimit,permitreqdate,permit,shack,unionist," & _
+        "unionistdate,partydate,leaguedate,agedinsu,cureinsu,injuryinsu,dormno,dormkey,bedno,setno,storeno,takeno,livein,liveout," & _
+        "remk,jobremk,degreeremk,cust_a,cust_b,cust_c,cust_d,cust_e,cust_f,cust_g,cust_h,cust_i"
+
+    Private Function FieldBox(ByVal f As String) As Control
+        Dim c() As Control = Controls.Find("txt" & f, True)
+        If c.Length = 0 Then c = Controls.Find("chk" & f, True)
+        Return c(0)
+    End Function
+
+    ' The employee pub_tmpId named (mSeqId), with the names of its department and position.
     Private Sub GetEmployeeValue()
+        Dim ds As DataSet
+        ds = MyCommon.GetCustomerDs2("employee as A", "A.*,dept=(select Z.dept from dept as Z where Z.code=A.deptcode)," & _
+            "pos=(select Z.pos from pos as Z where Z.code=A.poscode)", "A.seqid=" & CLng(Val(mSeqId)))
+        If ds.Tables.Count = 0 OrElse ds.Tables(0).Rows.Count = 0 Then
+            MsgBox("找不到员工档案！", MsgBoxStyle.Information, "信息提示")
+            Exit Sub
+        End If
+        Dim r As DataRow = ds.Tables(0).Rows(0)
+        For Each f As String In Split(EmpFields, ",")
+            Dim c As Control = FieldBox(f)
+            If TypeOf c Is CheckBox Then
+                CType(c, CheckBox).Checked = Not IsDBNull(r(f)) AndAlso CBool(r(f))
+            Else
+                c.Text = r(f) & ""
+            End If
+        Next
+        oldWorkNo = txtWorkNo.Text
+        mDeptCode = r("deptcode") & "" : mDeptName = r("dept") & "" : txtDept.Text = mDeptName
+        mPosCode = r("poscode") & "" : mPosName = r("pos") & "" : txtPos.Text = mPosName
+        mpicName = r("picname") & ""
+        If Len(mpicName) > 0 Then pic1.ImageLocation = PhotoUrl()
+    End Sub
+
+    ' The server keeps uploaded pictures under its images/ folder.
+    Private Function PhotoUrl() As String
+        Return url & "/images/" & Replace(mPicDirectory, "\", "/") & "/" & mpicName
+    End Function
+
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        If Len(txtWorkNo.Text) = 0 Or Len(txtName.Text) = 0 Then
+            MsgBox("请输入工号和姓名!", MsgBoxStyle.Information, "信息提示")
+            Exit Sub
+        End If
+        ' A changed work number must not be another employee's.
+        If txtWorkNo.Text <> oldWorkNo AndAlso MyCommon.GetCustomerDs2("employee", "seqid", "workno='" & Replace(txtWorkNo.Text, "'", "''") & "'").Tables(0).Rows.Count > 0 Then
+            MsgBox("工号" & txtWorkNo.Text & "已存在!", MsgBoxStyle.Information, "信息提示")
+            txtWorkNo.Focus()
+            Exit Sub
+        End If
+        Dim ds As New DataSet
+        Dim tb As DataTable = ds.Tables.Add("employee")
+        Dim row As DataRow = tb.NewRow
+        For Each f As String In Split(EmpFields & ",deptcode,poscode,picname,seqid", ",")
+            tb.Columns.Add(f, GetType(String))
+        Next
+        For Each f As String In Split(EmpFields, ",")
+            Dim c As Control = FieldBox(f)
+            If TypeOf c Is CheckBox Then row(f) = CType(c, CheckBox).Checked Else row(f) = c.Text
+        Next
+        row("deptcode") = mDeptCode
+        row("poscode") = mPosCode
+        row("picname") = mpicName
+        row("seqid") = mSeqId
+        tb.Rows.Add(row)
+        Dim ErrMsg As String = ""
+        Try
+            ' No seqid is a new employee (InsertRecords), else the record is updated.
+            Dim svc As String = IIf(Len(mSeqId) = 0, "Insert", "Update")
+            Dim a As Reflection.Assembly = Reflection.Assembly.LoadFrom(pub_DllPath & LCase(svc) & "service.dll")
+            Dim t As Type = a.GetType(svc & "Data")
+            ErrMsg = t.GetMethod(svc & "Records").Invoke(Activator.CreateInstance(t), New Object() {mUserId, mPassword, "employee", ds})
+        Catch ex As Exception
+            ErrMsg = ex.ToString
+        End Try
+        If Mid(ErrMsg, 1, 2) = "OK" Then
+            MsgBox("员工档案已保存", MsgBoxStyle.Information, "信息提示")
+            Dispose()
+        Else
+            MsgBox(ErrMsg, MsgBoxStyle.Information, "信息提示")
+        End If
+    End Sub
+
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Close()
+    End Sub
+
+    ' Date boxes: the text is selected on entry, and a typed date such as 20240305 becomes 2024-03-05 on leaving.
+    Private Sub DateBox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtComStart.GotFocus, txtComStop.GotFocus, _
+            txtEnterDate.GotFocus, txtEnterDate2.GotFocus, txtPermit.GotFocus, txtShack.GotFocus, txtTestDate.GotFocus
+        CType(sender, TextBox).SelectAll()
+    End Sub
+
+    Private Sub DateBox_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtComStart.Validated, txtComStop.Validated, _
+            txtEnterDate.Validated, txtEnterDate2.Validated, txtPermit.Validated, txtShack.Validated, txtTestDate.Validated
+        Dim box As TextBox = sender
+        If Len(box.Text) > 0 Then box.Text = MyCommon.GetDateFormat(box.Text)
+    End Sub
+
+    ' The picked photo goes to the server's mPicDirectory at once; saving keeps its name with the record.
+    Private Sub btnOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpen.Click
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+        tmpPicName = OpenFileDialog1.FileName
+        txtFileName1.Text = tmpPicName
+        UploadThreadId = MyCommon.ReleaseThreadLine(UploadThreadId)
+        Dim ThreadId As String = MyCommon.GetEmptyThreadLine
+        If Len(ThreadId) = 0 Then
+            MsgBox("线程已用尽，请稍候再试！", MsgBoxStyle.Information, "信息提示")
+            Exit Sub
+        End If
+        Dim up As New clsProcessUploadImageToService
+        up.set_m_FileName = tmpPicName
+        up.set_m_HttpPathSubDirectory = mPicDirectory
+        up.set_m_CustomerDirectory = ""
+        up.set_m_destFileName = Format(Now, "yyyyMMddHHmmss")
+        up.set_m_ThreadId = ThreadId
+        AddHandler up.ProcessComplete_UploadImageToLocation, AddressOf ProcessCompleteUpload
+        Dim th As New Threading.Thread(AddressOf up.UploadImageToLocation)
+        UploadThreadId = ThreadId
+        th.Start()
+        btnOpen.Enabled = False
+        picProgress.Visible = True
+        lblMsg.Text = "正在上传相片..."
+        Timer1.Enabled = True
+    End Sub
+
+    Private Sub ProcessCompleteUpload(ByVal ret As String, ByVal ThreadId As Integer)
+        ThreadStr(ThreadId) = ret
+        ThreadIsBegin(ThreadId) = False
+    End Sub
+
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        If Len(UploadThreadId) = 0 OrElse ThreadIsBegin(UploadThreadId) Then Exit Sub
+        Dim ret As String = ThreadStr(UploadThreadId)
+        ThreadStr(UploadThreadId) = ""
+        ThreadIsLock(UploadThreadId) = False
+        UploadThreadId = ""
+        Timer1.Enabled = False
+        picProgress.Visible = False
+        btnOpen.Enabled = True
+        ' The reply is "OK:" and the picture's name on the server.
+        If UCase(Mid(ret, 1, 3)) = "OK:" Then
+            mpicName = Mid(ret, 4)
+            isChangePic = True
+            pic1.ImageLocation = PhotoUrl()
+            lblMsg.Text = "相片已上传，保存后生效"
+        Else
+            lblMsg.Text = ""
+            MsgBox(ret, MsgBoxStyle.Information, "信息提示")
+        End If
+    End Sub
+
+    Private Sub pic1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pic1.Click
+        If Len(mpicName) = 0 Then Exit Sub
+        pub_tmpValue = PhotoUrl()
+        frmShowPic.ShowDialog()
     End Sub
 
     Private Sub GetDftSetting()

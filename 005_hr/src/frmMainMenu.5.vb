@@ -1033,8 +1033,32 @@ Partial Public Class frmMainMenu
         f.Show()
     End Sub
 
-    ' Declared for GetDefaultSetting; empty until the refresh of the service proxy is written.
+    ''' <summary>
+    ''' Rebuilds the proxy of the common service (service.asmx) as nettongservice.dll in pub_DllPath, from the
+    ''' server of the program's .config, on a thread slot that ProcessComplete gives back.
+    ''' </summary>
     Private Sub RefreshNetTongService()
+        Dim tmpCommon As New clsCommon
+        Dim strThreadId As String = tmpCommon.GetEmptyThreadLine
+        If Len(strThreadId) = 0 Then
+            MsgBox("线程已用尽，请稍候再试！", MsgBoxStyle.Information, "信息提示")
+            Exit Sub
+        End If
+        Try
+            ' Read from the file: under Mono, ConfigurationManager.AppSettings is empty once a web service has been called.
+            Dim cfg = System.Configuration.ConfigurationManager.OpenExeConfiguration(System.Configuration.ConfigurationUserLevel.None).AppSettings.Settings
+            Dim tmp As New clsWebReferences2
+            tmp.m_serverName1 = cfg("ServerName").Value
+            tmp.m_IISName1 = cfg("IISName").Value
+            tmp.m_asmxName1 = "service.asmx"
+            tmp.m_dllName1 = pub_DllPath & "nettongservice.dll"
+            tmp.m_ThreadId = strThreadId
+            AddHandler tmp.ProcessComplete_CreateWebReferences, AddressOf ProcessComplete
+            Dim tmpThread As New Threading.Thread(AddressOf tmp.ProcessCreateWebReferences)
+            tmpThread.Start()
+        Catch ex As Exception
+            MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
+        End Try
     End Sub
 
     ''' <summary>

@@ -408,10 +408,10 @@ public static class Db
         }
     }
 
-    // Stores an uploaded file under App_Data/images and records it in UploadImageInfo.
+    // Stores an uploaded file under App_Data/images (served as images/) and records it in UploadImageInfo.
     public static string SaveImage(SqliteConnection c, byte[] bytes, params string[] parts)
     {
-        string rel = Path.Combine(new[] { "images" }.Concat(parts.Where(p => !Blank(p)).Select(Path.GetFileName)).ToArray());
+        string rel = Path.Combine(new[] { "images" }.Concat(parts.Where(p => !Blank(p)).SelectMany(p => p.Split('\\', '/')).Where(p => !Blank(p) && p != "..")).ToArray());
         string file = Path.Combine(Root, "App_Data", rel);
         Directory.CreateDirectory(Path.GetDirectoryName(file));
         File.WriteAllBytes(file, bytes ?? new byte[0]);

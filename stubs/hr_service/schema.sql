@@ -30,7 +30,14 @@ create table pos (seqid integer primary key, code text unique, seq integer defau
 create table employee (seqid integer primary key, empid text unique, workno text, name text, sex text, deptcode text, poscode text, retire integer default 0,
   dormno text, degree text, address text, id text, cardno text, cardid text, icid text, enterdate datetime, enterdate2 datetime,
   comstart datetime, comstop datetime, comlimit text, comtime text, native text, idvalidity datetime,
-  basicsalaryA float default 0, basicsalaryB float default 0, basicsalaryC float default 0, basicsalaryD float default 0, basicsalaryE float default 0, insure float default 0);
+  basicsalaryA float default 0, basicsalaryB float default 0, basicsalaryC float default 0, basicsalaryD float default 0, basicsalaryE float default 0, insure float default 0,
+  ename text, wed text, clan text, nativetype text, born datetime, wedvalidity datetime, license text, licensecode text, post text, tel text, phone text,
+  cardno2 text, bankno text, bankno2 text, saltype text, manager bit not null default 0, avoidrent bit not null default 0, rent float default 0, insure2 float default 0,
+  basicsalaryA2 float default 0, basicsalaryB2 float default 0, basicsalaryC2 float default 0, basicsalaryD2 float default 0, basicsalaryE2 float default 0,
+  testdate datetime, permitreqdate datetime, permit datetime, shack datetime, unionist bit not null default 0, unionistdate datetime, partydate datetime,
+  leaguedate datetime, agedinsu text, cureinsu text, injuryinsu text, dormkey bit not null default 0, bedno text, setno text, storeno text, takeno text,
+  livein datetime, liveout datetime, remk text, jobremk text, degreeremk text, cust_a text, cust_b text, cust_c text, cust_d text, cust_e text, cust_f text,
+  cust_g text, cust_h text, cust_i text, picname text);
 create table empgroup (seqid integer primary key, groupname text, username text);
 create table empGroup_s (seqid integer primary key, groupname text, empid text);
 create table empvacant (seqid integer primary key, reqdate datetime, name text, sex text, wed text, clan text, native text, degree text, reqpos text,

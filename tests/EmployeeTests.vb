@@ -1,0 +1,86 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+
+Public Class EmployeeTests
+
+  ''' <summary>J21: the contract list opens the employee picked by a double-click; the record is edited (a work number
+  ''' already taken is refused), gets a photo uploaded and viewed, and is saved.</summary>
+  <Fact>
+  Public Sub EmployeeRecordIsEditedFromTheListAndGetsAPhoto()
+    Session.SignIn()
+    Dim tag = "J21" & DateTime.Now.ToString("HHmmssfff")
+    Dim ds As New DataSet
+    Dim tb = ds.Tables.Add("employee")
+    For Each c In {"workno", "name", "deptcode", "poscode", "comstart"} : tb.Columns.Add(c) : Next
+    tb.Rows.Add(tag & "1", "甲" & tag, "01", "01", "2024-01-01")
+    tb.Rows.Add(tag & "2", "乙" & tag, "01", "01", "2024-01-01")
+    Dim ins As Type = Assembly.LoadFrom(hr.pub_DllPath & "insertservice.dll").GetType("InsertData")
+    Assert.Equal("OK", ins.GetMethod("InsertRecords").Invoke(Activator.CreateInstance(ins), {hr.pub_UserName, hr.pub_Password, "employee", ds}))
+    Dim photo = Path.Combine(Path.GetTempPath(), tag & ".png")
+    Using bmp As New Drawing.Bitmap(30, 40) : bmp.Save(photo, Drawing.Imaging.ImageFormat.Png) : End Using
+
+    Dim list As New hr.frmCompactList
+    list.Show()
+    list.txtFind.Text = tag
+    list.btnFind.PerformClick()
+    Assert.True(Pump(Function() list.GV.Rows.Count = 2))
+    list.GV.CurrentCell = list.GV.Rows(1).Cells(4)
+
+    ' The clicks are queued (BeginInvoke) so that the dialogs they open run in the employee form's loop, where they are answered.
+    Dim shown As String = Nothing, photoShown As Boolean
+    Session.Answer(Of hr.frmEmployeeAdd)(
+      Sub(f)
+        shown = f.txtName.Text
+        f.txtTel.Text = "13800000000"
+        AddHandler f.lblMsg.TextChanged, Sub()
+                                              If f.lblMsg.Text.StartsWith("相片已上传") Then f.BeginInvoke(Sub() Raise(f.pic1, "OnClick"))
+                                            End Sub
+        f.BeginInvoke(Sub()
+                        f.txtWorkNo.Text = tag & "1"
+                        f.btnSave.PerformClick()
+                        f.txtWorkNo.Text = tag & "2"
+                        f.TabControl1.SelectedTab = f.TabPage2
+                        f.btnOpen.PerformClick()
+                      End Sub)
+        Session.Answer(Of hr.frmShowPic)(Sub(p)
+                                           photoShown = Pump(Function() p.pic.Image IsNot Nothing AndAlso p.pic.Image.Size = New Drawing.Size(30, 40), 10)
+                                           p.Close()
+                                           f.BeginInvoke(Sub() f.btnSave.PerformClick())
+                                         End Sub)
+      End Sub)
+    AnswerFileDialog(photo)
+    Raise(list.GV, "OnDoubleClick")
+    list.Dispose()
+
+    Assert.Equal("乙" & tag, shown)
+    Assert.Contains("工号" & tag & "1已存在!", Messages)
+    Assert.True(photoShown)
+    Dim saved = New hr.clsCommon().GetCustomerDs2("employee", "tel,picname", "workno='" & tag & "2'").Tables(0).Rows(0)
+    Assert.Equal("13800000000", saved("tel"))
+    Assert.EndsWith(".png", saved("picname"))
+  End Sub
+
+  Private Sub Raise(ByVal c As Control, ByVal onEvent As String)
+    GetType(Control).GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+  End Sub
+
+  ''' <summary>Picks file in the next open-file dialog (Mono's own dialog form), once it has been up for a second:
+  ''' Mono's dialog hangs when Open is clicked while it still makes the thumbnails of the folder.</summary>
+  Private Sub AnswerFileDialog(ByVal file As String)
+    Dim t As New Timer With {.Interval = 100}
+    Dim ticks = 0
+    AddHandler t.Tick, Sub()
+                         Dim d = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible)
+                         If d Is Nothing Then Return
+                         ticks += 1
+                         If ticks < 10 Then Return
+                         t.Dispose()
+                         Dim owner = d.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d)
+                         Dim part = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner)
+                         CType(part("fileNameComboBox"), ComboBox).Text = file
+                         CType(part("openSaveButton"), Button).PerformClick()
+                       End Sub
+    t.Start()
+  End Sub
+
+End Class
