@@ -72,9 +72,20 @@ Public Module Session
         f.DialogResult = MessageAnswer
       ElseIf answers.ContainsKey(f.GetType()) Then
         answered.Add(f)
-        answers(f.GetType())(f)
+        AddHandler f.VisibleChanged, AddressOf Forget
+        ' Run from the message loop, not in this tick, so that message boxes the action opens are answered too.
+        Dim act = answers(f.GetType())
+        f.BeginInvoke(Sub() act(f))
       End If
     Next
+  End Sub
+
+  ''' <summary>A dialog shown again (a default instance) is answered again.</summary>
+  Private Sub Forget(ByVal sender As Object, ByVal e As EventArgs)
+    Dim f = CType(sender, Form)
+    If f.Visible Then Return
+    answered.Remove(f)
+    RemoveHandler f.VisibleChanged, AddressOf Forget
   End Sub
 
   ''' <summary>Starts answering message boxes: their texts go to Messages.</summary>
