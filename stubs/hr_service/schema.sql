@@ -43,7 +43,7 @@ create table empGroup_s (seqid integer primary key, groupname text, empid text);
 create table empvacant (seqid integer primary key, reqdate datetime, name text, sex text, wed text, clan text, native text, degree text, reqpos text,
   reqsalary text, tel text, phone text, status text, address text, id text);
 create table emp_train (seqid integer primary key, id text, descn text, cmpy text, startdate datetime, enddate datetime, orgain text, result text, permit text,
-  trainuser text, idate datetime, iuser text, appdate datetime, appuser text, apprane text);
+  trainuser text, idate datetime, iuser text, appdate datetime, appuser text, apprane text, approveuser text);
 create table compactsample (seqid integer primary key, area text, comtext text);
 create table approvesalary (seqid integer primary key, salyear integer, salmonth integer, salary bit not null default 0, checkin bit not null default 0);
 create table saltype (seqid integer primary key, saltype text);
@@ -104,7 +104,7 @@ create table inventory (seqid integer primary key, itemno text unique, typecode 
   limitprice float default 0, limitprices float default 0, clientmodel text, onhand float default 0, onhands float default 0, remk text);
 create table invcost (seqid integer primary key, itemno text, unit text, price float default 0, lastprice float default 0, nowprice float default 0);
 create table clientprice (seqid integer primary key, code text, itemno text, unit text, price float default 0);
-create table stronhand (seqid integer primary key, itemno text, unit text, strid text, recqty float default 0);
+create table stronhand (seqid integer primary key, itemno text, unit text, strid text, recqty float default 0, strloc text);
 create table monthlyacc (seqid integer primary key, period text, itemno text, unit text,
   prevonhandqty float default 0, onhandqty float default 0, purqty float default 0, puramount float default 0, grqty float default 0, gramount float default 0,
   recqty float default 0, recamount float default 0, rejqty float default 0, rejamount float default 0, shipqty float default 0, shipamount float default 0,
@@ -120,3 +120,6 @@ create table ship_s (seqid integer primary key, itemnoid integer, shipno text, s
   purprice float default 0, gain float default 0, remks text);
 create table inventory_matchitem (seqid integer primary key, itemno text, matchitemno text, issameitem bit not null default 0);
 create table softversion (seqid integer primary key, softwareid text, ver text, filename text);
+-- the stock movements of a warehouse's item (frmOnHandList's 入库/出库 records): one line per document line
+create table strinout (seqid integer primary key, formtype text, formno text, formdate datetime, idate datetime, itemno text, unit text, strid text,
+  inqty float default 0, outqty float default 0, username text, remk text);
