@@ -15,8 +15,8 @@ Public Class StockTests
     For Each r In rows
       t.Rows.Add(r)
     Next
-    Dim p As New InsertData With {.Url = "http://" & Setting("ServerName") & "/" & Setting("IISName") & "/insertdata.asmx"}
-    Assert.Equal("OK", p.InsertRecords("admin", "admin123", table, ds))
+    Dim p = Reflection.Assembly.LoadFrom(hr.pub_DllPath & "insertservice.dll").GetType("InsertData")
+    Assert.Equal("OK", p.GetMethod("InsertRecords").Invoke(Activator.CreateInstance(p), {"admin", "admin123", table, ds}))
   End Sub
 
   <Fact>

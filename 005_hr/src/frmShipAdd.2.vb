@@ -57,11 +57,11 @@ Partial Public Class frmShipAdd
 
     Private Sub GV_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GV.CellEnter
         Try
-            oldGvValue = GV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString
+            oldGvValue = GV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value & ""
             CurrentRowIndex = e.RowIndex.ToString
             CurrentColIndex = e.ColumnIndex.ToString
             ' Hidden column 0 holds the row's item id.
-            CurrentItemNoId = GV.Rows(CurrentRowIndex).Cells(0).Value.ToString
+            CurrentItemNoId = GV.Rows(CurrentRowIndex).Cells(0).Value & ""
             If CurrentColIndex = UnitColIdx Then
                 If GV.Rows(e.RowIndex).IsNewRow = False Then
                     If AddMode Or EditMode Then
@@ -78,7 +78,8 @@ Partial Public Class frmShipAdd
     End Sub
 
     Private Sub GV_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GV.CellValidated
-        If isChangedGV Then
+        ' A row with no item yet (Mono adds one when the new row is entered) has nothing to look up.
+        If isChangedGV And Len(GV.Rows(CurrentRowIndex).Cells(ItemColIdx).Value & "") > 0 Then
             isChangedGV = False
             Dim prjNo As String
             prjNo = GV.Rows(CurrentRowIndex).Cells(ItemColIdx).Value.ToString
@@ -132,6 +133,7 @@ Partial Public Class frmShipAdd
         Dim dt As DataTable
         Dim dr As DataRow
         Try
+            EndNewRow()
             dt = CType(gvObj.DataSource, DataTable)
             dr = dt.NewRow()
             dt.Rows.Add(dr)

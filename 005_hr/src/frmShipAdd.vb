@@ -10,7 +10,7 @@ Partial Public Class frmShipAdd
 
 #Region "自动生成的代码"
 
-    Private Sub frmShipAdd_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmShipAdd_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The shared pub_tmp values are copied and then cleared, so each one is read only once.
         FeedBackSeqid = pub_tmpSeqId
@@ -71,7 +71,7 @@ Partial Public Class frmShipAdd
 
     End Sub
 
-    Private Sub frmShipAdd_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmShipAdd_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Closing is refused while a note is being added or edited.
         If AddMode = True Or EditMode = True Then
@@ -82,7 +82,7 @@ Partial Public Class frmShipAdd
 
     End Sub
 
-    Private Sub frmShipAdd_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub frmShipAdd_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         Me.Dispose()
 
@@ -148,8 +148,8 @@ Partial Public Class frmShipAdd
             AlignArr(14) = 64
 
             ReDim WidthArr(14)
-            ' A width of 0 keeps the item ID column out of sight while it stays in the grid.
-            WidthArr(0) = 0
+            ' The item ID column is hidden (ReSetGVColumnsSize) while it stays in the grid; 5 is the least width Mono takes.
+            WidthArr(0) = 5
             WidthArr(1) = 40
             WidthArr(2) = 100
             WidthArr(3) = 180
@@ -637,6 +637,7 @@ Partial Public Class frmShipAdd
     Private Sub DealItemDetails(ByVal ds As DataSet)
         Try
             ItemDtThreadId = ""
+            EndNewRow()
 
             ' The grid is made read-only first and stays that way unless add mode reopens it
             ' below.
@@ -645,6 +646,7 @@ Partial Public Class frmShipAdd
             GV.AllowUserToDeleteRows = False
 
             If ds.Tables.Count > 0 Then
+                IsReset = True ' Mono makes the columns anew for a new data source
                 GV.DataSource = ds.Tables(0)
                 If IsReset = True Then
                     Call ReSetGVColumnsSize()

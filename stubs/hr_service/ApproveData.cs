@@ -3,12 +3,13 @@ using System.Collections.Generic;
 using System.Web.Services;
 
 [WebService(Namespace = "http://tempuri.org/")]
-public class ApproveData : WebService
+public partial class ApproveData : WebService
 {
     // Approves the listed records ("12:15:") not yet approved; "Y:<count>" when any was.
     [WebMethod]
     public string ApproveFormOrder(string UserId, string Password, string FormID, string ApproveStr)
     {
+        if (FormID == "ship") return ApproveShip(UserId, Password, ApproveStr);
         return Db.Do(UserId, Password, c =>
         {
             var a = new List<object> { UserId };

@@ -404,6 +404,7 @@ public static class Db
             case "summary": return "summary";
             case "bank": return "bank";
             case "clientpayment": return "accclienthis";
+            case "ship": return "ship";
             default: throw new Exception("未知单据: " + formId);
         }
     }

@@ -67,6 +67,7 @@ public class DeleteData : WebService
                     "accpayed=accpayed-ifnull((select sum(accpay) from clientpaymenthis as P where P.ticketno=accclient.ticketno and P.paymentid in " + pays + "),0)", a.ToArray());
                 Db.Exec(c, "delete from clientpaymenthis where paymentid in " + pays, a.ToArray());
             }
+            if (t == "ship") Db.Exec(c, "delete from ship_s where shipno in (select shipno from ship where seqid in " + ids + ")", a.ToArray());
             return Db.Exec(c, "delete from " + t + " where seqid in " + ids, a.ToArray()) > 0 ? "OK" : "err:找不到记录";
         });
     }

@@ -4,7 +4,7 @@ using System.Data;
 using System.Web.Services;
 
 [WebService(Namespace = "http://tempuri.org/")]
-public class ProcessOrder : WebService
+public partial class ProcessOrder : WebService
 {
     // INVENTORY_TRANSFERINVTYPE (head: stypecode, dtypecode): the items of a category and its sub-categories move to another;
     // AddMode drops the old categories. INVENTORY_MATCHITEM (head: itemno, issameitem; detail: itemno): the item is paired
@@ -37,6 +37,8 @@ public class ProcessOrder : WebService
                         Db.Exec(c, "insert into inventory_matchitem (itemno,matchitemno,issameitem) values (@p0,@p1,@p2)", item, m, same);
                     }
                     return "OK";
+                case "SHIP":
+                    return SaveShip(c, UserId, AddMode, h, dtDs);
                 default:
                     return "err:未知单据: " + TableName;
             }
