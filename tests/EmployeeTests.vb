@@ -14,8 +14,7 @@ Public Class EmployeeTests
     For Each c In {"workno", "name", "deptcode", "poscode", "comstart"} : tb.Columns.Add(c) : Next
     tb.Rows.Add(tag & "1", "甲" & tag, "01", "01", "2024-01-01")
     tb.Rows.Add(tag & "2", "乙" & tag, "01", "01", "2024-01-01")
-    Dim ins As Type = Assembly.LoadFrom(hr.pub_DllPath & "insertservice.dll").GetType("InsertData")
-    Assert.Equal("OK", ins.GetMethod("InsertRecords").Invoke(Activator.CreateInstance(ins), {hr.pub_UserName, hr.pub_Password, "employee", ds}))
+    Assert.Equal("OK", Service("insertservice.dll", "InsertData").InsertRecords(hr.pub_UserName, hr.pub_Password, "employee", ds))
     Dim photo = Path.Combine(Path.GetTempPath(), tag & ".png")
     Using bmp As New Drawing.Bitmap(30, 40) : bmp.Save(photo, Drawing.Imaging.ImageFormat.Png) : End Using
 
