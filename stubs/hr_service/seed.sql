@@ -75,6 +75,8 @@ insert into ReportFiles (fmName,RptName,seq) values
   ('summary','summary.rpt',1);
 insert into acctype (code,typeid,type) values ('01','1','资产'),('02','2','负债'),('03','3','权益'),('04','4','成本'),('05','5','收入'),('06','6','费用');
 insert into saltype (saltype) values ('月薪'),('计时');
+insert into area (code,seq,area) values ('01',1,'本地');
+insert into clienttype (code,type) values ('01','经销商'),('02','零售商');
 -- The fields that advanced search (frmCustSearch) and custom views (frmCustView) offer per list id, as the lists' tables are aliased.
 insert into fieldlist (viewtable,fieldname,fielddescn,seq) values
   ('accclient','A.code','客户编号',1),('accclient','A.shortname','客户名称',2),('accclient','A.ticketno','单号',3),('accclient','A.accdate','发生日期',4),('accclient','A.descn','摘要内容',5),('accclient','A.accpay','应付',6),('accclient','A.accpayed','已付',7),('accclient','A.accrec','应收',8),('accclient','A.accreced','已收',9),('accclient','A.coin','币种',10),('accclient','A.paymode','结算方式',11),
