@@ -95,3 +95,5 @@ insert into fieldlist (viewtable,fieldname,fielddescn,seq) values
   ('monthlyacc','A.period','结存年月',1),('monthlyacc','A.itemno','商品编号',2),('monthlyacc','B.descn','商品名称',3),('monthlyacc','B.norm','规格',4),('monthlyacc','A.unit','单位',5),('monthlyacc','A.prevonhandqty','上月结余',6),('monthlyacc','A.onhandqty','当月结存',7),('monthlyacc','A.purqty','采购数量',8),('monthlyacc','A.shipqty','送货数量',9),
   ('stronhand','A.itemno','商品编号',1),('stronhand','B.descn','商品名称',2),('stronhand','B.norm','规格',3),('stronhand','A.unit','单位',4),('stronhand','C.wrh','仓库',5),('stronhand','A.recqty','库存数量',6),('stronhand','D.type','商品类别',7),
   ('ship','A.shipno','送货单号',1),('ship','A.shipdate','送货日期',2),('ship','A.code','客户编号',3),('ship','E.shortname','客户名称',4),('ship','B.itemno','商品编号',5),('ship','C.descn','商品名称',6),('ship','B.qty','数量',7),('ship','B.price','单价',8),('ship','D.type','商品类别',9);
+-- The client's versions and their files (served from update/<ver>/); hr.exe is 1.0.0.
+insert into softversion (softwareid,ver,filename) values ('hr_version001','1.0.0','readme.txt'),('hr_version001','1.0.1','readme.txt'),('hr_version001','1.0.1','whatsnew.txt');
