@@ -30,7 +30,7 @@ Partial Class frmDeptSwitch
         '
         Me.lblEmp.Location = New System.Drawing.Point(12, 12)
         Me.lblEmp.Name = "lblEmp"
-        Me.lblEmp.Size = New System.Drawing.Size(296, 18)
+        Me.lblEmp.Size = New System.Drawing.Size(356, 18)
         Me.lblEmp.TabIndex = 0
         '
         'Label1
@@ -46,12 +46,12 @@ Partial Class frmDeptSwitch
         Me.tv.HideSelection = False
         Me.tv.Location = New System.Drawing.Point(12, 54)
         Me.tv.Name = "tv"
-        Me.tv.Size = New System.Drawing.Size(296, 240)
+        Me.tv.Size = New System.Drawing.Size(356, 240)
         Me.tv.TabIndex = 2
         '
         'btnOK
         '
-        Me.btnOK.Location = New System.Drawing.Point(120, 304)
+        Me.btnOK.Location = New System.Drawing.Point(180, 304)
         Me.btnOK.Name = "btnOK"
         Me.btnOK.Size = New System.Drawing.Size(89, 26)
         Me.btnOK.TabIndex = 3
@@ -60,7 +60,7 @@ Partial Class frmDeptSwitch
         '
         'btnClose
         '
-        Me.btnClose.Location = New System.Drawing.Point(219, 304)
+        Me.btnClose.Location = New System.Drawing.Point(279, 304)
         Me.btnClose.Name = "btnClose"
         Me.btnClose.Size = New System.Drawing.Size(89, 26)
         Me.btnClose.TabIndex = 4
@@ -71,7 +71,7 @@ Partial Class frmDeptSwitch
         '
         Me.AcceptButton = Me.btnOK
         Me.CancelButton = Me.btnClose
-        Me.ClientSize = New System.Drawing.Size(320, 342)
+        Me.ClientSize = New System.Drawing.Size(380, 342)
         Me.Controls.Add(Me.lblEmp)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.tv)
