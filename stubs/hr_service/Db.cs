@@ -404,14 +404,15 @@ public static class Db
             case "summary": return "summary";
             case "bank": return "bank";
             case "clientpayment": return "accclienthis";
+            case "ship": return "ship";
             default: throw new Exception("未知单据: " + formId);
         }
     }
 
-    // Stores an uploaded file under App_Data/images and records it in UploadImageInfo.
+    // Stores an uploaded file under App_Data/images (served as images/) and records it in UploadImageInfo.
     public static string SaveImage(SqliteConnection c, byte[] bytes, params string[] parts)
     {
-        string rel = Path.Combine(new[] { "images" }.Concat(parts.Where(p => !Blank(p)).Select(Path.GetFileName)).ToArray());
+        string rel = Path.Combine(new[] { "images" }.Concat(parts.Where(p => !Blank(p)).SelectMany(p => p.Split('\\', '/')).Where(p => !Blank(p) && p != "..")).ToArray());
         string file = Path.Combine(Root, "App_Data", rel);
         Directory.CreateDirectory(Path.GetDirectoryName(file));
         File.WriteAllBytes(file, bytes ?? new byte[0]);
