@@ -86,12 +86,17 @@ Public Class TerminalTests
     f.btnRegCard.PerformClick()
     Assert.Equal({"请选择注册工号！"}, Messages)
 
-    Session.Answer(Of hr.frmCustSearch)(Sub(d) d.Close())
+    Session.Answer(Of hr.frmCustSearch)(Sub(d)
+                                          d.cboField.SelectedIndex = d.cboField.FindStringExact("工号")
+                                          d.cboOperator.SelectedItem = "like"
+                                          d.txtValue.Text = w
+                                          d.btnOK.PerformClick()
+                                        End Sub)
     f.btnSelectWorkNo.PerformClick()
-    Assert.Contains(w & "b;李四;" & w.Substring(1) & "b", f.lst.Items.Cast(Of String))
+    Assert.Equal({w & "a;张三;" & w.Substring(1) & "a", w & "b;李四;" & w.Substring(1) & "b"}, f.lst.Items.Cast(Of String))
     f.deviceGV.CurrentCell = RowOf(f, sn).Cells(0)
     f.btnRegCard.PerformClick()
-    Assert.Contains(w & "a注册成功；" & w & "b注册成功；", f.txtReceive.Text)
+    Assert.Equal(w & "a注册成功；" & w & "b注册成功；", f.txtReceive.Text)
     Assert.Contains(String.Join(vbTab, "C", sn, w.Substring(1) & "b", w & "b", "李四"), File.ReadAllLines(StateFile))
     f.Dispose()
   End Sub
