@@ -232,7 +232,7 @@ Public Class MenuJoinTests
   <Fact>
   Public Sub ItemCostsAreListedEditedAndDeleted()
     Dim w = NewName(), type = NewNode("invtype", "type", w)
-    Insert("inventory", "itemno,typecode,descn,unit", {w & "a", type, "甲", "个"}, {w & "b", type, "乙", "个"})
+    Insert("inventory", "itemno,typecode,descn,unit", {w & "a", type, "甲", "个"}, {w & "b", type, "乙", "个"}, {w & "c", type, "丙", "箱"})
     Insert("invcost", "itemno,unit,price", {w & "a", "个", "2"}, {w & "b", "个", "3"})
     Insert("stronhand", "itemno,unit,strid,recqty", {w & "a", "个", "01", "10"}, {w & "b", "个", "01", "4"})
     Dim f = OpenFromMenu(Of hr.frmInvCost)(Function(m) m.m_store_invcost)
@@ -253,6 +253,14 @@ Public Class MenuJoinTests
     Assert.Contains("记录已删除", Messages)
     Assert.True(Pump(Function() Not f.Timer1.Enabled))
     Assert.Equal("1种商品", f.lblTotRec.Text)
+    Session.Answer(Of hr.frmInvAdd)(Sub(d)
+                                      d.txtItemNo.Text = w & "c"
+                                      Raise(d.txtItemNo, "OnValidated")
+                                      d.txtPrice.Text = "7"
+                                      d.btnSave.PerformClick()
+                                    End Sub)
+    f.s_menu_add.PerformClick()
+    Assert.Equal("7", Value("invcost", "price", "itemno='" & w & "c' and unit='箱'"))
     f.Dispose()
   End Sub
 
@@ -351,6 +359,21 @@ Public Class MenuJoinTests
     Assert.True(Pump(Function() Not f.Timer1.Enabled))
     Assert.Equal("1条记录", f.lblTotRec.Text)
     Assert.Equal("", Value("bank", "seqid", "billno='" & w & "a'"))
+    Session.Answer(Of hr.frmCashBankAdd)(Sub(d)
+                                           d.txtBankType.Text = "银行"
+                                           d.txtBankName.Text = "新户" & w
+                                           d.txtBillNo.Text = w & "c"
+                                           d.txtBaseAmount.Text = "60"
+                                           d.btnSave.PerformClick()
+                                         End Sub)
+    f.t_menu_File_add.PerformClick()
+    Assert.Equal("60", Value("bank", "amount", "billno='" & w & "c'"))
+    Session.Answer(Of hr.frmCashBankAdd)(Sub(d)
+                                           d.txtBankName.Text = "改名" & w
+                                           d.btnSave.PerformClick()
+                                         End Sub)
+    f.t_menu_file_edit.PerformClick()
+    Assert.Equal("改名" & w, Value("bank", "bankname", "billno='" & w & "b'"))
     f.Dispose()
   End Sub
 
@@ -372,6 +395,20 @@ Public Class MenuJoinTests
     Assert.Contains("选择的摘要内容已删除", Messages)
     Assert.True(Pump(Function() Not f.Timer1.Enabled))
     Assert.Equal("1条记录", f.lblTotRec.Text)
+    Session.Answer(Of hr.frmSummaryAdd)(Sub(d)
+                                          d.txtSummId.Text = w & "c"
+                                          d.txtSummary.Text = "差旅" & w
+                                          d.txtAccTypeCode.SelectedValue = "06"
+                                          d.btnSave.PerformClick()
+                                        End Sub)
+    f.t_menu_File_add.PerformClick()
+    Assert.Equal("06", Value("summary", "acctypecode", "summid='" & w & "c'"))
+    Session.Answer(Of hr.frmSummaryAdd)(Sub(d)
+                                          d.txtSummary.Text = "电费" & w
+                                          d.btnSave.PerformClick()
+                                        End Sub)
+    f.t_menu_file_edit.PerformClick()
+    Assert.Equal("电费" & w, Value("summary", "summary", "summid='" & w & "b'"))
     f.Dispose()
   End Sub
 
@@ -401,6 +438,15 @@ Public Class MenuJoinTests
     f.t_menu_File_edit.PerformClick()
     Assert.Equal(2, lines)
     Assert.Equal({"公司" & w, "公司" & w}, Print(f.s_menu_print).Rows.Cast(Of DataRow).Select(Function(r) r("coname")))
+
+    Session.Answer(Of hr.frmClientPay)(Sub(d)
+                                         d.txtAmount.Text = "100"
+                                         d.btnSave.PerformClick()
+                                       End Sub)
+    RowOf(f.GV, "摘要内容", "运费").Cells(1).Value = True
+    f.t_menu_File_add.PerformClick()
+    Assert.Equal("100", Value("accclient", "accpayed", "ticketno='" & w & "1'"))
+    Assert.Equal("30", Value("accclient", "accpayed", "ticketno='" & w & "2'"))
     f.Dispose()
   End Sub
 
@@ -428,6 +474,14 @@ Public Class MenuJoinTests
     f.GV.CurrentCell = RowOf(f.GV, "摘要内容", "货款").Cells("发生日期")
     f.t_menu_File_edit.PerformClick()
     Assert.Equal("甲", lines)
+    Session.Answer(Of hr.frmClientRec)(Sub(d)
+                                         d.txtAmount.Text = "210"
+                                         d.btnSave.PerformClick()
+                                       End Sub)
+    RowOf(f.GV, "摘要内容", "货款").Cells(1).Value = True
+    f.t_menu_File_add.PerformClick()
+    Assert.Equal("300", Value("accclient", "accreced", "ticketno='" & w & "1'"))
+    Assert.Equal("10", Value("accclient", "accreced", "ticketno='" & w & "2'"))
     f.Dispose()
   End Sub
 
