@@ -135,7 +135,7 @@ Public Class EditDialogTests
 
     f.txtFind.Text = u
     f.btnFind.PerformClick()
-    Assert.True(Pump(Function() Not f.Timer1.Enabled AndAlso f.QutationGV.Rows.Count = 1))
+    Assert.True(Pump(Function() Not f.Timer1.Enabled AndAlso f.QutationGV.Rows.Count = 1), f.GV.Rows.Count & "|" & f.QutationGV.Rows.Count & "|" & f.Timer1.Enabled)
     f.QutationGV.CurrentCell = f.QutationGV.Rows(0).Cells(2)
     Dim shown = ""
     Session.Answer(Of hr.frmClientQutationEdit)(Sub(d)
