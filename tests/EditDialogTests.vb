@@ -135,6 +135,10 @@ Public Class EditDialogTests
 
     f.txtFind.Text = u
     f.btnFind.PerformClick()
+    Assert.True(Pump(Function() Not f.Timer1.Enabled AndAlso f.GV.Rows.Count = 1))
+    ' The client's row is clicked, as a user does, for its quotations (Mono may not enter the row on a new list).
+    f.GV.CurrentCell = Nothing
+    f.GV.CurrentCell = f.GV.Rows(0).Cells(2)
     Assert.True(Pump(Function() Not f.Timer1.Enabled AndAlso f.QutationGV.Rows.Count = 1), f.GV.Rows.Count & "|" & f.QutationGV.Rows.Count & "|" & f.Timer1.Enabled)
     f.QutationGV.CurrentCell = f.QutationGV.Rows(0).Cells(2)
     Dim shown = ""
