@@ -1,8 +1,7 @@
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Public Class frmInventory
-    Inherits System.Windows.Forms.Form
 
-    Private Sub InitializeComponent()
-        Me.Text = "产品结构库"
+    Private Sub btnImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImport.Click
+        Dim f As New frmImportInventory
+        f.Show()
     End Sub
 End Class
