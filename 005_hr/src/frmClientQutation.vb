@@ -115,8 +115,8 @@ Public Class frmClientQutation
             AlignArr(6) = DataGridViewContentAlignment.MiddleLeft
 
             ReDim WidthArr(6)
-            ' Width 0 goes with the seqid column, which DealGridList hides.
-            WidthArr(0) = 0
+            ' The narrowest width Mono takes (5) goes with the seqid column, which DealGridList hides.
+            WidthArr(0) = 5
             WidthArr(1) = 40
             WidthArr(2) = 45
             WidthArr(3) = 80
@@ -533,7 +533,7 @@ Public Class frmClientQutation
         DtAlignArr(8) = DataGridViewContentAlignment.MiddleRight
 
         ReDim DtWidthArr(8)
-        DtWidthArr(0) = 0
+        DtWidthArr(0) = 5
         DtWidthArr(1) = 40
         DtWidthArr(2) = 100
         DtWidthArr(3) = 180
@@ -904,7 +904,7 @@ Public Class frmClientQutation
             Exit Sub
         End If
 
-        ProcedureName = "Print_StrOnhand"
+        ProcedureName = "Print_ClientPrice"
         reportfilename = rptname
 
         Dim whereStr As String
@@ -921,7 +921,7 @@ Public Class frmClientQutation
         If CustWhereDs.Tables.Count > 0 Then
             whereStr = ""
             whereDs = CustWhereDs
-            SubWhereStr = "A.itemno=B.itemno and A.unit=B.unit and A.strid=C.strid and B.typecode=D.code "
+            SubWhereStr = "A.areacode=B.code "
         End If
 
         Try
