@@ -1,8 +1,10 @@
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Public Class frmEmpRpt
-    Inherits System.Windows.Forms.Form
 
-    Private Sub InitializeComponent()
-        Me.Text = "员工档案报表"
+    Private Sub frmEmpRpt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        IniReportList(s_menu_print, "emp", AddressOf doReportMenuClick)
+    End Sub
+
+    Private Sub doReportMenuClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        PrintRecords("Print_Employee", "A.retire=0", sender.ToString, GetType(frmShowEmployee), "A.name", "like", txtFind.Text)
     End Sub
 End Class

@@ -1,8 +1,10 @@
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Public Class frmRetireRpt
-    Inherits System.Windows.Forms.Form
 
-    Private Sub InitializeComponent()
-        Me.Text = "离职档案报表"
+    Private Sub frmRetireRpt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        IniReportList(s_menu_print, "retire", AddressOf doReportMenuClick)
+    End Sub
+
+    Private Sub doReportMenuClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        PrintRecords("Print_Employee", "A.retire=1", sender.ToString, GetType(frmShowEmployee), "A.name", "like", txtFind.Text)
     End Sub
 End Class

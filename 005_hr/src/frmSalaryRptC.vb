@@ -1,8 +1,14 @@
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Public Class frmSalaryRptC
-    Inherits System.Windows.Forms.Form
 
-    Private Sub InitializeComponent()
-        Me.Text = "工资统计报表"
+    Private Sub frmSalaryRptC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        txtPeriodFm.Text = Format(Date.Now, "yyyyMM")
+        txtPeriodTo.Text = txtPeriodFm.Text
+        IniReportList(s_menu_print, "salaryc", AddressOf doReportMenuClick)
+    End Sub
+
+    Private Sub doReportMenuClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        pub_tmpValueArr(1) = txtPeriodFm.Text
+        pub_tmpValueArr(2) = txtPeriodTo.Text
+        PrintRecords("Print_Salary", "", sender.ToString, GetType(frmShowSalaryC), "A.period", ">=", txtPeriodFm.Text, "A.period", "<=", txtPeriodTo.Text)
     End Sub
 End Class

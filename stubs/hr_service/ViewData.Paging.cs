@@ -1,4 +1,4 @@
-// Stand-in for the maker's hr_service ViewData web service: the pages by item id and by group.
+// Stand-in for the maker's hr_service ViewData web service: the pages by item id (ViewData.GroupPage.cs: by group).
 using System;
 using System.Data;
 using System.Web.Services;
@@ -9,13 +9,6 @@ public partial class ViewData
     public DataSet GetPageDataSetByItemNoId(string UserId, string Password, string SQLStr, string TableStr, string WhereStr, DataSet CustWhereDs, string OrderKey, string PageNo, string pageSize)
     {
         return Page(UserId, Password, Db.Alias(TableStr) + ".itemnoid as itemnoid", SQLStr, TableStr, WhereStr, CustWhereDs, null, OrderKey, PageNo, pageSize);
-    }
-
-    // One page of the groups: IDKey of the group, then as a page by seqid.
-    [WebMethod]
-    public DataSet GetGroupPageDataSet(string UserId, string Password, string SQLStr, string TableStr, string WhereStr, DataSet CustWhereDs, string IDKey, string GroupKey, string OrderKey, string PageNo, string pageSize)
-    {
-        return Page(UserId, Password, IDKey + " as idkey", SQLStr, TableStr, WhereStr, CustWhereDs, GroupKey, OrderKey, PageNo, pageSize);
     }
 
     // One page: the id column, selitem (false), seq (row number over the order), then SQLStr.

@@ -64,6 +64,9 @@ insert into ReportFiles (fmName,RptName,seq) values
   ('accclient','accclient.rpt',1),
   ('accclienthis','accclienthis.rpt',1),
   ('bank','bank.rpt',1),
+  ('cardcnt','cardcnt.rpt',1),
+  ('checkin','checkin.rpt',1),
+  ('checkinc','checkinc.rpt',1),
   ('clientprice','clientprice.rpt',1),
   ('ecard','ecard.rpt',1),
   ('emp','emp.rpt',1),
@@ -71,6 +74,9 @@ insert into ReportFiles (fmName,RptName,seq) values
   ('empvacant','empvacant.rpt',1),
   ('monthlyacc','monthlyacc.rpt',1),
   ('monthlyonhand','monthlyonhand.rpt',1),
+  ('retire','retire.rpt',1),
+  ('salary','salary.rpt',1),
+  ('salaryc','salaryc.rpt',1),
   ('ship','ship.rpt',1),
   ('summary','summary.rpt',1);
 insert into acctype (code,typeid,type) values ('01','1','资产'),('02','2','负债'),('03','3','权益'),('04','4','成本'),('05','5','收入'),('06','6','费用');
