@@ -10,6 +10,11 @@ Public Class JoinTests
     Return Guid.NewGuid.ToString("N").Substring(0, len).ToUpper
   End Function
 
+  ''' <summary>A number of its own (the code takes empids for numbers).</summary>
+  Private Shared Function NewNo() As String
+    Return CStr(Guid.NewGuid.GetHashCode() And &H7FFFFFFF)
+  End Function
+
   ''' <summary>Adds the test's own rows (values in the order of cols) to a table of the server.</summary>
   Private Shared Sub AddRows(ByVal table As String, ByVal cols As String, ByVal ParamArray rows()() As String)
     Dim ds As New DataSet
@@ -20,12 +25,35 @@ Public Class JoinTests
     For Each r In rows
       t.Rows.Add(r)
     Next
-    Dim p As New InsertData With {.Url = "http://" & Setting("ServerName") & "/" & Setting("IISName") & "/insertdata.asmx"}
-    Assert.Equal("OK", p.InsertRecords("admin", "admin123", table, ds))
+    Dim p = Reflection.Assembly.LoadFrom(hr.pub_DllPath & "insertservice.dll").GetType("InsertData")
+    Assert.Equal("OK", p.GetMethod("InsertRecords").Invoke(Activator.CreateInstance(p), New Object() {"admin", "admin123", table, ds}))
   End Sub
 
   Private Shared Function Rows(ByVal table As String, ByVal fields As String, ByVal where As String) As DataRowCollection
     Return New hr.clsCommon().GetCustomerDs(table, fields, where, fields.Split(","c)(0)).Tables(0).Rows
+  End Function
+
+  ''' <summary>Two employees of dept and pos 01, retire 0 or 1; their empids.</summary>
+  Private Shared Function AddEmployees(ByVal name As String, Optional ByVal retire As String = "0") As String()
+    Dim ids = {NewNo(), NewNo()}
+    AddRows("employee", "empid,workno,name,deptcode,poscode,retire", {ids(0), ids(0), name & "甲", "01", "01", retire}, {ids(1), ids(1), name & "乙", "01", "01", retire})
+    Return ids
+  End Function
+
+  ''' <summary>Prints the first report under menu; the viewer of type T it opens, or Nothing with a message.</summary>
+  Private Shared Function PrintFirst(Of T As Form)(ByVal menu As ToolStripMenuItem) As T
+    Dim before = Messages.Count
+    menu.DropDownItems(0).PerformClick()
+    Assert.True(Pump(Function() Application.OpenForms.OfType(Of T)().Any() OrElse Messages.Count > before))
+    Return Application.OpenForms.OfType(Of T)().FirstOrDefault()
+  End Function
+
+  ''' <summary>What the stand-in viewer shows: its header (file name, parameters) and its row count.</summary>
+  Private Shared Function Shown(ByVal viewer As Form) As Tuple(Of String, Integer)
+    Dim cv = viewer.Controls.Find("CV", True)(0)
+    Dim result = Tuple.Create(cv.Controls.OfType(Of Label)().First().Text, cv.Controls.OfType(Of DataGridView)().First().Rows.Count)
+    viewer.Dispose()
+    Return result
   End Function
 
   <Fact>
@@ -127,6 +155,164 @@ Public Class JoinTests
     Assert.Equal("螺母", found.Cast(Of DataRow).First(Function(r) r("itemno").ToString = ids(1))("descn"))
     f.Dispose()
     inv.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub J30_EmpRptShowsTheEmployeesFound()
+    Session.SignIn()
+    AnswerMessages()
+    Dim name = NewId(8)
+    AddEmployees(name)
+    Dim f As New hr.frmEmpRpt
+    f.Show()
+    f.txtFind.Text = name
+    Dim v = Shown(PrintFirst(Of hr.frmShowEmployee)(f.s_menu_print))
+    Assert.StartsWith(hr.pub_RptPath & "emp.rpt", v.Item1)
+    Assert.Equal(2, v.Item2)
+    f.txtFind.Text = name & "无"
+    Assert.Null(PrintFirst(Of hr.frmShowEmployee)(f.s_menu_print))
+    Assert.Equal("没有可打印的记录", Messages.Last())
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub J31_RetireRptShowsOnlyThoseWhoLeft()
+    Session.SignIn()
+    AnswerMessages()
+    Dim name = NewId(8)
+    AddEmployees(name, "1")
+    Dim f As New hr.frmRetireRpt
+    f.Show()
+    f.txtFind.Text = name
+    Dim v = Shown(PrintFirst(Of hr.frmShowEmployee)(f.s_menu_print))
+    Assert.StartsWith(hr.pub_RptPath & "retire.rpt", v.Item1)
+    Assert.Equal(2, v.Item2)
+    AddEmployees(name & "在")
+    f.txtFind.Text = name & "在"
+    Assert.Null(PrintFirst(Of hr.frmShowEmployee)(f.s_menu_print))
+    Assert.Equal("没有可打印的记录", Messages.Last())
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub J43_CardCntRptShowsTheSwipesAndTheShiftsOfTheDays()
+    Session.SignIn()
+    AnswerMessages()
+    Dim ids = AddEmployees(NewId(8))
+    Dim day = New Date(1990, 1, 1).AddDays(New Random().Next(10000))
+    Dim d = Format(day, "yyyy-MM-dd")
+    AddRows("ecard", "empid,cardtime", {ids(0), d & " 08:00:00"}, {ids(1), d & " 08:01:00"}, {ids(0), d & " 17:30:00"})
+    AddRows("cardcnt", "empid,carddate,timename", {ids(0), d, "白班"}, {ids(1), d, "白班"})
+    Dim f As New hr.frmCardCntRpt
+    f.Show()
+    f.txtDateFm.Value = day
+    f.txtDateTo.Value = day
+    Assert.Equal(3, Shown(PrintFirst(Of hr.frmShowCard)(f.s_menu_print)).Item2)
+    Assert.Equal(2, Shown(PrintFirst(Of hr.frmShowCardCnt)(f.s_menu_cardcnt)).Item2)
+    ' A range that ends before it starts holds nothing.
+    f.txtDateFm.Value = day.AddDays(1)
+    Assert.Null(PrintFirst(Of hr.frmShowCard)(f.s_menu_print))
+    Assert.Equal("没有可打印的记录", Messages.Last())
+    f.Dispose()
+  End Sub
+
+  ''' <summary>Two employees' salary rows (attendance and pay) in a period of the test's own; the period.</summary>
+  Private Shared Function AddSalaries() As String
+    Dim ids = AddEmployees(NewId(8))
+    Dim y = CStr(2100 + New Random().Next(800))
+    AddRows("salary", "empid,salyear,salmonth,deptcode,workno,name,workday,basicsalaryA", {ids(0), y, "3", "01", ids(0), "甲", "22", "3000"}, {ids(1), y, "3", "01", ids(1), "乙", "21", "3200"})
+    Return y & "03"
+  End Function
+
+  Private Shared Sub PrintPeriod(Of T As Form)(ByVal f As hr.frmRpt, ByVal period As String, ByVal withPeriod As Boolean)
+    f.Show()
+    f.Controls("txtPeriodFm").Text = period
+    f.Controls("txtPeriodTo").Text = period
+    Dim v = Shown(PrintFirst(Of T)(f.s_menu_print))
+    Assert.Equal(2, v.Item2)
+    Assert.Equal(withPeriod, v.Item1.Contains("periodfm = " & period))
+  End Sub
+
+  <Fact>
+  Public Sub J48_CheckinReportsShowTheMonthsAttendance()
+    Session.SignIn()
+    AnswerMessages()
+    Dim period = AddSalaries()
+    Dim f1 As New hr.frmCheckinRpt
+    PrintPeriod(Of hr.frmShowCheckIn)(f1, period, False)
+    f1.Dispose()
+    Dim f As New hr.frmCheckinRptC
+    PrintPeriod(Of hr.frmShowCheckinC)(f, period, True)
+    ' Months from later to earlier hold nothing.
+    f.txtPeriodFm.Text = CStr(CInt(period) + 1)
+    Assert.Null(PrintFirst(Of hr.frmShowCheckinC)(f.s_menu_print))
+    Assert.Equal("没有可打印的记录", Messages.Last())
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub J54_SalaryReportsShowTheMonthsPay()
+    Session.SignIn()
+    AnswerMessages()
+    Dim period = AddSalaries()
+    Dim f1 As New hr.frmSalaryRpt
+    PrintPeriod(Of hr.frmShowSalary)(f1, period, False)
+    f1.Dispose()
+    Dim f As New hr.frmSalaryRptC
+    PrintPeriod(Of hr.frmShowSalaryC)(f, period, True)
+    f.txtPeriodTo.Text = CStr(CInt(period) - 1)
+    Assert.Null(PrintFirst(Of hr.frmShowSalaryC)(f.s_menu_print))
+    Assert.Equal("没有可打印的记录", Messages.Last())
+    f.Dispose()
+  End Sub
+
+  ''' <summary>frmCardCnt on an employee with two swipes on day: the frmCardCntDt it opens, its list loaded.</summary>
+  Private Shared Function OpenCardCntDt(ByVal day As Date) As hr.frmCardCntDt
+    Dim ids = AddEmployees(NewId(8))
+    AddRows("ecard", "empid,cardtime", {ids(0), Format(day, "yyyy-MM-dd") & " 08:00:00"}, {ids(0), Format(day, "yyyy-MM-dd") & " 17:30:00"})
+    Dim f As New hr.frmCardCnt
+    f.Show()
+    f.txtDate.Value = day
+    f.empGV.CurrentCell = f.empGV.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString = ids(0)).Cells(0)
+    f.btnOpen.PerformClick()
+    Dim dt = Application.OpenForms.OfType(Of hr.frmCardCntDt)().Last()
+    Assert.True(Pump(Function() dt.GV2.Rows.Count = 2))
+    f.Dispose()
+    Return dt
+  End Function
+
+  <Fact>
+  Public Sub J37_CardCntOpensTheEmployeesSwipes()
+    Session.SignIn()
+    AnswerMessages()
+    Dim dt = OpenCardCntDt(New Date(1990, 1, 1).AddDays(New Random().Next(10000)))
+    Assert.EndsWith("甲", dt.lblName.Text)
+    dt.Dispose()
+    Dim f As New hr.frmCardCnt
+    f.Show()
+    f.empGV.CurrentCell = Nothing
+    f.btnOpen.PerformClick()
+    Assert.Equal("请选择员工", Messages.Last())
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub J35_CardCntDtSavesTheDaysShift()
+    Session.SignIn()
+    AnswerMessages()
+    Dim day = New Date(1990, 1, 1).AddDays(New Random().Next(10000))
+    Dim dt = OpenCardCntDt(day)
+    dt.TabControl1.SelectedTab = dt.TabPage2
+    dt.txtTimeName.Text = "白班"
+    dt.txtTimeFm.Text = "08:00"
+    dt.txtTimeTo.Text = "08:00"
+    dt.btnSave.PerformClick()
+    Assert.Equal("上班有效期时间不能相同", Messages.Last())
+    dt.txtTimeTo.Text = "17:00"
+    dt.btnSave.PerformClick()
+    Assert.Equal(Format(day, "yyyy-MM-dd") & " 排班内容已更新", Messages.Last())
+    Assert.NotEmpty(Rows("cardcnt", "timefm,timeto", "carddate='" & Format(day, "yyyy-MM-dd") & "' and timeto='17:00'"))
+    dt.Dispose()
   End Sub
 
 End Class
