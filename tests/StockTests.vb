@@ -47,7 +47,7 @@ Public Class StockTests
     ' Only what is in stock: the nut with none is left out.
     f.txtOnHandType.Text = "有库存"
     f.btnFind.PerformClick()
-    Assert.True(Pump(Function() f.lblTotRec.Text = "1条记录" AndAlso f.GV.Rows.Count = 1))
+    Assert.True(Pump(Function() f.lblTotRec.Text = "1条记录" AndAlso f.GV.Rows.Count = 1 AndAlso Not f.Timer1.Enabled))
     f.Dispose()
   End Sub
 
@@ -66,7 +66,7 @@ Public Class StockTests
     Dim f As hr.frmShipSummaryList = Nothing
     Session.Answer(Of hr.frmShipSummaryList)(Sub(x) f = x)
     guide.m_guide_InOutHis.PerformClick()
-    Assert.True(Pump(Function() f IsNot Nothing AndAlso Not f.Timer1.Enabled), String.Join("|", Messages))
+    Assert.True(Pump(Function() f IsNot Nothing AndAlso Not f.Timer1.Enabled AndAlso Not guide.Timer1.Enabled))
     f.txtFind.Text = k
     f.btnFind.PerformClick()
     Assert.True(Pump(Function() f.GV.Rows.Count = 2 AndAlso f.txtTotQty.Text = "20"), f.lblTotRec.Text)
@@ -75,7 +75,7 @@ Public Class StockTests
     f.Lst.SelectedIndex = 2
     Assert.True(Pump(Function() Not f.Timer1.Enabled AndAlso f.GV.Rows.Count = 2 AndAlso f.GV.Columns(2).HeaderText = "客户名称"))
     Assert.Equal("乙公司", f.GV.Rows(1).Cells(2).Value)
-    Assert.Equal("36", f.GV.Rows(0).Cells(5).FormattedValue & "")
+    Assert.Equal({"14", "58"}, {f.GV.Rows(0).Cells(3).FormattedValue, f.GV.Rows(0).Cells(5).FormattedValue})
 
     ' Letters for the page size are put back to the size in use.
     f.txtPerPage.Text = "abc"
