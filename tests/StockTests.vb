@@ -15,8 +15,7 @@ Public Class StockTests
     For Each r In rows
       t.Rows.Add(r)
     Next
-    Dim p As New InsertData With {.Url = "http://" & Setting("ServerName") & "/" & Setting("IISName") & "/insertdata.asmx"}
-    Assert.Equal("OK", p.InsertRecords("admin", "admin123", table, ds))
+    Assert.Equal("OK", Service("insertservice.dll", "InsertData").InsertRecords(hr.pub_UserName, hr.pub_Password, table, ds))
   End Sub
 
   <Fact>
@@ -44,10 +43,29 @@ Public Class StockTests
     Assert.True(Pump(Function() f.txtTotInOutRec.Text = "3"))
     Assert.Equal({"60", "30"}, {f.txtTotInQtys.Text, f.txtTotOutQtys.Text})
 
+    ' A date that is no date is cleared; a real one narrows the records.
+    f.txtDateFm.Text = "2024-13-45"
+    f.ActiveControl = f.txtDateFm
+    f.ActiveControl = f.txtDateTo
+    Assert.Equal("", f.txtDateFm.Text)
+    f.txtDateFm.Text = "2024-03-04"
+    f.btnFindDt.PerformClick()
+    Assert.True(Pump(Function() f.txtTotInOutRec.Text = "2"))
+
     ' Only what is in stock: the nut with none is left out.
     f.txtOnHandType.Text = "有库存"
     f.btnFind.PerformClick()
     Assert.True(Pump(Function() f.lblTotRec.Text = "1条记录" AndAlso f.GV.Rows.Count = 1 AndAlso Not f.Timer1.Enabled))
+
+    ' The ticked row gets its storage location (设置卡位).
+    f.GV.Rows(0).Cells(1).Value = True
+    Session.Answer(Of hr.frmStrLocEdit)(Sub(d)
+                                          d.txtStrLoc.Text = "A-01"
+                                          d.btnSave.PerformClick()
+                                        End Sub)
+    f.s_menu_SetLoc.PerformClick()
+    f.btnFind.PerformClick()
+    Assert.True(Pump(Function() f.GV.Rows.Count = 1 AndAlso "A-01".Equals(f.GV.Rows(0).Cells(9).Value) AndAlso Not f.Timer1.Enabled))
     f.Dispose()
   End Sub
 
