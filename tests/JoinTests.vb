@@ -25,8 +25,7 @@ Public Class JoinTests
     For Each r In rows
       t.Rows.Add(r)
     Next
-    Dim p = Reflection.Assembly.LoadFrom(hr.pub_DllPath & "insertservice.dll").GetType("InsertData")
-    Assert.Equal("OK", p.GetMethod("InsertRecords").Invoke(Activator.CreateInstance(p), New Object() {"admin", "admin123", table, ds}))
+    Assert.Equal("OK", Service("insertservice.dll", "InsertData").InsertRecords(hr.pub_UserName, hr.pub_Password, table, ds))
   End Sub
 
   Private Shared Function Rows(ByVal table As String, ByVal fields As String, ByVal where As String) As DataRowCollection
