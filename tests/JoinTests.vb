@@ -60,9 +60,9 @@ Public Class JoinTests
     Session.SignIn()
     AnswerMessages()
     If Not File.Exists(hr.pub_DllPath & "nettongservice.dll") Then
-      ' Nothing in the program builds this proxy yet: frmMainMenu's RefreshNetTongService is empty.
+      ' The main menu builds this proxy on Saturdays only (RefreshNetTongService); built here as it does.
       Dim web As New hr.clsWebReferences2 With {.set_m_serverName1 = Setting("ServerName"), .set_m_IISName1 = Setting("IISName"),
-        .set_m_asmxName1 = "service.asmx", .set_m_dllName1 = "nettongservice.dll", .set_m_ThreadId = New hr.clsCommon().GetEmptyThreadLine()}
+        .set_m_asmxName1 = "service.asmx", .set_m_dllName1 = hr.pub_DllPath & "nettongservice.dll", .set_m_ThreadId = New hr.clsCommon().GetEmptyThreadLine()}
       web.ProcessCreateWebReferences()
       hr.ThreadIsLock(CInt(web.set_m_ThreadId)) = False
     End If
@@ -312,6 +312,82 @@ Public Class JoinTests
     Assert.Equal(Format(day, "yyyy-MM-dd") & " 排班内容已更新", Messages.Last())
     Assert.NotEmpty(Rows("cardcnt", "timefm,timeto", "carddate='" & Format(day, "yyyy-MM-dd") & "' and timeto='17:00'"))
     dt.Dispose()
+  End Sub
+
+  ''' <summary>frmShipList opens frmShipAdd on a new note.</summary>
+  Private Shared Function OpenShip() As hr.frmShipAdd
+    Dim f As New hr.frmShipList
+    f.Show()
+    f.btnOpen.PerformClick()
+    f.Dispose()
+    Dim sa = Application.OpenForms.OfType(Of hr.frmShipAdd)().Last()
+    ' The note's (empty) lines are loaded when saving is offered.
+    Pump(Function() sa.s_menu_save.Enabled)
+    Return sa
+  End Function
+
+  ''' <summary>Runs a menu item of frmShipAdd once it is enabled, and waits for the message it ends with.</summary>
+  Private Shared Sub Run(ByVal item As ToolStripMenuItem, ByVal msg As String)
+    Dim before = Messages.Count
+    Pump(Function() item.Enabled)
+    item.PerformClick()
+    Assert.True(Pump(Function() Messages.Skip(before).Contains(msg)), String.Join("|", Messages.Skip(before)))
+  End Sub
+
+  <Fact>
+  Public Sub J77_ShipListOpensDeliveryNotesToAddBrowseApproveAndDelete()
+    Session.SignIn()
+    AnswerMessages()
+    Dim code = NewId(8), items = {NewId(10), NewId(10)}
+    AddRows("client", "code,shortname", {code, "客" & code})
+    AddRows("inventory", "itemno,descn,unit,retailb", {items(0), "螺丝", "个", "1.5"}, {items(1), "螺母", "个", "0.8"})
+    Dim pick = ""
+    Answer(Of hr.frmShipAddEdit)(Sub(d)
+                                   d.txtFind.Text = pick
+                                   d.btnFind.PerformClick()
+                                   d.txtQty.Text = "10"
+                                   d.btnOK.PerformClick()
+                                 End Sub)
+    Dim sa As hr.frmShipAdd = Nothing
+    For n = 1 To 2
+      If sa IsNot Nothing Then sa.Dispose()
+      sa = OpenShip()
+      ' Leaving the client box looks the client up; an unknown one is refused.
+      For Each c In If(n = 2, {"无" & code, code}, {code})
+        sa.txtCode.Text = c
+        GetType(Control).GetMethod("OnValidated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sa.txtCode, {EventArgs.Empty})
+      Next
+      If n = 2 Then Assert.Contains("客户编号:无" & code & "  不存在！", Messages)
+      For Each it In items
+        pick = it
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sa.GV, {New DataGridViewCellEventArgs(1, sa.GV.NewRowIndex)})
+      Next
+      Run(sa.s_menu_save, "送货单已保存")
+    Next
+    Dim notes = Rows("ship", "shipno,seqid", "code='" & code & "'")
+    Assert.Equal(2, notes.Count)
+    Assert.Equal(4, Rows("ship_s", "itemno,qty", "shipno in ('" & notes(0)(0) & "','" & notes(1)(0) & "') and qty=10").Count)
+    Run(sa.s_menu_del, "送货单已删除")
+    notes = Rows("ship", "shipno,seqid", "code='" & code & "'")
+    Assert.Equal(1, notes.Count)
+    ' The day's notes are browsed to the one left.
+    Dim shipno = notes(0)(0).ToString
+    Pump(Function() sa.s_menu_add.Enabled)
+    sa.s_menu_top.PerformClick()
+    Pump(Function() sa.s_menu_add.Enabled)
+    Do Until sa.txtShipNo.Text = shipno OrElse Not sa.s_menu_next.Enabled
+      sa.s_menu_next.PerformClick()
+      Pump(Function() sa.s_menu_add.Enabled)
+    Loop
+    Assert.Equal(shipno, sa.txtShipNo.Text)
+    Run(sa.s_menu_approve, "送货单已批核")
+    Run(sa.s_menu_reapprove, "送货单已复核")
+    ' An approved note can't be deleted.
+    Pump(Function() sa.s_menu_add.Enabled)
+    Assert.False(sa.s_menu_del.Enabled)
+    Dim note = Rows("ship", "approve,reapprove", "shipno='" & shipno & "'")(0)
+    Assert.True(CBool(note("approve")) And CBool(note("reapprove")))
+    sa.Dispose()
   End Sub
 
 End Class

@@ -4,27 +4,12 @@ Partial Class frmShipList
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.shipGV = New System.Windows.Forms.DataGridView
         Me.btnOpen = New System.Windows.Forms.Button
-        CType(Me.shipGV, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
-        '
-        'shipGV
-        '
-        Me.shipGV.AllowUserToAddRows = False
-        Me.shipGV.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.shipGV.Location = New System.Drawing.Point(12, 44)
-        Me.shipGV.MultiSelect = False
-        Me.shipGV.Name = "shipGV"
-        Me.shipGV.ReadOnly = True
-        Me.shipGV.RowTemplate.Height = 23
-        Me.shipGV.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.shipGV.Size = New System.Drawing.Size(460, 300)
-        Me.shipGV.TabIndex = 1
         '
         'btnOpen
         '
-        Me.btnOpen.Location = New System.Drawing.Point(12, 10)
+        Me.btnOpen.Location = New System.Drawing.Point(12, 12)
         Me.btnOpen.Name = "btnOpen"
         Me.btnOpen.Size = New System.Drawing.Size(100, 26)
         Me.btnOpen.TabIndex = 0
@@ -33,15 +18,12 @@ Partial Class frmShipList
         '
         'frmShipList
         '
-        Me.ClientSize = New System.Drawing.Size(484, 356)
+        Me.ClientSize = New System.Drawing.Size(300, 60)
         Me.Controls.Add(Me.btnOpen)
-        Me.Controls.Add(Me.shipGV)
         Me.Name = "frmShipList"
         Me.Text = "送货单管理"
-        CType(Me.shipGV, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents shipGV As System.Windows.Forms.DataGridView
     Friend WithEvents btnOpen As System.Windows.Forms.Button
 End Class
