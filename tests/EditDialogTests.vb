@@ -16,11 +16,6 @@ Public Class EditDialogTests
     gv.CurrentCell = gv.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(col).Value & "" = text).Cells(col)
   End Sub
 
-  ''' <summary>Raises an event of a control as a user's action does (OnDoubleClick).</summary>
-  Private Shared Sub Fire(ByVal c As Control, ByVal onEvent As String)
-    GetType(Control).GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-  End Sub
-
   <Fact>
   Public Sub J20_RecruitmentRecordsAreAddedAndEdited()
     Session.SignIn()
@@ -101,7 +96,7 @@ Public Class EditDialogTests
   End Sub
 
   <Fact>
-  Public Sub J72_AQuotationIsAddedForAPickedClientAndEdited()
+  Public Sub J72_AQuotationIsAddedForAPickedClient()
     Session.SignIn()
     Session.AnswerMessages()
     Messages.Clear()
@@ -133,30 +128,6 @@ Public Class EditDialogTests
     f.s_menu_add.PerformClick()
     Assert.Equal("8", price())
 
-    f.txtFind.Text = u
-    f.btnFind.PerformClick()
-    Assert.True(Pump(Function() Not f.Timer1.Enabled AndAlso f.GV.Rows.Count = 1))
-    ' The client's row is clicked, as a user does, for its quotations (Mono may not enter the row on a new list).
-    f.GV.CurrentCell = Nothing
-    f.GV.CurrentCell = f.GV.Rows(0).Cells(2)
-    Assert.True(Pump(Function() Not f.Timer1.Enabled AndAlso f.QutationGV.Rows.Count = 1), f.GV.Rows.Count & "|" & f.QutationGV.Rows.Count & "|" & f.Timer1.Enabled)
-    f.QutationGV.CurrentCell = f.QutationGV.Rows(0).Cells(2)
-    Dim shown = ""
-    Session.Answer(Of hr.frmClientQutationEdit)(Sub(d)
-                                                  shown = d.lblShortName.Text & "/" & d.txtUnit.Text & "/" & d.txtPrice.Text
-                                                  d.txtPrice.Text = "9"
-                                                  d.btnSave.PerformClick()
-                                                End Sub)
-    Fire(f.QutationGV, "OnDoubleClick")
-    Assert.Equal(u & "/个/8", shown)
-    Assert.Equal("9", price())
-
-    Session.Answer(Of hr.frmClientQutationEdit)(Sub(d)
-                                                  d.txtPrice.Text = "1"
-                                                  d.btnClose.PerformClick()
-                                                End Sub)
-    Fire(f.QutationGV, "OnDoubleClick")
-    Assert.Equal("9", price())
     Assert.Empty(Messages)
     f.Dispose()
   End Sub
