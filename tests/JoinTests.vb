@@ -152,6 +152,7 @@ Public Class JoinTests
     Dim found = Rows("inventory", "itemno,descn,retailb", "itemno in ('" & String.Join("','", ids) & "')")
     Assert.Equal(3, found.Count)
     Assert.Equal("螺母", found.Cast(Of DataRow).First(Function(r) r("itemno").ToString = ids(1))("descn"))
+    Pump(Function() f.btnImport.Enabled)
     f.Dispose()
     inv.Dispose()
   End Sub
