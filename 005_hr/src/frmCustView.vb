@@ -1,4 +1,3 @@
-Imports System.Reflection
 ''' <summary>
 ''' Edits the custom views (custview, with their columns in custview_s) of the list whose view table
 ''' id the caller puts in pub_tmpValue; pub_tmpId "1" means filter-header views, anything else the
@@ -13,8 +12,6 @@ Public Class frmCustView
     Dim FieldDs As New DataSet
     Dim DelIdList As New List(Of String)
     Dim IsReady As Boolean = False
-    Dim mUserId As String = pub_UserName
-    Dim mPassword As String = pub_Password
     Dim dftCustViewName As String = "默认视图"
 
     Private Sub frmCustView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -225,9 +222,7 @@ Public Class frmCustView
     ''' </summary>
     Private Function CallService(ByVal DllName As String, ByVal TypeName As String, ByVal Method As String, ByVal tbName As String, ByVal arg As Object) As String
         Try
-            Dim a As Assembly = Assembly.LoadFrom(pub_DllPath & DllName)
-            Dim t As Type = a.GetType(TypeName)
-            Return t.GetMethod(Method).Invoke(Activator.CreateInstance(t), New Object() {mUserId, mPassword, tbName, arg})
+            Return New clsCommon().CallService(DllName, TypeName, Method, tbName, arg)
         Catch ex As Exception
             Return ex.ToString
         End Try
