@@ -96,7 +96,7 @@ Public Class EditDialogTests
   End Sub
 
   <Fact>
-  Public Sub J72_AQuotationIsAddedForAPickedClient()
+  Public Sub J72_AQuotationIsAddedForAPickedClientAndEdited()
     Session.SignIn()
     Session.AnswerMessages()
     Messages.Clear()
@@ -127,6 +127,23 @@ Public Class EditDialogTests
       End Sub)))
     f.s_menu_add.PerformClick()
     Assert.Equal("8", price())
+
+    ' The client found, its quotation is opened by a double click and edited.
+    f.txtFind.Text = u
+    f.btnFind.PerformClick()
+    Assert.True(Pump(Function() Not f.Timer1.Enabled))
+    ' Clicking the client's row lists its quotations.
+    f.GV.CurrentCell = Nothing
+    f.GV.CurrentCell = f.GV.Rows(0).Cells(2)
+    Assert.True(Pump(Function() Not f.Timer1.Enabled AndAlso f.QutationGV.Rows.Count = 1))
+    Session.Answer(Of hr.frmClientQutationEdit)(Sub(d) d.BeginInvoke(New MethodInvoker(
+      Sub()
+        d.txtPrice.Text = "9"
+        d.btnSave.PerformClick()
+      End Sub)))
+    f.QutationGV.CurrentCell = f.QutationGV.Rows(0).Cells(2)
+    Raise(f.QutationGV, "OnDoubleClick")
+    Assert.Equal("9", price())
 
     Assert.Empty(Messages)
     f.Dispose()

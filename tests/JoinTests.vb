@@ -350,9 +350,16 @@ Public Class JoinTests
                                    d.btnOK.PerformClick()
                                  End Sub)
     Dim sa As hr.frmShipAdd = Nothing
+    ' A note's lines are loaded once the timer stops.
+    Dim loaded = Function() sa.s_menu_add.Enabled AndAlso Not sa.Timer1.Enabled
     For n = 1 To 2
-      If sa IsNot Nothing Then sa.Dispose()
-      sa = OpenShip()
+      If sa Is Nothing Then
+        sa = OpenShip()
+      Else
+        Pump(loaded)
+        sa.s_menu_add.PerformClick()
+        Pump(Function() sa.s_menu_save.Enabled AndAlso Not sa.Timer1.Enabled)
+      End If
       ' Leaving the client box looks the client up; an unknown one is refused.
       For Each c In If(n = 2, {"无" & code, code}, {code})
         sa.txtCode.Text = c
@@ -373,14 +380,22 @@ Public Class JoinTests
     Assert.Equal(1, notes.Count)
     ' The day's notes are browsed to the one left.
     Dim shipno = notes(0)(0).ToString
-    Pump(Function() sa.s_menu_add.Enabled)
+    ' Each note is browsed once its lines are loaded.
+    Pump(loaded)
     sa.s_menu_top.PerformClick()
-    Pump(Function() sa.s_menu_add.Enabled)
+    Pump(loaded)
     Do Until sa.txtShipNo.Text = shipno OrElse Not sa.s_menu_next.Enabled
       sa.s_menu_next.PerformClick()
-      Pump(Function() sa.s_menu_add.Enabled)
+      Pump(loaded)
     Loop
     Assert.Equal(shipno, sa.txtShipNo.Text)
+    ' Edited, the note keeps both its lines.
+    Assert.True(Pump(Function() sa.GV.Rows.Cast(Of DataGridViewRow).Count(Function(r) items.Contains(r.Cells(2).Value & "")) = 2))
+    sa.s_menu_edit.PerformClick()
+    sa.txtInvoice.Text = "F" & code
+    Run(sa.s_menu_save, "送货单已保存")
+    Assert.Equal(2, Rows("ship_s", "itemno", "shipno='" & shipno & "'").Count)
+    Assert.Single(Rows("ship", "seqid", "invoice='F" & code & "'"))
     Run(sa.s_menu_approve, "送货单已批核")
     Run(sa.s_menu_reapprove, "送货单已复核")
     ' An approved note can't be deleted.

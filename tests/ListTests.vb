@@ -153,7 +153,7 @@ Public Class ListTests
     SearchPageAndPrint(New hr.frmMonthlyOnhandList, u, names, "txtType", type)
   End Sub
 
-  <Fact(Skip:="Hangs under Mono in the full run: frmClientAdd, closed as a dialog, leaves frmClient disabled")>
+  <Fact>
   Public Sub J70ClientsAddedAreListed()
     SignIn()
     AnswerMessages()

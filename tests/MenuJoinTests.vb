@@ -300,6 +300,7 @@ Public Class MenuJoinTests
     Assert.Contains("费用支出记录已保存", Messages)
     Assert.Equal("380", Value("bank", "amount", "billno='" & w & "a'"))
     Assert.Equal("220", Value("bank", "amount", "billno='" & w & "b'"))
+    Assert.Equal(hr.pub_FullName, Value("bankinout", "chargeuser", "sbillno='" & w & "a'"))
     f.Dispose()
   End Sub
 

@@ -12,11 +12,13 @@ Public Module Session
   Private signedIn As Boolean
   Public ReadOnly Messages As New List(Of String)
   Private ReadOnly answers As New Dictionary(Of Type, Action(Of Form))
-  Private answerer As Timer
+  ' A timer ticks on the thread that started it, and xunit may run each test on another thread.
+  <ThreadStatic> Private answerer As Timer
   ''' <summary>The button a message box is closed with.</summary>
   Public MessageAnswer As DialogResult = DialogResult.Yes
 
   Public Sub SignIn()
+    AnswerMessages()
     If signedIn Then Return
     Dim dir = NewFolder()
     Directory.SetCurrentDirectory(dir)

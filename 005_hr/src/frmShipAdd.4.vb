@@ -346,12 +346,12 @@ Partial Public Class frmShipAdd
 
     ''' <summary>
     ''' Mono's grid, once its new row is entered, keeps that row being added across a new data source and
-    ''' then shows no new row again; before one is bound, the adding is cancelled on that row.
+    ''' then takes the last line for its new row; before one is bound, the edit and Mono's adding flag are ended.
     ''' </summary>
     Private Sub EndNewRow()
-        If GV.NewRowIndex < 0 Then Exit Sub
-        GV.CurrentCell = GV.Rows(GV.NewRowIndex).Cells(ItemColIdx)
-        GV.CancelEdit()
+        GV.EndEdit()
+        Dim adding = GetType(DataGridView).GetField("new_row_editing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        If adding IsNot Nothing Then adding.SetValue(GV, False)
     End Sub
 
     ''' <summary>

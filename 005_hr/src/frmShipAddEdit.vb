@@ -9,6 +9,8 @@ Public Class frmShipAddEdit
     Private Sub frmShipAddEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         mRow = CInt(Val(pub_tmpId & ""))
         mCode = pub_tmpValue & ""
+        ' Cleared once taken, so that the next form opened (frmClientAdd, frmBankInOutAdd) starts on a new record.
+        pub_tmpSeqId = ""
         Call GetItemList()
     End Sub
     Private Sub frmShipAddEdit_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed

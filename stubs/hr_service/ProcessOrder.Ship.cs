@@ -5,7 +5,7 @@ using Mono.Data.Sqlite;
 
 public partial class ProcessOrder
 {
-    // Head "ship" and lines "ship_s" (by item number; the lines replace the note's old ones). A new note's number, when
+    // Head "ship" and lines "ship_s" (keyed by itemnoid, tied to the note by its seqid; the lines replace the note's old ones). A new note's number, when
     // not typed, is SH, the day and 3 digits; an approved note can't change. Answers "OK:" and the note's number.
     static string SaveShip(SqliteConnection c, string user, bool addMode, DataRow h, DataSet dtDs)
     {
@@ -39,11 +39,13 @@ public partial class ProcessOrder
         foreach (DataRow r in dtDs.Tables[0].Rows)
         {
             var l = Db.Row(r);
-            l["itemnoid"] = Db.Value(c, "select seqid from inventory where itemno=@p0", l["itemno"] + "") ?? throw new Exception("找不到商品: " + l["itemno"]);
+            if (Db.Value(c, "select seqid from inventory where itemno=@p0", l["itemno"] + "") == null) throw new Exception("找不到商品: " + l["itemno"]);
+            l.Remove("itemnoid");
             l["shipno"] = no;
             l["seq"] = ++seq;
             Db.Write(c, "ship_s", l);
         }
+        Db.Exec(c, "update ship_s set seqid=(select seqid from ship where shipno=@p0) where shipno=@p0", no);
         return "OK:" + no;
     }
 }

@@ -115,7 +115,7 @@ create table ship (seqid integer primary key, shipno text unique, shipdate datet
   tel text, recloc text, strid text, carno text, paymode text, coin text, rate float default 1, remk text, totqty float default 0, totamount float default 0,
   disamount float default 0, totgain float default 0, approve bit not null default 0, appuser text, reapprove bit not null default 0, reappuser text,
   idate datetime, username text);
-create table ship_s (seqid integer primary key, itemnoid integer, shipno text, seq integer default 0, itemno text, descn text, qty float default 0,
+create table ship_s (itemnoid integer primary key, seqid integer, shipno text, seq integer default 0, itemno text, descn text, qty float default 0,
   rejqty float default 0, unit text, price float default 0, lastprice float default 0, discount float default 100, amount float default 0,
   purprice float default 0, gain float default 0, remks text);
 create table inventory_matchitem (seqid integer primary key, itemno text, matchitemno text, issameitem bit not null default 0);
