@@ -101,13 +101,14 @@ Public Class EditDialogTests
     Session.AnswerMessages()
     Messages.Clear()
     Dim u = "Q" & Guid.NewGuid().ToString("N").Substring(0, 8), c As New hr.clsCommon
-    Assert.True(c.SaveRecord("client", c.RecordDs("client", "code,shortname,coname,areacode,clienttype", u, u, u, "01", "经销商"), True))
     Assert.True(c.SaveRecord("inventory", c.RecordDs("inventory", "itemno,descn,unit,units", u, u, "个", "箱"), True))
     Assert.True(c.SaveRecord("invcost", c.RecordDs("invcost", "itemno,unit,price", u, "个", "5"), True))
     Dim price = Function() Held("clientprice", "price", "code='" & u & "' and itemno='" & u & "' and unit='个'")
     Dim f As New hr.frmClientQutation
     f.Show()
     Assert.True(Pump(Function() Not f.Timer1.Enabled))
+    ' Added once the list is in, the client is not the one whose quotations the list shows first.
+    Assert.True(c.SaveRecord("client", c.RecordDs("client", "code,shortname,coname,areacode,clienttype", u, u, u, "01", "经销商"), True))
 
     ' The client is picked in frmSelectClient once its list is in, as a user does.
     Session.Answer(Of hr.frmSelectClient)(Sub(s) s.BeginInvoke(New MethodInvoker(
