@@ -452,8 +452,7 @@ Partial Public Class frmCardCntDt
             DayCode(txtSun.Text), Val(txtMaxWorkDay1.Text), Val(txtMaxWorkDay2.Text))
         Dim Result As String = ""
         Try
-            Dim UpdateType As Type = [Assembly].LoadFrom(pub_DllPath & "updateservice.dll").GetType("UpdateData")
-            Result = UpdateType.GetMethod("UpdateRecords").Invoke(Activator.CreateInstance(UpdateType), New Object() {pub_UserName, pub_Password, TbName, Ds})
+            Result = MyCommon.CallService("updateservice.dll", "UpdateData", "UpdateRecords", TbName, Ds)
         Catch ex As Exception
             Result = ex.ToString
         End Try

@@ -151,21 +151,10 @@ Partial Public Class frmEmployeeAdd
         row("picname") = mpicName
         row("seqid") = mSeqId
         tb.Rows.Add(row)
-        Dim ErrMsg As String = ""
-        Try
-            ' No seqid is a new employee (InsertRecords), else the record is updated.
-            Dim svc As String = IIf(Len(mSeqId) = 0, "Insert", "Update")
-            Dim a As Reflection.Assembly = Reflection.Assembly.LoadFrom(pub_DllPath & LCase(svc) & "service.dll")
-            Dim t As Type = a.GetType(svc & "Data")
-            ErrMsg = t.GetMethod(svc & "Records").Invoke(Activator.CreateInstance(t), New Object() {mUserId, mPassword, "employee", ds})
-        Catch ex As Exception
-            ErrMsg = ex.ToString
-        End Try
-        If Mid(ErrMsg, 1, 2) = "OK" Then
+        ' No seqid is a new employee (InsertRecords), else the record is updated.
+        If New clsCommon().SaveRecord("employee", ds, Len(mSeqId) = 0) Then
             MsgBox("员工档案已保存", MsgBoxStyle.Information, "信息提示")
             Dispose()
-        Else
-            MsgBox(ErrMsg, MsgBoxStyle.Information, "信息提示")
         End If
     End Sub
 

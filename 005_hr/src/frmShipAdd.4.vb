@@ -144,8 +144,7 @@ Partial Public Class frmShipAdd
     Private Sub DeleteOrder()
         If MsgBox("确定删除送货单" & CurrentShipNo & "吗?", MsgBoxStyle.YesNo, "信息提示") = MsgBoxResult.No Then Exit Sub
         Try
-            Dim t As Type = Reflection.Assembly.LoadFrom(pub_DllPath & "deleteservice.dll").GetType("DeleteData")
-            Dim retStr As String = t.GetMethod("DeleteFormOrder").Invoke(Activator.CreateInstance(t), New Object() {mUserid, mpassword, "ship", CurrentSeqId & ":"})
+            Dim retStr As String = New clsCommon().CallService("deleteservice.dll", "DeleteData", "DeleteFormOrder", "ship", CurrentSeqId & ":")
             If retStr = "OK" Then
                 MsgBox("送货单已删除", MsgBoxStyle.Information, "信息提示")
                 GetHeaderDs()
@@ -198,8 +197,7 @@ Partial Public Class frmShipAdd
         Dim TH As New System.Threading.Thread(Sub()
                                                   Dim ret As String
                                                   Try
-                                                      Dim t As Type = Reflection.Assembly.LoadFrom(pub_DllPath & "reapproveservice.dll").GetType("ReApproveData")
-                                                      ret = t.GetMethod("ReApproveFormOrder").Invoke(Activator.CreateInstance(t), New Object() {mUserid, mpassword, "ship", mOdrStr})
+                                                      ret = New clsCommon().CallService("reapproveservice.dll", "ReApproveData", "ReApproveFormOrder", "ship", mOdrStr)
                                                   Catch ex As Exception
                                                       ret = ex.ToString
                                                   End Try

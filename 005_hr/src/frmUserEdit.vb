@@ -1,4 +1,3 @@
-Imports System.Reflection
 ''' <summary>
 ''' Adds or edits one user (table pw). frmRoleRight.NowUserName names the user to edit, empty for a
 ''' new one, which starts in the role selected in frmRoleRight (TagCode). The caller reloads its
@@ -7,8 +6,6 @@ Imports System.Reflection
 Public Class frmUserEdit
     Dim CurrentSeqid As String = ""
     Dim oldUserName As String = ""
-    Dim mUserId As String = pub_UserName
-    Dim mPassword As String = pub_Password
 
     Private Sub frmUserEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim TempClass As New clsProcessTree
@@ -83,21 +80,7 @@ Public Class frmUserEdit
         tb.Columns.Add("canuse", GetType(Boolean))
         tb.Rows.Add(mUserName, txtPassword.Text, cboEmp.SelectedValue, cboRole.SelectedValue, mRoleCode, CurrentSeqid, chkCanUse.Checked)
 
-        Dim ErrMsg As String = ""
-        Try
-            Dim s, tName, mName As String
-            If Len(CurrentSeqid) = 0 Then
-                s = "insertservice.dll" : tName = "InsertData" : mName = "InsertRecords"
-            Else
-                s = "updateservice.dll" : tName = "UpdateData" : mName = "UpdateRecords"
-            End If
-            Dim a As Assembly = Assembly.LoadFrom(pub_DllPath & s)
-            Dim t As Type = a.GetType(tName)
-            ErrMsg = t.GetMethod(mName).Invoke(Activator.CreateInstance(t), New Object() {mUserId, mPassword, "pw", DsUser})
-        Catch ex As Exception
-            ErrMsg = ex.ToString
-        End Try
-        If Mid(ErrMsg, 1, 2) = "OK" Then
+        If New clsCommon().SaveRecord("pw", DsUser, Len(CurrentSeqid) = 0) Then
             ' Editing one's own account changes the name and password the next calls sign with.
             If LCase(oldUserName) = LCase(pub_UserName) Then
                 pub_UserName = mUserName
@@ -105,8 +88,6 @@ Public Class frmUserEdit
             End If
             MsgBox("用户资料已保存", MsgBoxStyle.Information, "信息提示")
             Me.Close()
-        Else
-            MsgBox(ErrMsg, MsgBoxStyle.Information, "信息提示")
         End If
     End Sub
 
