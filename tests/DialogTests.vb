@@ -161,7 +161,9 @@ Public Class DialogTests
                                         d.chkCanUse.Checked = False
                                         d.btnSave.PerformClick()
                                       End Sub)
-    GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.dgUser, {New DataGridViewCellEventArgs(1, i)})
+    ' The user's row is clicked, then 编辑用户: the dialog opens that user, not the row left before.
+    f.dgUser.CurrentCell = f.dgUser.Rows(i).Cells(1)
+    f.btnEditUser.PerformClick()
     Assert.Equal(t, shown)
     Dim pw = Row("pw", "password,canuse", "username='" & t & "'")
     Assert.Equal("pw2", pw("password"))

@@ -15,8 +15,11 @@ Public Class EmployeeTests
     tb.Rows.Add(tag & "1", "甲" & tag, "01", "01", "2024-01-01")
     tb.Rows.Add(tag & "2", "乙" & tag, "01", "01", "2024-01-01")
     Assert.Equal("OK", Service("insertservice.dll", "InsertData").InsertRecords(hr.pub_UserName, hr.pub_Password, "employee", ds))
-    Dim photo = Path.Combine(Path.GetTempPath(), tag & ".png")
-    Using bmp As New Drawing.Bitmap(30, 40) : bmp.Save(photo, Drawing.Imaging.ImageFormat.Png) : End Using
+    Dim photo = Path.Combine(Path.GetTempPath(), tag & ".jpg")
+    Using bmp As New Drawing.Bitmap(30, 40)
+      Drawing.Graphics.FromImage(bmp).Clear(Drawing.Color.Blue)
+      bmp.Save(photo, Drawing.Imaging.ImageFormat.Jpeg)
+    End Using
 
     Dim list As New hr.frmCompactList
     list.Show()
@@ -26,7 +29,7 @@ Public Class EmployeeTests
     list.GV.CurrentCell = list.GV.Rows(1).Cells(4)
 
     ' The clicks are queued (BeginInvoke) so that the dialogs they open run in the employee form's loop, where they are answered.
-    Dim shown As String = Nothing, photoShown As Boolean
+    Dim shown As String = Nothing, photoShown As Boolean, enabledAfterPhoto As Boolean
     Session.Answer(Of hr.frmEmployeeAdd)(
       Sub(f)
         shown = f.txtName.Text
@@ -43,20 +46,31 @@ Public Class EmployeeTests
                       End Sub)
         Session.Answer(Of hr.frmShowPic)(Sub(p)
                                            photoShown = Pump(Function() p.pic.Image IsNot Nothing AndAlso p.pic.Image.Size = New Drawing.Size(30, 40), 10)
-                                           p.Close()
-                                           f.BeginInvoke(Sub() f.btnSave.PerformClick())
+                                           ' The photo is on the screen, not only loaded.
+                                           p.pic.Refresh()
+                                           Using shot As New Drawing.Bitmap(1, 1)
+                                             Drawing.Graphics.FromImage(shot).CopyFromScreen(p.pic.PointToScreen(New Drawing.Point(15, 20)), Drawing.Point.Empty, New Drawing.Size(1, 1))
+                                             photoShown = photoShown AndAlso shot.GetPixel(0, 0).B > 200 AndAlso shot.GetPixel(0, 0).R < 60
+                                           End Using
+                                           p.btnClose.PerformClick()
+                                           f.BeginInvoke(Sub()
+                                                           enabledAfterPhoto = f.Enabled
+                                                           f.btnSave.PerformClick()
+                                                         End Sub)
                                          End Sub)
       End Sub)
     AnswerFileDialog(photo)
     Raise(list.GV, "OnDoubleClick")
+    Assert.True(list.Enabled, "the list stays disabled after the employee record is saved")
     list.Dispose()
 
     Assert.Equal("乙" & tag, shown)
     Assert.Contains("工号" & tag & "1已存在!", Messages)
     Assert.True(photoShown)
+    Assert.True(enabledAfterPhoto, "the employee record stays disabled after the photo is closed")
     Dim saved = New hr.clsCommon().GetCustomerDs2("employee", "tel,picname", "workno='" & tag & "2'").Tables(0).Rows(0)
     Assert.Equal("13800000000", saved("tel"))
-    Assert.EndsWith(".png", saved("picname"))
+    Assert.EndsWith(".jpg", saved("picname"))
   End Sub
 
   Private Sub Raise(ByVal c As Control, ByVal onEvent As String)

@@ -327,11 +327,12 @@ Public Class MenuJoinTests
     Session.Answer(Of hr.frmClientPaymentListDt)(Sub(d)
                                                    Pump(Function() Not d.Timer1.Enabled)
                                                    total = d.GV.Rows.Count & ":" & d.txtTotAccRec.Text
-                                                   d.Close()
+                                                   d.btnClose.PerformClick()
                                                  End Sub)
     f.GV.CurrentCell = RowOf(f.GV, "凭证单号", w & "1").Cells(3)
     f.t_menu_file_dt.PerformClick()
     Assert.Equal("2:100", total)
+    Assert.True(f.Enabled, "the list stays disabled after its bill's lines are closed")
 
     RowOf(f.GV, "凭证单号", w & "2").Cells(1).Value = True
     f.t_menu_File_del.PerformClick()
@@ -432,11 +433,12 @@ Public Class MenuJoinTests
     Session.Answer(Of hr.frmClientPayListDt)(Sub(d)
                                                Pump(Function() Not d.Timer1.Enabled)
                                                lines = d.GV.Rows.Count
-                                               d.Close()
+                                               d.btnClose.PerformClick()
                                              End Sub)
     f.GV.CurrentCell = RowOf(f.GV, "摘要内容", "货款").Cells("发生日期")
     f.t_menu_File_edit.PerformClick()
     Assert.Equal(2, lines)
+    Assert.True(f.Enabled, "the list stays disabled after its bill's lines are closed")
     Assert.Equal({"公司" & w, "公司" & w}, Print(f.s_menu_print).Rows.Cast(Of DataRow).Select(Function(r) r("coname")))
 
     Session.Answer(Of hr.frmClientPay)(Sub(d)
@@ -469,11 +471,12 @@ Public Class MenuJoinTests
     Session.Answer(Of hr.frmClientRecListDt)(Sub(d)
                                                Pump(Function() Not d.Timer1.Enabled)
                                                lines = String.Join(",", d.GV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("商品名称").Value))
-                                               d.Close()
+                                               d.btnClose.PerformClick()
                                              End Sub)
     f.GV.CurrentCell = RowOf(f.GV, "摘要内容", "货款").Cells("发生日期")
     f.t_menu_File_edit.PerformClick()
     Assert.Equal("甲", lines)
+    Assert.True(f.Enabled, "the list stays disabled after its bill's lines are closed")
     Session.Answer(Of hr.frmClientRec)(Sub(d)
                                          d.txtAmount.Text = "210"
                                          d.btnSave.PerformClick()

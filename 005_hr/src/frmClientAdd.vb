@@ -314,7 +314,7 @@ Public Class frmClientAdd
         DsClient = Nothing
         ' A successful update closes the form. A failed update leaves it open for correction.
         If Not IsNewRec And b Then
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
     Private Sub ClearValue()

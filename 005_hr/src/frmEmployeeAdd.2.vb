@@ -154,7 +154,7 @@ Partial Public Class frmEmployeeAdd
         ' No seqid is a new employee (InsertRecords), else the record is updated.
         If New clsCommon().SaveRecord("employee", ds, Len(mSeqId) = 0) Then
             MsgBox("员工档案已保存", MsgBoxStyle.Information, "信息提示")
-            Dispose()
+            Close()
         End If
     End Sub
 

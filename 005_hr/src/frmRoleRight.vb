@@ -404,7 +404,7 @@ Public Class frmRoleRight
     '修改用户信息
     Private Sub btnEditUser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditUser.Click
         Try
-            ' UserRowIndex is the last row validated or double-clicked and starts at 0. Cell 1 is
+            ' UserRowIndex is the last row entered, validated or double-clicked and starts at 0. Cell 1 is
             ' the 用户名 column.
             NowUserName = dgUser.Rows(UserRowIndex).Cells(1).Value
             frmUserEdit.ShowDialog()
@@ -507,7 +507,7 @@ Public Class frmRoleRight
             MsgBox(oExp.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
     End Sub
-    Private Sub dgUser_RowValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgUser.RowValidated
+    Private Sub dgUser_RowValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgUser.RowValidated, dgUser.RowEnter
         UserRowIndex = e.RowIndex
     End Sub
 

@@ -263,7 +263,7 @@ Public Class frmSelectClient
             ' Load sets pub_tmpDs to an empty DataSet, so the caller finds a table named "con"
             ' with one row only after a selection; closing without one leaves it with no tables.
             pub_tmpDs = Ds
-            Me.Dispose()
+            Me.Close()
 
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -289,6 +289,6 @@ Public Class frmSelectClient
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 End Class

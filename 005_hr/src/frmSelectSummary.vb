@@ -231,15 +231,15 @@ Public Class frmSelectSummary
             dt.Rows.Add(dr)
             '把数据集赋值给公用变量
             pub_tmpDs = ds1
-            ' Disposing closes the dialog. The caller reads the single row from table "con" in
+            ' Closing ends the dialog. The caller reads the single row from table "con" in
             ' pub_tmpDs.
-            Me.Dispose()
+            Me.Close()
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
-        Dispose()
+        Close()
     End Sub
 End Class

@@ -5,7 +5,8 @@ Public Class frmShowPic
     Private Sub frmShowPic_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Callers must set pub_tmpValue before showing; it is read only here, at load.
         picUrl = mdlPublic.pub_tmpValue
-        pic.ImageLocation = picUrl
+        ' Mono draws a JPEG loaded at its own size (ImageLocation) as nothing; a bitmap copy of it shows.
+        pic.Image = New Bitmap(Image.FromStream(New IO.MemoryStream(New Net.WebClient().DownloadData(picUrl))))
     End Sub
 
     Private Sub frmShowPic_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -13,7 +14,7 @@ Public Class frmShowPic
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
-        Dispose()
+        Close()
     End Sub
 
     Private Sub pic_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pic.Resize
