@@ -319,7 +319,7 @@ Public Class JoinTests
   Private Shared Function OpenShip() As hr.frmShipAdd
     Dim f As New hr.frmShipList
     f.Show()
-    f.btnOpen.PerformClick()
+    f.btnAdd.PerformClick()
     f.Dispose()
     Dim sa = Application.OpenForms.OfType(Of hr.frmShipAdd)().Last()
     ' The note's (empty) lines are loaded when saving is offered.
@@ -397,6 +397,9 @@ Public Class JoinTests
     Assert.Equal(2, Rows("ship_s", "itemno", "shipno='" & shipno & "'").Count)
     Assert.Single(Rows("ship", "seqid", "invoice='F" & code & "'"))
     Run(sa.s_menu_approve, "送货单已批核")
+    ' The client owes the note's total: its receivable bill, with the note's lines.
+    Assert.Equal(Rows("ship", "totamount", "shipno='" & shipno & "'")(0)(0).ToString, Rows("accclient", "accrec", "ticketno='" & shipno & "'")(0)(0).ToString)
+    Assert.Equal(2, Rows("accclient_s", "itemno", "ticketno='" & shipno & "'").Count)
     Run(sa.s_menu_reapprove, "送货单已复核")
     ' An approved note can't be deleted.
     Pump(Function() sa.s_menu_add.Enabled)
@@ -404,6 +407,23 @@ Public Class JoinTests
     Dim note = Rows("ship", "approve,reapprove", "shipno='" & shipno & "'")(0)
     Assert.True(CBool(note("approve")) And CBool(note("reapprove")))
     sa.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub J77_ShipListOpensTheChosenNoteForEditing()
+    Session.SignIn()
+    AnswerMessages()
+    Dim shipno = NewId(10)
+    AddRows("client", "code,shortname", {shipno, "客" & shipno})
+    AddRows("ship", "shipno,shipdate,code,shortname,totamount", {shipno, Date.Today.ToString("yyyy-MM-dd"), shipno, "客" & shipno, "12"})
+    Dim f As New hr.frmShipList
+    f.Show()
+    f.shipGV.CurrentCell = f.shipGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(1).Value & "" = shipno).Cells(1)
+    f.btnEdit.PerformClick()
+    Dim sa = Application.OpenForms.OfType(Of hr.frmShipAdd)().Last()
+    Assert.True(Pump(Function() sa.txtShipNo.Text = shipno AndAlso sa.s_menu_save.Enabled AndAlso Not sa.Timer1.Enabled))
+    sa.Dispose()
+    f.Dispose()
   End Sub
 
 End Class

@@ -122,6 +122,23 @@ Public Class MenuJoinTests
   End Sub
 
   <Fact>
+  Public Sub ClientAndDeliveryNoteReportsPrintTheirRows()
+    Dim w = NewName()
+    Insert("client", "code,shortname,areacode", {w, "客户" & w, "01"})
+    Dim c As New hr.frmClientRpt
+    c.Show()
+    Assert.Contains(w, Print(c.s_menu_print).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("code"))))
+    c.Dispose()
+    Insert("inventory", "itemno,descn,unit,typecode", {w, "甲", "个", NewNode("invtype", "type", w)})
+    Insert("ship", "shipno,shipdate,code", {w, Date.Today.ToString("yyyy-MM-dd"), w})
+    Insert("ship_s", "shipno,seq,itemno,qty", {w, "1", w, "3"})
+    Dim s As New hr.frmShipRpt
+    s.Show()
+    Assert.Contains(w, Print(s.s_menu_print).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("shipno"))))
+    s.Dispose()
+  End Sub
+
+  <Fact>
   Public Sub BrandPricesAreMovedForTheBrandAskedFor()
     Dim w = NewName()
     Insert("brand", "code,brand", {w, "品牌" & w})

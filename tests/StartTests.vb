@@ -1,7 +1,7 @@
 Public Class StartTests
 
   <Fact>
-  Public Sub StartingHrShowsTheLoginWindow()
+  Public Sub StartingHrShowsTheLoginWindowAndBuildsTheProxies()
     Dim dir = NewFolder()
     CopyProgram("hr.exe", dir)
 
@@ -9,6 +9,8 @@ Public Class StartTests
       Try
         Assert.True(WaitFor(Function() WindowShown("用户登陆")), "no login window")
         Assert.False(p.HasExited)
+        ' The first start builds the proxies beside hr.exe, the common service's (初始系统数据) among them.
+        Assert.True(WaitFor(Function() File.Exists(Path.Combine(dir, "nettongservice.dll")), 120), "no nettongservice.dll")
       Finally
         If Not p.HasExited Then p.Kill()
       End Try

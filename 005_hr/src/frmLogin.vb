@@ -3,8 +3,8 @@ Imports System.Configuration
 ''' <summary>
 ''' Signs the user in through clsLoginChecking and sets pub_IsLogin. When pub_DllPath holds no
 ''' searchservice.dll yet (first start), it first builds the service proxies with clsWebReferences
-''' from the server named in the program's .config (appSettings ServerName, IISName, ServerName2,
-''' IISName2).
+''' (and nettongservice.dll with clsWebReferences2) from the server named in the program's .config
+''' (appSettings ServerName, IISName, ServerName2, IISName2).
 ''' </summary>
 Public Class frmLogin
     Dim BuildThreadId As String = ""
@@ -24,8 +24,18 @@ Public Class frmLogin
         web.set_m_IISName2 = ConfigurationManager.AppSettings("IISName2")
         web.set_m_ThreadId = BuildThreadId
         AddHandler web.ProcessComplete_CreateWebReferences, AddressOf ProcessCompleteWebReferences
+        ' The common service's proxy too, as frmMainMenu.RefreshNetTongService builds it (初始系统数据 needs it).
+        Dim net As New clsWebReferences2
+        net.m_serverName1 = web.set_m_serverName
+        net.m_IISName1 = web.set_m_IISName
+        net.m_asmxName1 = "service.asmx"
+        net.m_dllName1 = pub_DllPath & "nettongservice.dll"
+        net.m_ThreadId = BuildThreadId
         btnOK.Enabled = False
-        Dim th As New System.Threading.Thread(AddressOf web.ProcessCreateWebReferences)
+        Dim th As New System.Threading.Thread(Sub()
+                                                  net.ProcessCreateWebReferences()
+                                                  web.ProcessCreateWebReferences()
+                                              End Sub)
         th.Start()
         Timer1.Enabled = True
     End Sub

@@ -58,7 +58,7 @@ insert into rolerights (roleid,rightstr,rightdescn,rightid,isview,isedit,isdel,i
   (1,'role','角色权限','0402',1,1,1,1,1,1);
 insert into dftvalue (coname,ot1,ot2,ot3,dotlen,pricedotlen,amtdotlen,chkdotlen,saldotlen,reportpath,rptfooter,cycletime,isnormal,hidenormal,
   leave_a,leave_b,leave_c,subadd_a,issue_a,card1name,basicsalary1name,basicsalary2name,coin,paymode)
-  values ('示例公司','平时加班','周末加班','节日加班',2,2,2,1,2,'report','示例公司 人事部',5,1,0,
+  values ('示例公司','平时加班','周末加班','节日加班',2,2,2,1,2,'report\','示例公司 人事部',5,1,0,
   '事假','病假','婚假','津贴','扣款','工卡','基本工资','岗位工资','人民币','现金');
 insert into ReportFiles (fmName,RptName,seq) values
   ('accclient','accclient.rpt',1),
@@ -67,6 +67,7 @@ insert into ReportFiles (fmName,RptName,seq) values
   ('cardcnt','cardcnt.rpt',1),
   ('checkin','checkin.rpt',1),
   ('checkinc','checkinc.rpt',1),
+  ('client','client.rpt',1),
   ('clientprice','clientprice.rpt',1),
   ('ecard','ecard.rpt',1),
   ('emp','emp.rpt',1),
