@@ -120,8 +120,20 @@ Public Class ListTests
     Dim dept = NewNode("dept", "dept"), u = Unique()
     Dim names = {u & "1", u & "2", u & "3"}
     Add("employee", names.Select(Function(n) {"empid", n, "workno", n, "name", n, "deptcode", dept, "poscode", "01"}).ToArray())
-    Add("ecard", names.Select(Function(n) {"empid", n, "cardtime", "2024/3/" & n.Last() & " 08:00"}).ToArray())
-    SearchPageAndPrint(New hr.frmCardList, u, names, "txtDept", dept)
+    ' The swipe found (names(1)) is added first, so that its seqid is not its employee's.
+    Add("ecard", {names(1), names(0), names(2)}.Select(Function(n) {"empid", n, "cardtime", "2024/3/" & n.Last() & " 08:00"}).ToArray())
+    Dim shown = ""
+    Answer(Of hr.frmEmployeeAdd)(Sub(d)
+                                   shown = d.txtName.Text
+                                   d.btnClose.PerformClick()
+                                 End Sub)
+    Dim f As New hr.frmCardList
+    ' A double-click on the swipe opens its employee.
+    SearchPageAndPrint(f, u, names, "txtDept", dept, found:=Sub()
+                                                              f.GV.CurrentCell = f.GV.Rows(0).Cells(3)
+                                                              Fire(f.GV, "OnDoubleClick")
+                                                              Assert.Equal(names(1), shown)
+                                                            End Sub)
   End Sub
 
   <Fact>

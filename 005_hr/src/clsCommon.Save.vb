@@ -1,5 +1,6 @@
 ''' <summary>
-''' What the edit dialogs share: a one-row DataSet of a record, and the services that save it.
+''' What the edit dialogs share: a one-row DataSet of a record, and the services that read and save it
+''' (the values a read looks for go to the service as parameters).
 ''' </summary>
 Partial Public Class clsCommon
     ' A DataSet with table tbName, the text columns named in Fields ("a,b,c") and one row of Values.
@@ -14,7 +15,7 @@ Partial Public Class clsCommon
     End Function
     ' Shows the record of tbName with this seqid in Boxes, one control for each field of Fields; False when there is none.
     Public Function LoadRecord(ByVal tbName As String, ByVal Fields As String, ByVal SeqId As String, ByVal ParamArray Boxes() As Control) As Boolean
-        Dim ds As DataSet = GetCustomerDs2(tbName, Fields, "seqid=" & CLng(Val(SeqId)))
+        Dim ds As DataSet = GetWhereDs(tbName, Fields, "", "", "seqid", "=", SeqId)
         If ds.Tables.Count = 0 OrElse ds.Tables(0).Rows.Count = 0 Then Return False
         For i As Integer = 0 To Boxes.Length - 1
             Dim v As String = ds.Tables(0).Rows(0)(i) & ""
@@ -52,7 +53,7 @@ Partial Public Class clsCommon
         Dim u0 As String = cboUnit.Text
         lblDescn.Text = ""
         cboUnit.Items.Clear()
-        Dim ds As DataSet = GetCustomerDs2("inventory", "descn,unit,units", "itemno='" & Replace(ItemNo, "'", "''") & "'")
+        Dim ds As DataSet = GetWhereDs("inventory", "descn,unit,units", "", "", "itemno", "=", ItemNo)
         If ds.Tables.Count = 0 OrElse ds.Tables(0).Rows.Count = 0 Then Return False
         lblDescn.Text = ds.Tables(0).Rows(0)("descn") & ""
         For Each u As String In New String() {ds.Tables(0).Rows(0)("unit") & "", ds.Tables(0).Rows(0)("units") & ""}
@@ -80,6 +81,32 @@ Partial Public Class clsCommon
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
         Return False
+    End Function
+    ' Conditions in threes (field, operator, value) as the rows of a where DataSet; the services bind the values.
+    ' A field list ("a,b") holds when one of them does; like looks for the value anywhere unless it has a % or _ of its own.
+    Public Function ConditionDs(ByVal ParamArray Conditions() As String) As DataSet
+        Dim ds As New DataSet
+        Dim tb As DataTable = ds.Tables.Add("where")
+        tb.Columns.Add("fieldname") : tb.Columns.Add("operator") : tb.Columns.Add("fieldvalue")
+        For i As Integer = 0 To Conditions.Length - 1 Step 3
+            tb.Rows.Add(Conditions(i), Conditions(i + 1), Conditions(i + 2))
+        Next
+        Return ds
+    End Function
+    ' The rows of tbName (fields SQLStr, in OrderKey order) where WhereStr and the Conditions (as ConditionDs) hold.
+    Public Function GetWhereDs(ByVal tbName As String, ByVal SQLStr As String, ByVal WhereStr As String, ByVal OrderKey As String, ByVal ParamArray Conditions() As String) As DataSet
+        Try
+            Return CallService("searchservice.dll", "SearchData", "GetCustomerGroupSQLDsWithCustWhereDs", tbName, SQLStr, WhereStr, ConditionDs(Conditions), "", OrderKey)
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        End Try
+        Return New DataSet
+    End Function
+    ' FieldName of the first row of tbName where the Conditions hold; "" when there is none.
+    Public Function WhereValue(ByVal tbName As String, ByVal FieldName As String, ByVal ParamArray Conditions() As String) As String
+        Dim ds As DataSet = GetWhereDs(tbName, FieldName & " as fvalue", "", "", Conditions)
+        If ds.Tables.Count = 0 OrElse ds.Tables(0).Rows.Count = 0 Then Return ""
+        Return ds.Tables(0).Rows(0)("fvalue") & ""
     End Function
     ' A method of a service library in pub_DllPath, called with the user's name, password and Args.
     Public Function CallService(ByVal DllName As String, ByVal TypeName As String, ByVal MethodName As String, ByVal ParamArray Args() As Object) As Object

@@ -66,7 +66,7 @@ Public Class clsProcessGridViewColumns
                                                     Next
                                                 End Sub))
             Dim mType As Type = Reflection.Assembly.LoadFrom(pub_DllPath & "searchservice.dll").GetType("SearchData")
-            Dim ds As DataSet = mType.GetMethod("GetSQLDataSetByOrderKey").Invoke(Activator.CreateInstance(mType), New Object() {m_UserId, m_Password, "custview_s", "seqid,fielddescn", "viewname='" & Replace(m_ViewName & "", "'", "''") & "'", "seq"})
+            Dim ds As DataSet = mType.GetMethod("GetCustomerGroupSQLDsWithCustWhereDs").Invoke(Activator.CreateInstance(mType), New Object() {m_UserId, m_Password, "custview_s", "seqid,fielddescn", "", New clsCommon().ConditionDs("viewname", "=", m_ViewName & ""), "", "seq"})
             Dim mSave As New DataSet
             Dim mTable As DataTable = mSave.Tables.Add("custview_s")
             mTable.Columns.Add("seqid")

@@ -29,10 +29,8 @@ Public Class clsProcessTree
 
     Private Sub AddNodes(ByVal mNodes As TreeNodeCollection, ByVal tbName As String, ByVal FieldStr As String, ByVal ParentCode As String, ByVal ShowCode As String, ByVal WhereStr As String, ByVal OrderKey As String)
         Dim KeyField As String = Trim(Split(FieldStr, ",")(0))
-        Dim mWhere As String = "len(" & KeyField & ")=" & (Len(ParentCode) + 2)
-        If Len(ParentCode) > 0 Then mWhere = mWhere & " and left(" & KeyField & "," & Len(ParentCode) & ")='" & Replace(ParentCode, "'", "''") & "'"
-        If Len(WhereStr) > 0 Then mWhere = mWhere & " and (" & WhereStr & ")"
-        Dim ds As DataSet = New clsCommon().GetCustomerDs(tbName, FieldStr, mWhere, OrderKey)
+        ' The children of ParentCode: its code and two characters more.
+        Dim ds As DataSet = New clsCommon().GetWhereDs(tbName, FieldStr, WhereStr, OrderKey, KeyField, "like", ParentCode & "__")
         If ds.Tables.Count = 0 Then Exit Sub
         For Each dr As DataRow In ds.Tables(0).Rows
             Dim mCode As String = dr(KeyField) & ""

@@ -444,7 +444,7 @@ Partial Public Class frmCardCntDt
             "spacetime,issueworkday,startabsent,startearly,startot,issueot,mon,tue,wed,thu,fri,sat,sun,maxworkday1,maxworkday2", ",")
             Tb.Columns.Add(f)
         Next
-        Tb.Rows.Add(MyCommon.ReturnValue(TbName, "seqid", "empid='" & Replace(CurrentEmpId, "'", "''") & "' and carddate='" & DayStr & "'"), _
+        Tb.Rows.Add(MyCommon.WhereValue(TbName, "seqid", "empid", "=", CurrentEmpId, "carddate", "=", DayStr), _
             CurrentEmpId, DayStr, txtTimeName.Text, txtTimeFm.Text, txtTimeTo.Text, txtTime1.Text, txtTime2.Text, txtTime2s.Text, _
             txtTime3.Text, txtTime4.Text, txtTime4s.Text, txtTime5.Text, txtTime6.Text, Val(txtSpaceTime.Text), Val(txtIssueWorkDay.Text), _
             Val(txtStartAbsent.Text), Val(txtStartEarly.Text), Val(txtStartOt.Text), Val(txtIssueOt.Text), DayCode(txtMon.Text), _

@@ -331,8 +331,7 @@ Public Class frmCardList
         ' DealGridList turns it back on.
         ReadyChangeColumns = False
 
-        ' The employee table first: the page's id column (seqid) is then the employee's, as frmEmployeeAdd needs.
-        tbname = "employee as B,ecard as A,dept as C"
+        tbname = "ecard as A,employee as B,dept as C"
         whereStr = GetWhereStr()
         orderStr = "A.cardtime,B.deptcode,B.workno"
         ds = New DataSet

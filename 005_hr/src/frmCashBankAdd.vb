@@ -34,7 +34,7 @@ Public Class frmCashBankAdd
             txtBillNo.Focus()
             Exit Sub
         End If
-        If MyCommon.CheckExist("bank", "billno='" & Replace(txtBillNo.Text, "'", "''") & "' and seqid<>" & CLng(Val(CurrentSeqid))) Then
+        If Len(MyCommon.WhereValue("bank", "seqid", "billno", "=", txtBillNo.Text, "seqid", "<>", Val(CurrentSeqid))) > 0 Then
             MsgBox("银行账号已存在!")
             txtBillNo.Focus()
             Exit Sub

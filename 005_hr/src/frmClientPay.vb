@@ -15,12 +15,11 @@ Public Class frmClientPay
         txtPayMode.Items.AddRange(New Object() {"现金", "支票", "转账", "汇款"})
         txtPayMode.SelectedIndex = 0
         txtFormNo.Text = FormPrefix & Format(Now, "yyyyMMddHHmmss")
-        mCode = MyCommon.ReturnValue("accclient", "code", "seqid=" & CLng(Val(Split(pub_tmpId & "", ":")(0))))
-        Dim c As String = "'" & Replace(mCode, "'", "''") & "'"
-        lblClient.Text = "往来客户: " & mCode & " " & MyCommon.ReturnValue("client", "shortname", "code=" & c)
+        mCode = MyCommon.WhereValue("accclient", "code", "seqid", "=", Split(pub_tmpId & "", ":")(0))
+        lblClient.Text = "往来客户: " & mCode & " " & MyCommon.WhereValue("client", "shortname", "code", "=", mCode)
         Dim bal As String = "isnull(" & AccCol & ",0)-isnull(" & AccCol & "ed,0)"
-        Dim ds As DataSet = MyCommon.GetCustomerDs("accclient", "seqid,ticketno as '单号',convert(nvarchar(10),accdate,120) as '发生日期',descn as '摘要内容'," & bal & " as '未结金额'", _
-            "code=" & c & " and " & bal & ">0", "accdate,seqid")
+        Dim ds As DataSet = MyCommon.GetWhereDs("accclient", "seqid,ticketno as '单号',convert(nvarchar(10),accdate,120) as '发生日期',descn as '摘要内容'," & bal & " as '未结金额'", _
+            bal & ">0", "accdate,seqid", "code", "=", mCode)
         If ds.Tables.Count = 0 Then Exit Sub
         GV.DataSource = ds.Tables(0)
         GV.Columns(0).Visible = False

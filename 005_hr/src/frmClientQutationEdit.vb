@@ -11,7 +11,7 @@ Public Class frmClientQutationEdit
         If Len(CurrentSeqid) > 0 Then
             If MyCommon.LoadRecord("clientprice", Fields, CurrentSeqid, Boxes) Then
                 Me.Text = "修改报价"
-                lblShortName.Text = MyCommon.ReturnValue("client", "shortname", "code='" & Replace(txtCode.Text, "'", "''") & "'")
+                lblShortName.Text = MyCommon.WhereValue("client", "shortname", "code", "=", txtCode.Text)
                 MyCommon.GetItemUnits(txtItemNo.Text, lblDescn, txtUnit)
             Else
                 CurrentSeqid = ""
@@ -53,7 +53,7 @@ Public Class frmClientQutationEdit
             Exit Sub
         End If
         If Len(CurrentSeqid) = 0 Then
-            If MyCommon.CheckExist("clientprice", "code='" & Replace(txtCode.Text, "'", "''") & "' and itemno='" & Replace(txtItemNo.Text, "'", "''") & "' and unit='" & Replace(txtUnit.Text, "'", "''") & "'") Then
+            If Len(MyCommon.WhereValue("clientprice", "seqid", "code", "=", txtCode.Text, "itemno", "=", txtItemNo.Text, "unit", "=", txtUnit.Text)) > 0 Then
                 MsgBox("此客户已有该商品的报价!")
                 Exit Sub
             End If

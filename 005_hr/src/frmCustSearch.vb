@@ -13,7 +13,7 @@ Public Class frmCustSearch
     Private Sub frmCustSearch_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         mTableId = pub_tmpId
         Dim MyCommon As New clsCommon
-        Dim ds As DataSet = MyCommon.GetCustomerDs("fieldlist", "fieldname,fielddescn", "viewtable='" & Replace(mTableId, "'", "''") & "'", "seq")
+        Dim ds As DataSet = MyCommon.GetWhereDs("fieldlist", "fieldname,fielddescn", "", "seq", "viewtable", "=", mTableId)
         MyCommon = Nothing
         If ds.Tables.Count > 0 Then
             cboField.DataSource = ds.Tables(0)

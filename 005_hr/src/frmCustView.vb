@@ -18,7 +18,7 @@ Public Class frmCustView
         mViewTable = pub_tmpValue
         If pub_tmpId = "1" Then mFilterHeader = 1
         Dim MyCommon As New clsCommon
-        Dim ds As DataSet = MyCommon.GetCustomerDs("fieldlist", "fieldname,fielddescn", "viewtable='" & Replace(mViewTable, "'", "''") & "'", "seq")
+        Dim ds As DataSet = MyCommon.GetWhereDs("fieldlist", "fieldname,fielddescn", "", "seq", "viewtable", "=", mViewTable)
         MyCommon = Nothing
         If ds.Tables.Count > 0 Then
             lstField.DataSource = ds.Tables(0)
@@ -38,8 +38,8 @@ Public Class frmCustView
     Private Sub GetViewList(ByVal SelName As String)
         IsReady = False
         Dim MyCommon As New clsCommon
-        ViewDs = MyCommon.GetCustomerDs("custview", "seqid,viewname,username,isdefault", _
-            "viewtable='" & Replace(mViewTable, "'", "''") & "' and isfilterheader=" & mFilterHeader, "seqid")
+        ViewDs = MyCommon.GetWhereDs("custview", "seqid,viewname,username,isdefault", "", "seqid", _
+            "viewtable", "=", mViewTable, "isfilterheader", "=", mFilterHeader)
         MyCommon = Nothing
         If ViewDs.Tables.Count = 0 Then Exit Sub
         cboView.DataSource = ViewDs.Tables(0)
@@ -82,8 +82,9 @@ Public Class frmCustView
         txtViewName.Text = mViewName
         DelIdList.Clear()
         Dim MyCommon As New clsCommon
-        FieldDs = MyCommon.GetCustomerDs("custview_s", "seqid,fieldname,fielddescn,fieldwidth,fieldalign,havesample", _
-            "viewname='" & Replace(mViewName, "'", "''") & "' and " & Len(mViewName) & ">0", "seq")
+        ' A new view (no name) has no fields: no saved view is nameless.
+        FieldDs = MyCommon.GetWhereDs("custview_s", "seqid,fieldname,fielddescn,fieldwidth,fieldalign,havesample", "", "seq", _
+            "viewname", "=", mViewName)
         MyCommon = Nothing
         If FieldDs.Tables.Count = 0 Then Exit Sub
         dgField.DataSource = FieldDs.Tables(0)
@@ -149,7 +150,7 @@ Public Class frmCustView
         End If
         ' custview_s is keyed by the view name alone, so a name serves one view of one table.
         Dim MyCommon As New clsCommon
-        If MyCommon.CheckExist("custview", "viewname='" & Replace(mViewName, "'", "''") & "' and seqid<>" & Val(CurrentSeqid)) Then
+        If Len(MyCommon.WhereValue("custview", "seqid", "viewname", "=", mViewName, "seqid", "<>", Val(CurrentSeqid))) > 0 Then
             MsgBox("视图名称已存在！", MsgBoxStyle.Information, "信息提示")
             txtViewName.Focus()
             Exit Sub

@@ -9,11 +9,11 @@ Public Class frmDeptSwitch
         Dim mSeqId As String = pub_tmpId
         pub_tmpId = ""
         Dim MyCommon As New clsCommon
-        Dim ds As DataSet = MyCommon.GetCustomerDs2("salary", "name,workno,deptcode", "seqid=" & CLng(Val(mSeqId)))
+        Dim ds As DataSet = MyCommon.GetWhereDs("salary", "name,workno,deptcode", "", "", "seqid", "=", mSeqId)
         If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 Then
             With ds.Tables(0).Rows(0)
                 lblEmp.Text = "姓名: " & .Item("name") & "    工号: " & .Item("workno") & "    现部门: " & _
-                    MyCommon.ReturnValue("dept", "dept", "code='" & Replace(.Item("deptcode") & "", "'", "''") & "'")
+                    MyCommon.WhereValue("dept", "dept", "code", "=", .Item("deptcode") & "")
             End With
         End If
         MyCommon = Nothing

@@ -98,8 +98,8 @@ Partial Public Class frmEmployeeAdd
     ' The employee pub_tmpId named (mSeqId), with the names of its department and position.
     Private Sub GetEmployeeValue()
         Dim ds As DataSet
-        ds = MyCommon.GetCustomerDs2("employee as A", "A.*,dept=(select Z.dept from dept as Z where Z.code=A.deptcode)," & _
-            "pos=(select Z.pos from pos as Z where Z.code=A.poscode)", "A.seqid=" & CLng(Val(mSeqId)))
+        ds = MyCommon.GetWhereDs("employee as A", "A.*,dept=(select Z.dept from dept as Z where Z.code=A.deptcode)," & _
+            "pos=(select Z.pos from pos as Z where Z.code=A.poscode)", "", "", "A.seqid", "=", mSeqId)
         If ds.Tables.Count = 0 OrElse ds.Tables(0).Rows.Count = 0 Then
             MsgBox("找不到员工档案！", MsgBoxStyle.Information, "信息提示")
             Exit Sub
@@ -131,7 +131,7 @@ Partial Public Class frmEmployeeAdd
             Exit Sub
         End If
         ' A changed work number must not be another employee's.
-        If txtWorkNo.Text <> oldWorkNo AndAlso MyCommon.GetCustomerDs2("employee", "seqid", "workno='" & Replace(txtWorkNo.Text, "'", "''") & "'").Tables(0).Rows.Count > 0 Then
+        If txtWorkNo.Text <> oldWorkNo AndAlso Len(MyCommon.WhereValue("employee", "seqid", "workno", "=", txtWorkNo.Text)) > 0 Then
             MsgBox("工号" & txtWorkNo.Text & "已存在!", MsgBoxStyle.Information, "信息提示")
             txtWorkNo.Focus()
             Exit Sub

@@ -36,7 +36,7 @@ Public Class frmInvAdd
             t.Text = Math.Round(Val(t.Text), pub_PriceDotLen)
         Next
         If Len(CurrentSeqid) = 0 Then
-            If MyCommon.CheckExist("invcost", "itemno='" & Replace(txtItemNo.Text, "'", "''") & "' and unit='" & Replace(txtUnit.Text, "'", "''") & "'") Then
+            If Len(MyCommon.WhereValue("invcost", "seqid", "itemno", "=", txtItemNo.Text, "unit", "=", txtUnit.Text)) > 0 Then
                 MsgBox("该商品此单位已有成本价!")
                 Exit Sub
             End If

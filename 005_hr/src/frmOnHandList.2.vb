@@ -418,7 +418,7 @@ Partial Public Class frmOnHandList
         Dim mProcedureName As String = "Print_StrOnhand"
         Dim mReport As String = rptname
         Dim mWhereStr As String = GetWhereStr()
-        Dim ds As New DataSet
+        Dim ds As DataSet = GetWhereDs()
         Dim s As String = ""
         ' A custom filter from the search dialog replaces the plain where string. The join text
         ' ties the aliases A to D together and must match the table list the print procedure uses.
@@ -500,7 +500,7 @@ Partial Public Class frmOnHandList
             Dim mFile As String = pub_tmpValue
             Dim mOrder As String = "B.typecode,B.itemno"
             Dim mWhereStr As String = GetWhereStr()
-            Dim ds As New DataSet
+            Dim ds As DataSet = GetWhereDs()
             Dim s As String = ""
             ' This uses the same filter switch as printing. With a custom filter, the where string
             ' is dropped and the search data set plus join text are passed in instead.

@@ -66,7 +66,7 @@ Partial Public Class frmOnHandList
             With clsThread
                 .m_tbNameStr = "stronhand as A,inventory as B,wrh as C,invtype as D"
                 .m_whereStr = GetWhereStr()
-                .m_whereDs = CustWhereDs
+                .m_whereDs = GetWhereDs()
                 .m_SQLStr = "count(*) as totrec"
                 .m_orderKey = ""
                 .m_ThreadId = mThreadId
@@ -124,7 +124,7 @@ Partial Public Class frmOnHandList
             With clsThread
                 .m_tbNameStr = "stronhand as A,inventory as B,wrh as C,invtype as D"
                 .m_whereStr = GetWhereStr()
-                .m_whereDs = CustWhereDs
+                .m_whereDs = GetWhereDs()
                 .m_ViewSQLStr = ViewSQLStr
                 .m_orderKey = "B.typecode,B.itemno"
                 .m_Page = mPage.ToString
@@ -167,19 +167,24 @@ Partial Public Class frmOnHandList
         Dim mWhereStr As String = "A.itemno=B.itemno and A.unit=B.unit and A.strid=C.strid and B.typecode=D.code "
         ' Conditions from the advanced search replace the quick ones.
         If CustWhereDs.Tables.Count > 0 Then Return mWhereStr
-        If Len(txtStrId.Text) > 0 Then mWhereStr &= " and C.wrh='" & Replace(txtStrId.Text, "'", "''") & "'"
         Select Case txtOnHandType.Text
             Case "有库存" : mWhereStr &= " and A.recqty>0"
             Case "零库存" : mWhereStr &= " and A.recqty=0"
             Case "负库存" : mWhereStr &= " and A.recqty<0"
         End Select
-        ' A category takes in its sub-categories: code "01" matches "0102".
-        If Len(MTypeCode) > 0 Then mWhereStr &= " and left(B.typecode," & Len(MTypeCode) & ")='" & Replace(MTypeCode, "'", "''") & "'"
-        If Len(txtFind.Text) > 0 Then
-            Dim mFind As String = "'%" & Replace(txtFind.Text, "'", "''") & "%'"
-            mWhereStr &= " and (A.itemno like " & mFind & " or B.descn like " & mFind & " or B.norm like " & mFind & " or B.barcode like " & mFind & ")"
-        End If
         Return mWhereStr
+    End Function
+    ''' <summary>
+    ''' The conditions of the advanced search, else the quick ones that take a value (warehouse, category, find text).
+    ''' </summary>
+    Private Function GetWhereDs() As DataSet
+        If CustWhereDs.Tables.Count > 0 Then Return CustWhereDs
+        Dim c As New List(Of String)
+        If Len(txtStrId.Text) > 0 Then c.AddRange({"C.wrh", "=", txtStrId.Text})
+        ' A category takes in its sub-categories: code "01" matches "0102".
+        If Len(MTypeCode) > 0 Then c.AddRange({"B.typecode", "like", MTypeCode & "%"})
+        If Len(txtFind.Text) > 0 Then c.AddRange({"A.itemno,B.descn,B.norm,B.barcode", "like", "%" & txtFind.Text & "%"})
+        Return New clsCommon().ConditionDs(c.ToArray)
     End Function
 
     Private Sub TabControl_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl.SelectedIndexChanged
@@ -200,7 +205,8 @@ Partial Public Class frmOnHandList
         OldSeqId = mSeqId
         If Len(mSeqId) = 0 Then Exit Sub
         Dim mQtyStr As String
-        Dim mWhereStr As String = "A.itemno=B.itemno and A.unit=B.unit and A.strid=B.strid and B.seqid=" & Val(mSeqId)
+        Dim mWhereStr As String = "A.itemno=B.itemno and A.unit=B.unit and A.strid=B.strid"
+        Dim c As New List(Of String)({"B.seqid", "=", mSeqId})
         Select Case tabID
             Case 0
                 If isGetIn Then Exit Sub
@@ -218,8 +224,8 @@ Partial Public Class frmOnHandList
                 mQtyStr = "convert(nvarchar(10),A.formdate,120) as '单据日期',A.inqty as '入库数量',A.outqty as '出库数量'"
         End Select
         Dim mDateField As String = IIf(txtDateType.Text = "录入日期", "A.idate", "A.formdate")
-        If IsDate(txtDateFm.Text) Then mWhereStr &= " and " & mDateField & ">='" & Format(CDate(txtDateFm.Text), "yyyy-MM-dd") & "'"
-        If IsDate(txtDateTo.Text) Then mWhereStr &= " and " & mDateField & "<'" & Format(CDate(txtDateTo.Text).AddDays(1), "yyyy-MM-dd") & "'"
+        If IsDate(txtDateFm.Text) Then c.AddRange({mDateField, ">=", Format(CDate(txtDateFm.Text), "yyyy-MM-dd")})
+        If IsDate(txtDateTo.Text) Then c.AddRange({mDateField, "<", Format(CDate(txtDateTo.Text).AddDays(1), "yyyy-MM-dd")})
         ' The quantity is column 3 of the 入库 and 出库 grids and columns 4 and 5 of the 入(出)库 grid,
         ' where SumInOutListAmount adds it up.
         DtAlignArr = Split(IIf(tabID = 2, "16,32,16,16,64,64,16,16,16", "16,32,16,64,16,16,16,16"), ",")
@@ -237,14 +243,14 @@ Partial Public Class frmOnHandList
             Dim clsThread As New clsCommonDataSet
             With clsThread
                 .m_tbNameStr = "strinout as A,stronhand as B"
-                .m_IDName = "A.seqid"
                 .m_whereStr = mWhereStr
+                .m_whereDs = New clsCommon().ConditionDs(c.ToArray)
                 .m_orderKey = "A.formdate,A.seqid"
-                .m_SQLStr = "row_number() over(order by A.formdate,A.seqid) as '序号',A.formno as '单号'," & mQtyStr & ",A.formtype as '单据类型',A.username as '经手人',A.remk as '备注'"
+                .m_SQLStr = "A.seqid,row_number() over(order by A.formdate,A.seqid) as '序号',A.formno as '单号'," & mQtyStr & ",A.formtype as '单据类型',A.username as '经手人',A.remk as '备注'"
                 .m_ThreadId = mThreadId
             End With
-            AddHandler clsThread.ProcessComplete_GetSQLDataSetWithIDName, AddressOf ProcessCompleteGetData
-            Dim thread1 As New Thread(AddressOf clsThread.ProcessGetSQLDatasetWithIDname)
+            AddHandler clsThread.ProcessComplete_GetGroupSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetData
+            Dim thread1 As New Thread(AddressOf clsThread.ProcessGetGroupSQLDatasetWithCustWhereDs)
             InOutThreadId = mThreadId
             thread1.Start()
             Timer1.Enabled = True

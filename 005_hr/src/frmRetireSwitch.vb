@@ -8,7 +8,7 @@ Public Class frmRetireSwitch
         Dim mSeqId As String = pub_tmpId
         pub_tmpId = ""
         Dim MyCommon As New clsCommon
-        Dim ds As DataSet = MyCommon.GetCustomerDs2("salary", "name,workno,retire", "seqid=" & CLng(Val(mSeqId)))
+        Dim ds As DataSet = MyCommon.GetWhereDs("salary", "name,workno,retire", "", "", "seqid", "=", mSeqId)
         MyCommon = Nothing
         rdWork.Checked = True
         If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 Then

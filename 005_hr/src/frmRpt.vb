@@ -24,17 +24,11 @@ Public Class frmRpt
             MsgBox("线程已用尽，请稍候再试！", MsgBoxStyle.Information, "信息提示")
             Exit Sub
         End If
-        Dim ds As New DataSet
-        Dim tb As DataTable = ds.Tables.Add("where")
-        tb.Columns.Add("fieldname") : tb.Columns.Add("operator") : tb.Columns.Add("fieldvalue")
-        For i As Integer = 0 To Conditions.Length - 1 Step 3
-            tb.Rows.Add(Conditions(i), Conditions(i + 1), Conditions(i + 2))
-        Next
         Dim ClsObj As New clsPrintDataThread
         With ClsObj
             .m_procedureName = ProcedureName
             .m_whereStr = WhereStr
-            .m_whereDs = ds
+            .m_whereDs = clsCm.ConditionDs(Conditions)
             .m_WhereDsSubWhereStr = ""
             .m_reportfilename = ReportFileName
             .m_ThreadId = ThreadId

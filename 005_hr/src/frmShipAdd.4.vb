@@ -254,8 +254,8 @@ Partial Public Class frmShipAdd
         End If
         Dim ThreadMdl As New clsPrintDataThread
         ThreadMdl.m_procedureName = "Print_ship"
-        ThreadMdl.m_whereStr = "A.shipno=B.shipno and A.code=E.code and B.itemno=C.itemno and C.typecode=D.code and A.seqid=" & CLng(Val(CurrentSeqId))
-        ThreadMdl.m_whereDs = New DataSet
+        ThreadMdl.m_whereStr = "A.shipno=B.shipno and A.code=E.code and B.itemno=C.itemno and C.typecode=D.code"
+        ThreadMdl.m_whereDs = New clsCommon().ConditionDs("A.seqid", "=", CurrentSeqId)
         ThreadMdl.m_WhereDsSubWhereStr = ""
         ThreadMdl.m_reportfilename = sender.ToString.ToLower
         ThreadMdl.m_ThreadId = ThreadId
@@ -314,7 +314,7 @@ Partial Public Class frmShipAdd
     ''' </summary>
     Private Sub txtCode_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCode.Validated
         If Len(txtCode.Text) = 0 Then Exit Sub
-        Dim ds As DataSet = New clsCommon().GetCustomerDs2("client", "shortname,tel,address", "code='" & Replace(txtCode.Text, "'", "''") & "'")
+        Dim ds As DataSet = New clsCommon().GetWhereDs("client", "shortname,tel,address", "", "", "code", "=", txtCode.Text)
         If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 Then
             txtShortName.Text = ds.Tables(0).Rows(0)("shortname") & ""
             txtTel.Text = ds.Tables(0).Rows(0)("tel") & ""
@@ -335,7 +335,7 @@ Partial Public Class frmShipAdd
 
     Private Sub txtShipNo_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtShipNo.Validated
         If Not AddMode Then Exit Sub
-        If Len(txtShipNo.Text) > 0 AndAlso New clsCommon().GetCustomerDs2("ship", "seqid", "shipno='" & Replace(txtShipNo.Text, "'", "''") & "'").Tables(0).Rows.Count > 0 Then
+        If Len(txtShipNo.Text) > 0 AndAlso Len(New clsCommon().WhereValue("ship", "seqid", "shipno", "=", txtShipNo.Text)) > 0 Then
             MsgBox("送货单号:" & txtShipNo.Text & "  已存在！", MsgBoxStyle.OkOnly, "信息提示")
             txtShipNo.Text = ""
         End If

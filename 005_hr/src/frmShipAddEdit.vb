@@ -17,12 +17,19 @@ Public Class frmShipAddEdit
         Me.Dispose()
     End Sub
     Private Sub GetItemList()
-        Dim f As String = "%" & Replace(txtFind.Text, "'", "''") & "%"
-        Dim ds As DataSet = New clsCommon().GetCustomerDs("inventory as A", _
-            "A.itemno as '商品编号',A.descn as '商品名称',A.norm as '规格',A.unit as '单位',A.units as '副单位',A.retailb as '零售价'," & _
-            "(select Z.price from clientprice as Z where Z.itemno=A.itemno and Z.unit=A.unit and Z.code='" & Replace(mCode, "'", "''") & "') as '客户报价'", _
-            "A.itemno like '" & f & "' or A.descn like '" & f & "' or A.pym like '" & f & "' or A.barcode like '" & f & "'", "A.itemno")
-        If ds.Tables.Count > 0 Then GV.DataSource = ds.Tables(0)
+        Dim MyCommon As New clsCommon
+        Dim ds As DataSet = MyCommon.GetWhereDs("inventory as A", _
+            "A.itemno as '商品编号',A.descn as '商品名称',A.norm as '规格',A.unit as '单位',A.units as '副单位',A.retailb as '零售价'", _
+            "", "A.itemno", "A.itemno,A.descn,A.pym,A.barcode", "like", "%" & txtFind.Text & "%")
+        If ds.Tables.Count = 0 Then Exit Sub
+        ' 客户报价: the client's quoted price of the item in that unit.
+        ds.Tables(0).Columns.Add("客户报价", GetType(Double))
+        For Each q As DataRow In MyCommon.GetWhereDs("clientprice", "itemno,unit,price", "", "", "code", "=", mCode).Tables(0).Rows
+            For Each r As DataRow In ds.Tables(0).Rows
+                If r(0) & "" = q(0) & "" AndAlso r(3) & "" = q(1) & "" Then r(6) = q(2)
+            Next
+        Next
+        GV.DataSource = ds.Tables(0)
     End Sub
     Private Sub btnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFind.Click
         Call GetItemList()

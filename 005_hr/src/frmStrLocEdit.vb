@@ -9,7 +9,7 @@ Public Class frmStrLocEdit
         lblItems.Text = "已选择 " & IdList.Length & " 项库存"
         ' One row: its present location is shown for editing.
         If IdList.Length = 1 Then
-            txtStrLoc.Text = New clsCommon().ReturnValue("stronhand", "strloc", "seqid=" & CLng(Val(IdList(0))))
+            txtStrLoc.Text = New clsCommon().WhereValue("stronhand", "strloc", "seqid", "=", IdList(0))
         End If
     End Sub
     Private Sub frmStrLocEdit_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed

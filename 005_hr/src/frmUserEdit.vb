@@ -18,7 +18,7 @@ Public Class frmUserEdit
         oldUserName = frmRoleRight.NowUserName & ""
         Dim MyCommon As New clsCommon
         If Len(oldUserName) > 0 Then
-            Dim ds As DataSet = MyCommon.GetCustomerDs2("pw", "seqid,username,password,empid,roleid,canuse", "username='" & Replace(oldUserName, "'", "''") & "'")
+            Dim ds As DataSet = MyCommon.GetWhereDs("pw", "seqid,username,password,empid,roleid,canuse", "", "", "username", "=", oldUserName)
             If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 Then
                 With ds.Tables(0).Rows(0)
                     CurrentSeqid = .Item("seqid") & ""
@@ -31,7 +31,7 @@ Public Class frmUserEdit
                 End With
             End If
         Else
-            Dim mRoleId As String = MyCommon.ReturnValue("role", "seqid", "code='" & Replace(frmRoleRight.TagCode & "", "'", "''") & "'")
+            Dim mRoleId As String = MyCommon.WhereValue("role", "seqid", "code", "=", frmRoleRight.TagCode & "")
             If Len(mRoleId) > 0 Then cboRole.SelectedValue = CLng(mRoleId)
         End If
         MyCommon = Nothing
@@ -64,12 +64,12 @@ Public Class frmUserEdit
             Exit Sub
         End If
         Dim MyCommon As New clsCommon
-        If LCase(mUserName) <> LCase(oldUserName) AndAlso MyCommon.CheckExist("pw", "username='" & Replace(mUserName, "'", "''") & "'") Then
+        If LCase(mUserName) <> LCase(oldUserName) AndAlso Len(MyCommon.WhereValue("pw", "seqid", "username", "=", mUserName)) > 0 Then
             MsgBox("用户名已存在！", MsgBoxStyle.Information, "信息提示")
             txtUserName.Focus()
             Exit Sub
         End If
-        Dim mRoleCode As String = MyCommon.ReturnValue("role", "code", "seqid=" & CLng(cboRole.SelectedValue))
+        Dim mRoleCode As String = MyCommon.WhereValue("role", "code", "seqid", "=", cboRole.SelectedValue & "")
         MyCommon = Nothing
 
         Dim DsUser As New DataSet

@@ -139,7 +139,8 @@ public static class Db
 
     static readonly string[] Ops = { "=", "<>", ">", ">=", "<", "<=", "like" };
 
-    // Advanced-search conditions: rows of table 0 with fieldname, operator (= <> > >= < <= like) and fieldvalue.
+    // Advanced-search conditions: rows of table 0 with fieldname, operator (= <> > >= < <= like) and fieldvalue. A list
+    // of fields ("a,b") holds when one of them does; like looks for the value anywhere unless it has a % or _ of its own.
     static string CustWhere(DataSet ds, List<object> a)
     {
         if (ds == null || ds.Tables.Count == 0) return "";
@@ -147,9 +148,9 @@ public static class Db
         foreach (DataRow r in ds.Tables[0].Rows)
         {
             string f = r["fieldname"] + "", op = (r["operator"] + "").Trim().ToLowerInvariant(), v = r["fieldvalue"] + "";
-            if (!Regex.IsMatch(f, @"^\w+(\.\w+)?$") || !Ops.Contains(op)) throw new Exception("查询条件无效: " + f + " " + op);
-            w.Add(f + " " + op + " @p" + a.Count);
-            a.Add(op == "like" ? "%" + v + "%" : NormDate(v) ?? v);
+            if (!Regex.IsMatch(f, @"^\w+(\.\w+)?(,\w+(\.\w+)?)*$") || !Ops.Contains(op)) throw new Exception("查询条件无效: " + f + " " + op);
+            w.Add("(" + string.Join(" or ", f.Split(',').Select(x => x + " " + op + " @p" + a.Count)) + ")");
+            a.Add(op != "like" ? NormDate(v) ?? v : Regex.IsMatch(v, "[%_]") ? v : "%" + v + "%");
         }
         return w.Count == 0 ? "" : "(" + string.Join(" and ", w) + ")";
     }
