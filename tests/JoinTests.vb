@@ -118,6 +118,14 @@ Public Class JoinTests
     f.Dispose()
   End Sub
 
+  ''' <summary>Matches row i of the title grid as a user does: the cell made current, its combo's item picked.</summary>
+  Private Shared Sub Match(ByVal gv As DataGridView, ByVal i As Integer, ByVal title As String)
+    gv.CurrentCell = gv.Rows(i).Cells(1)
+    Assert.True(gv.BeginEdit(True))
+    CType(gv.EditingControl, ComboBox).SelectedItem = title
+    gv.EndEdit()
+  End Sub
+
   <Fact>
   Public Sub J67_InventoryImportsProductsFromAnExcelWorkbook()
     Session.SignIn()
@@ -140,13 +148,13 @@ Public Class JoinTests
     f.TabControl1.SelectedTab = f.TabPage2
     Assert.Equal(3, f.HeaderMatchGV.Rows.Count)
 
-    f.HeaderMatchGV.Rows(0).Cells(1).Value = "商品编号"
-    f.HeaderMatchGV.Rows(1).Cells(1).Value = "商品编号"
+    Match(f.HeaderMatchGV, 0, "商品编号")
+    Match(f.HeaderMatchGV, 1, "商品编号")
     f.btnImport.PerformClick()
     Assert.Contains("标题：商品编号 不能重复出现！", Messages)
 
-    f.HeaderMatchGV.Rows(1).Cells(1).Value = "商品名称"
-    f.HeaderMatchGV.Rows(2).Cells(1).Value = "零售价"
+    Match(f.HeaderMatchGV, 1, "商品名称")
+    Match(f.HeaderMatchGV, 2, "零售价")
     f.btnImport.PerformClick()
     Assert.True(Pump(Function() Messages.Contains("成功导入了商品信息。")))
     Dim found = Rows("inventory", "itemno,descn,retailb", "itemno in ('" & String.Join("','", ids) & "')")
@@ -368,7 +376,13 @@ Public Class JoinTests
       If n = 2 Then Assert.Contains("客户编号:无" & code & "  不存在！", Messages)
       For Each it In items
         pick = it
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sa.GV, {New DataGridViewCellEventArgs(1, sa.GV.NewRowIndex)})
+        ' A double-click on the new row's item number as Mono takes it: each click makes the cell current (the first one
+        ' adds a line for it), the second starts its edit, then comes the double-click.
+        Dim r = sa.GV.NewRowIndex
+        sa.GV.CurrentCell = sa.GV.Rows(r).Cells(2)
+        sa.GV.CurrentCell = sa.GV.Rows(r).Cells(2)
+        sa.GV.BeginEdit(True)
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sa.GV, {New DataGridViewCellEventArgs(2, r)})
       Next
       Run(sa.s_menu_save, "送货单已保存")
     Next
@@ -393,9 +407,14 @@ Public Class JoinTests
     Assert.True(Pump(Function() sa.GV.Rows.Cast(Of DataGridViewRow).Count(Function(r) items.Contains(r.Cells(2).Value & "")) = 2))
     sa.s_menu_edit.PerformClick()
     sa.txtInvoice.Text = "F" & code
+    ' The first line's quantity typed anew (10 to 12), then saved: its amount and the note's total follow.
+    sa.GV.CurrentCell = sa.GV.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(2).Value & "" = items(0)).Cells(5)
+    sa.GV.BeginEdit(True)
+    sa.GV.EditingControl.Text = "12"
     Run(sa.s_menu_save, "送货单已保存")
     Assert.Equal(2, Rows("ship_s", "itemno", "shipno='" & shipno & "'").Count)
-    Assert.Single(Rows("ship", "seqid", "invoice='F" & code & "'"))
+    Assert.Single(Rows("ship_s", "itemno", "shipno='" & shipno & "' and qty=12 and amount=18"))
+    Assert.Single(Rows("ship", "seqid", "invoice='F" & code & "' and totamount=26"))
     Run(sa.s_menu_approve, "送货单已批核")
     Run(sa.s_menu_reapprove, "送货单已复核")
     ' An approved note can't be deleted.

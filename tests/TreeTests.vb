@@ -74,6 +74,8 @@ Public Class TreeTests
     Dim f As New hr.frmInvType
     f.Show()
     AddEditDelete(f.TV, f.txtType, {f.btnAdd, f.btnEdit, f.btnDel}, "请输入商品名称！", "invtype", "type")
+    ' Deleting the top-level category ends without an exception.
+    Assert.DoesNotContain(Messages, Function(m) m.Contains("Exception"))
     f.Dispose()
   End Sub
 

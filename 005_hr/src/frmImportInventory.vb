@@ -403,14 +403,14 @@ Public Class frmImportInventory
             MsgBox("请在左边商品分类列表里选择相应分类名称！", MsgBoxStyle.OkCancel, "信息提示")
             Exit Sub
         End If
-        ' A selected code of 22 characters is the deepest level, and adding beneath it is refused.
-        If Len(TagCode) = 22 Then
+        ' A parent code of 22 characters is the deepest level, and adding beneath it is refused.
+        If Len(mTypeCode) = 22 Then
             MsgBox("已达到最大层数，不能再往下添加！", MsgBoxStyle.OkCancel)
             Exit Sub
         End If
         Dim MinPriceDotLen As Integer = pub_PriceDotLen
-        If TagCode = "000000" Then
-            TagCode = ""
+        If mTypeCode = "000000" Then
+            mTypeCode = ""
         End If
         Dim minseq As Integer = 0
         ' Every value goes inside single quotes in val, so quotes in the name are doubled.
@@ -433,14 +433,14 @@ Public Class frmImportInventory
             Dim tp As Type = ass.GetType("InsertData")
             Dim obj As Object = Activator.CreateInstance(tp)
             Dim m As System.Reflection.MethodInfo = tp.GetMethod("InsertTreeNodes")
-            Dim MyParm() As Object = New Object() {mUserId, mPassword, "invtype", "code", TagCode, fld, val}
+            Dim MyParm() As Object = New Object() {mUserId, mPassword, "invtype", "code", mTypeCode, fld, val}
             Dim ReturnValue As String = m.Invoke(obj, MyParm)
             Dim tmpRecordNo As String = ReturnValue
             If Len(tmpRecordNo) = 2 Then
                 Call GetTreeViewList(tmpRecordNo)
             Else
                 Dim clsProc As New clsProcessTree
-                clsProc.ReturnTreeViewLeafNodeList(TV, "invtype", "code,type as descn", TagCode, tmpRecordNo, "", "seq")
+                clsProc.ReturnTreeViewLeafNodeList(TV, "invtype", "code,type as descn", mTypeCode, tmpRecordNo, "", "seq")
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -509,7 +509,8 @@ Public Class frmImportInventory
 
     ''' <summary>
     ''' Entering a row at column 1 replaces that cell with a fresh combo of the non-empty field
-    ''' names. The value read beforehand is put back so the earlier choice survives.
+    ''' names. The value read beforehand is put back so the earlier choice survives. Under Mono,
+    ''' RowEnter comes on every move between the row's cells: a combo already there is kept.
     ''' </summary>
     Private Sub HeaderMatchGV_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles HeaderMatchGV.RowEnter
         Try
@@ -517,7 +518,7 @@ Public Class frmImportInventory
             CurrentHeaderRow = e.RowIndex
             ' This is the form-level OldValue, not the local one in ShowExcelInvTypeLst.
             OldValue = HeaderMatchGV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
-            If CurrentHeaderCol = 1 Then
+            If CurrentHeaderCol = 1 AndAlso Not TypeOf HeaderMatchGV.Rows(e.RowIndex).Cells(1) Is DataGridViewComboBoxCell Then
                 Dim myComboBoxColumn As New System.Windows.Forms.DataGridViewComboBoxCell()
                 '增加列表项
                 Dim i, j As Integer
@@ -527,7 +528,10 @@ Public Class frmImportInventory
                         myComboBoxColumn.Items.Add(dFieldArr1(j))
                     End If
                 Next
+                Dim oldCell As DataGridViewCell = HeaderMatchGV.Rows(CurrentHeaderRow).Cells(CurrentHeaderCol)
                 HeaderMatchGV.Rows(CurrentHeaderRow).Cells(CurrentHeaderCol) = myComboBoxColumn
+                ' Mono has already made the replaced cell current; the new one takes its place.
+                If HeaderMatchGV.CurrentCell Is oldCell Then HeaderMatchGV.CurrentCell = myComboBoxColumn
                 myComboBoxColumn = Nothing
                 OldHeaderRow = CurrentHeaderRow
                 If Len(OldValue) > 0 Then

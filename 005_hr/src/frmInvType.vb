@@ -285,10 +285,12 @@ Public Class frmInvType
                 ' Any other reply is shown to the user unchanged.
                 If UCase(Mid(DeleteRetStr, 1, 2)) = "OK" Then
                     ' TagCode is cleared before the node is removed. It is then read back from
-                    ' whichever node the tree selects next, and the form shows that node's data.
+                    ' whichever node the tree selects next, and the form shows that node's data;
+                    ' under Mono there may be none, and the form stays cleared.
                     TagCode = ""
                     Me.TV.SelectedNode.Remove()
                     Call ClearValue()
+                    If Me.TV.SelectedNode Is Nothing Then Exit Sub
                     TagCode = Me.TV.SelectedNode.Tag
                     GetNodeValueDs(TagCode)
                 Else

@@ -91,7 +91,10 @@ Partial Public Class frmShipAdd
     Private Sub GV_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GV.CellDoubleClick
         '双击单元格的处理事件
         If AddMode Or EditMode Then
-            If e.RowIndex = GV.NewRowIndex Then
+            ' Under Mono the double-click also starts editing the cell: the edit ends first, so its old value can't overwrite
+            ' the pick. Mono has also made the clicked new row a line (and more empty ones): a line without an item is a new one.
+            GV.EndEdit()
+            If e.RowIndex = GV.NewRowIndex Or Len(GV.Rows(e.RowIndex).Cells(ItemColIdx).Value & "") = 0 Then
                 SearchIsAddNew = True
             Else
                 SearchIsAddNew = False
@@ -120,9 +123,11 @@ Partial Public Class frmShipAdd
             NewRowVal = GV.NewRowIndex
             ' A pick made on the new-row slot first appends a DataTable row, because the grid's
             ' placeholder row is not part of the table.
-            If SearchIsAddNew = True Then InsertNewDataGridViewRow(GV)
+            If SearchIsAddNew = True Then InsertNewDataGridViewRow(GV) : RowVal = GV.NewRowIndex - 1
             DealGVChange(RowVal, ColVal, mItemNo, mQty, mUnit, mPrice, mDiscount, mRemk)
             SumAmount()
+            ' The cells set by the pick need no working out again when a cell is left (under Mono the item number's cell is, later).
+            isChangedGV = False
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Information, "信息提示")
         End Try
@@ -140,8 +145,14 @@ Partial Public Class frmShipAdd
             ' Rebinding regenerates the columns and loses their widths, alignment, read-only and
             ' hidden settings, so ReSetGVColumnsSize must run again afterwards.
             gvObj.DataSource = Nothing
+            ' The lines without an item that Mono added on entering its new row (one may be still being added) are dropped.
+            For Each v As DataRowView In New ArrayList(dt.DefaultView)
+                If v.Row IsNot dr AndAlso Len(v(ItemColIdx) & "") = 0 Then v.Delete()
+            Next
             gvObj.DataSource = dt
             ReSetGVColumnsSize()
+            ' On rebinding Mono starts editing the first cell, the hidden item id, an edit that can't be ended: it is cancelled.
+            gvObj.CancelEdit()
         Catch ex As Exception
             MsgBox("创建新行时出错:" & ex.ToString, MsgBoxStyle.Information, "信息提示")
         End Try

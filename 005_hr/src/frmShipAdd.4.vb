@@ -56,6 +56,8 @@ Partial Public Class frmShipAdd
     ''' </summary>
     Private Sub SaveOrder()
         GV.EndEdit()
+        ' Clicking the menu doesn't validate the cell edited last: its line and the totals are worked out here.
+        If isChangedGV Then GV_CellValidated(GV, Nothing)
         If Len(txtCode.Text) = 0 Or Len(txtShortName.Text) = 0 Then
             MsgBox("请输入客户编号！", MsgBoxStyle.Information, "信息提示")
             Exit Sub

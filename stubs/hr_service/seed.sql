@@ -103,3 +103,23 @@ insert into fieldlist (viewtable,fieldname,fielddescn,seq) values
   ('monthlyacc','A.period','结存年月',1),('monthlyacc','A.itemno','商品编号',2),('monthlyacc','B.descn','商品名称',3),('monthlyacc','B.norm','规格',4),('monthlyacc','A.unit','单位',5),('monthlyacc','A.prevonhandqty','上月结余',6),('monthlyacc','A.onhandqty','当月结存',7),('monthlyacc','A.purqty','采购数量',8),('monthlyacc','A.shipqty','送货数量',9),
   ('stronhand','A.itemno','商品编号',1),('stronhand','B.descn','商品名称',2),('stronhand','B.norm','规格',3),('stronhand','A.unit','单位',4),('stronhand','C.wrh','仓库',5),('stronhand','A.recqty','库存数量',6),('stronhand','D.type','商品类别',7),
   ('ship','A.shipno','送货单号',1),('ship','A.shipdate','送货日期',2),('ship','A.code','客户编号',3),('ship','E.shortname','客户名称',4),('ship','B.itemno','商品编号',5),('ship','C.descn','商品名称',6),('ship','B.qty','数量',7),('ship','B.price','单价',8),('ship','D.type','商品类别',9);
+-- Stock to start with: brands, the warehouse (also the default one of new notes), clients, categories and products,
+-- their opening stock on hand and its stock-in movements.
+insert into brand (code,brand) values ('01','华力'),('02','永达');
+insert into wrh (strid,seq,wrh) values ('01',1,'总仓');
+update dftvalue set strid_in='01';
+insert into client (code,clienttype,areacode,shortname,coname,address,contact,tel) values
+  ('C001','01','01','东方五金','东方五金有限公司','东方路1号','张明','020-81110001'),
+  ('C002','01','01','南方建材','南方建材有限公司','南方路2号','李华','020-81110002'),
+  ('C003','02','01','北门五金店','北门五金店','北门街3号','王强','020-81110003');
+insert into invtype (code,seq,type) values ('01',1,'五金'),('02',2,'电料');
+insert into inventory (itemno,typecode,brandscode,descn,norm,unit,price,retaila,retailb) values
+  ('A001','01','01','螺丝','M6','盒',8,10,12),
+  ('A002','01','01','螺母','M6','盒',5,6.5,8),
+  ('A003','01','02','扳手','200mm','把',15,20,25),
+  ('B001','02','02','电线','2.5mm','卷',80,95,110),
+  ('B002','02','02','开关','单联','个',3,4,5);
+insert into stronhand (itemno,unit,strid,recqty) values ('A001','盒','01',100),('A002','盒','01',100),('A003','把','01',20),
+  ('B001','卷','01',30),('B002','个','01',200);
+insert into strinout (formtype,formno,formdate,idate,itemno,unit,strid,inqty,username,remk)
+  select '入库','RK0001','2024-01-01 00:00:00','2024-01-01 00:00:00',itemno,unit,strid,recqty,'admin','期初库存' from stronhand;
