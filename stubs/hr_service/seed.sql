@@ -124,3 +124,10 @@ insert into stronhand (itemno,unit,strid,recqty) values ('A001','盒','01',100),
   ('B001','卷','01',30),('B002','个','01',200);
 insert into strinout (formtype,formno,formdate,idate,itemno,unit,strid,inqty,username,remk)
   select '入库','RK0001','2024-01-01 00:00:00','2024-01-01 00:00:00',itemno,unit,strid,recqty,'admin','期初库存' from stronhand;
+-- Open payable bills of the suppliers, with their lines (purchase receipts have no screen in the first commit), dated
+-- at the start of this month so that 应付款对账单 lists them.
+insert into accclient (code,shortname,ticketno,accdate,descn,accpay,coin,paymode) values
+  ('C001','东方五金','CG0001',datetime('now','localtime','start of month'),'采购',800,'人民币','现金'),
+  ('C002','南方建材','CG0002',datetime('now','localtime','start of month'),'采购',2400,'人民币','现金');
+insert into accclient_s (ticketno,seq,itemno,descn,qty,totqty,unit,amount) values
+  ('CG0001',1,'A001','螺丝',100,100,'盒',800),('CG0002',1,'B001','电线',30,30,'卷',2400);
