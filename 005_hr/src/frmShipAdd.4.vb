@@ -256,7 +256,7 @@ Partial Public Class frmShipAdd
         End If
         Dim ThreadMdl As New clsPrintDataThread
         ThreadMdl.m_procedureName = "Print_ship"
-        ThreadMdl.m_whereStr = "A.shipno=B.shipno and A.code=E.code and B.itemno=C.itemno and C.typecode=D.code"
+        ThreadMdl.m_whereStr = ""
         ThreadMdl.m_whereDs = New clsCommon().ConditionDs("A.seqid", "=", CurrentSeqId)
         ThreadMdl.m_WhereDsSubWhereStr = ""
         ThreadMdl.m_reportfilename = sender.ToString.ToLower
