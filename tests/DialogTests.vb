@@ -5,7 +5,7 @@ Imports NPOI.HSSF.UserModel
 ''' <summary>
 ''' The dialogs as their callers open them: advanced search, column views and export of the
 ''' recruitment list (J13, J14, J16), users of the role screen (J11), department and retire state of
-''' an attendance and a salary record (J46, J50).
+''' an attendance and a salary record (J46, J50), export of the attendance list (J46).
 ''' </summary>
 Public Class DialogTests
 
@@ -112,24 +112,28 @@ Public Class DialogTests
     Dim t = Tag()
     Dim f = NewVacantList(t)
     f.txtFind.Text = t
+    Dim sheet = Export(f.s_menu_export, t, "empvacant")
+    Dim cells = Enumerable.Range(0, sheet.LastRowNum + 1).SelectMany(Function(i) sheet.GetRow(i).Cells.Select(Function(c) c.ToString())).ToList()
+    Assert.Equal(2, sheet.LastRowNum)
+    Assert.Contains(t & "甲", cells)
+    Assert.Contains("司机", cells)
+    f.Dispose()
+  End Sub
+
+  ''' <summary>Exports through menu to the temp file t.xls as a user does; the sheet of that name in the file written.</summary>
+  Private Shared Function Export(ByVal menu As ToolStripItem, ByVal t As String, ByVal name As String) As HSSFSheet
     Dim file = Path.Combine(Path.GetTempPath(), t & ".xls")
     Session.Answer(Of hr.frmAskSavePath)(Sub(d)
                                            d.txtPath.Text = file
                                            d.btnOK.PerformClick()
                                          End Sub)
-    f.s_menu_export.PerformClick()
+    menu.PerformClick()
     Assert.True(Pump(Function() Session.Messages.Any(Function(m) m.Contains(file))), "no export message")
-    Dim sheet As HSSFSheet = Nothing
     Using s = IO.File.OpenRead(file)
-      sheet = New HSSFWorkbook(s).GetSheet("empvacant")
+      Export = New HSSFWorkbook(s).GetSheet(name)
     End Using
-    Dim cells = Enumerable.Range(0, sheet.LastRowNum + 1).SelectMany(Function(i) sheet.GetRow(i).Cells.Select(Function(c) c.ToString())).ToList()
-    Assert.Equal(2, sheet.LastRowNum)
-    Assert.Contains(t & "甲", cells)
-    Assert.Contains("司机", cells)
     IO.File.Delete(file)
-    f.Dispose()
-  End Sub
+  End Function
 
   <Fact>
   Public Sub J11AddAndEditAUser()
@@ -222,6 +226,19 @@ Public Class DialogTests
     Dim r = Row("salary", "deptcode,retire", "seqid=" & id)
     Assert.Equal("01", r("deptcode"))
     Assert.Equal(1, CInt(r("retire")))
+    f.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub J46ExportWritesTheAttendanceList()
+    Session.SignIn()
+    Dim t = Tag()
+    NewSalaryRow(t)
+    Dim f As New hr.frmCheckInEdit
+    f.Show()
+    SelectRow(t, f.GV)
+    Dim sheet = Export(f.t_menu_ExportExcel, t, "salary")
+    Assert.Contains(Enumerable.Range(1, sheet.LastRowNum).Select(Function(i) sheet.GetRow(i).GetCell(0).ToString()), Function(n) n = "员工" & t)
     f.Dispose()
   End Sub
 

@@ -10,7 +10,7 @@ Public Class JoinTests
     Return Guid.NewGuid.ToString("N").Substring(0, len).ToUpper
   End Function
 
-  ''' <summary>A number of its own (the code takes empids for numbers).</summary>
+  ''' <summary>A number of its own.</summary>
   Private Shared Function NewNo() As String
     Return CStr(Guid.NewGuid.GetHashCode() And &H7FFFFFFF)
   End Function
@@ -34,7 +34,7 @@ Public Class JoinTests
 
   ''' <summary>Two employees of dept and pos 01, retire 0 or 1; their empids.</summary>
   Private Shared Function AddEmployees(ByVal name As String, Optional ByVal retire As String = "0") As String()
-    Dim ids = {NewNo(), NewNo()}
+    Dim ids = {"E" & NewNo(), "E" & NewNo()}
     AddRows("employee", "empid,workno,name,deptcode,poscode,retire", {ids(0), ids(0), name & "甲", "01", "01", retire}, {ids(1), ids(1), name & "乙", "01", "01", retire})
     Return ids
   End Function
@@ -320,6 +320,10 @@ Public Class JoinTests
     dt.btnSave.PerformClick()
     Assert.Equal(Format(day, "yyyy-MM-dd") & " 排班内容已更新", Messages.Last())
     Assert.NotEmpty(Rows("cardcnt", "timefm,timeto", "carddate='" & Format(day, "yyyy-MM-dd") & "' and timeto='17:00'"))
+    ' Another day, then this one again: the saved shift is read back.
+    dt.Lst.SelectedIndex = day.Day Mod dt.Lst.Items.Count
+    dt.Lst.SelectedIndex = day.Day - 1
+    Assert.Equal("17:00", dt.txtTimeTo.Text)
     dt.Dispose()
   End Sub
 

@@ -316,6 +316,9 @@ Public Class frmBasicSalaryEdit
             para1 = para
 
             ds = DllFunc.Invoke(DllClassObj, para1)
+            ' Mono makes the first cell current on binding and EditOnEnter would edit the hidden seqid there, taking the focus (the
+            ' month box's Validated then reloads within the reload); a read-only column is not edited.
+            ds.Tables(0).Columns(0).ReadOnly = True
             GV.DataSource = ds.Tables(0)
             ' UpdateSalaryData reads Cells(0) as seqid, so the returned first column must be
             ' seqid. Columns 0 to 4 hold keys and identity fields and are never edited.

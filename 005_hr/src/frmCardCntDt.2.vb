@@ -142,7 +142,7 @@ Partial Public Class frmCardCntDt
         Dim WStr As String
         ' CurrentEmpId comes from the last grid load, so a lookup before any load uses an empty
         ' id.
-        WStr = "empid=" & CurrentEmpId & " and carddate='" & OneDay & "'"
+        WStr = "empid='" & CurrentEmpId & "' and carddate='" & OneDay & "'"
         GetTimeNameDetail(TbName, SStr, WStr)
     End Sub
 

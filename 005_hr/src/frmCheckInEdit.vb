@@ -1157,12 +1157,13 @@ Public Class frmCheckInEdit
 
             Try
                 Dim ThreadWork As New clsExportDataThread
-                ThreadWork.m_tbNameStr = "salary as A"
+                ThreadWork.m_tbNameStr = "salary as A,employee as B,dept as C"
                 ThreadWork.m_whereStr = whereStr
                 ThreadWork.m_SQLStr = ViewSQLStr
                 ThreadWork.m_orderKey = orderKey
                 ThreadWork.m_filename = filenames
                 ThreadWork.m_ThreadId = ThreadId
+                ThreadWork.m_ExportDs = New DataSet
                 ' The export thread gets its own slot; Timer1 unlocks it when ThreadIsBegin turns
                 ' False.
                 Dim t As New Thread(AddressOf ThreadWork.ExportDsToExcel)

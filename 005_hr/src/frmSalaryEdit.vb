@@ -357,6 +357,9 @@ Public Class frmSalaryEdit
     Private Sub SalaryListProcess(ByVal Ds As DataSet)
         Try
             If Ds.Tables.Count > 0 Then
+                ' Mono makes the first cell current on binding and EditOnEnter would edit the hidden seqid there, its edit box drawn
+                ' over 姓名; a read-only column is not edited.
+                Ds.Tables(0).Columns(0).ReadOnly = True
                 GV.DataSource = Ds.Tables(0)
                 GV.Columns(0).ReadOnly = True
                 GV.Columns(0).Visible = False
@@ -781,12 +784,13 @@ Public Class frmSalaryEdit
 
             Try
                 Dim ED As New clsExportDataThread
-                ED.m_tbNameStr = "salary as A"
+                ED.m_tbNameStr = "salary as A,employee as B,dept as C"
                 ED.m_whereStr = WhereStr
                 ED.m_SQLStr = ViewSQLStr
                 ED.m_orderKey = OrderKey
                 ED.m_filename = filename
                 ED.m_ThreadId = NewThreadId
+                ED.m_ExportDs = New DataSet
                 Dim thExportData As New Threading.Thread(AddressOf ED.ExportDsToExcel)
                 ExportThreadId = NewThreadId
                 thExportData.Start()

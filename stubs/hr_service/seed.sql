@@ -131,3 +131,20 @@ insert into accclient (code,shortname,ticketno,accdate,descn,accpay,coin,paymode
   ('C002','南方建材','CG0002',datetime('now','localtime','start of month'),'采购',2400,'人民币','现金');
 insert into accclient_s (ticketno,seq,itemno,descn,qty,totqty,unit,amount) values
   ('CG0001',1,'A001','螺丝',100,100,'盒',800),('CG0002',1,'B001','电线',30,30,'卷',2400);
+-- Staff to work on (the screens that add employees, make the month's attendance and count salaries have no code in the
+-- first commit): a second department, employees with work and card numbers and basic salaries, a day shift, a few days
+-- of swipes and the attendance/salary rows of this month and the last.
+insert into dept (code,dept,seq) values ('02','生产部',2);
+insert into employee (empid,workno,name,sex,deptcode,poscode,retire,enterdate,icid,cardno,bankno,saltype,basicsalaryA,basicsalaryB) values
+  ('E0002','0002','张伟','男','01','01',0,'2024-03-01 00:00:00','10000002','C0002','6222000000000002','月薪',6000,1000),
+  ('E0003','0003','李娜','女','02','01',0,'2024-05-06 00:00:00','10000003','C0003','6222000000000003','月薪',3500,500),
+  ('E0004','0004','王磊','男','02','01',0,'2025-02-10 00:00:00','10000004','C0004','6222000000000004','计时',3000,300);
+insert into defaulttime (timename,timefm,timeto,time1,time2,time3,time4,spacetime,issueworkday,startabsent,startearly,startot,issueot,mon,tue,wed,thu,fri,sat,sun,maxworkday1,maxworkday2)
+  values ('白班','07:00','23:00','08:00','12:00','13:30','17:30',5,1,30,5,0.5,0.5,'A','A','A','A','A','B','C',26,31);
+insert into ecard (empid,cardtime)
+  select e.empid,datetime('now','localtime','start of day','-'||d.n||' days',t.h) from employee e,
+    (select 0 n union select 1 union select 2 union select 3 union select 4) d,(select '+08:00' h union select '+17:30') t where e.seqid>1;
+insert into salary (empid,salyear,salmonth,deptcode,workno,name,saltype,bankno,cardno,workday,ot15,leave,basicsalaryA,basicsalaryB,basicsalaryA_bak,basicsalaryB_bak,insure,meatbonus)
+  select e.empid,cast(strftime('%Y',m.d) as integer),cast(strftime('%m',m.d) as integer),e.deptcode,e.workno,e.name,e.saltype,e.bankno,e.cardno,
+    21+e.seqid%2,e.seqid*2,e.seqid%2,e.basicsalaryA,e.basicsalaryB,e.basicsalaryA,e.basicsalaryB,200,150 from employee e,
+    (select date('now','localtime','start of month') d union select date('now','localtime','start of month','-1 month')) m where e.seqid>1;
