@@ -227,7 +227,7 @@ Public Class ProcessTests
     For Each pick In {Tuple.Create(year, 3), Tuple.Create(month, m - 1)}
       If pick.Item1.SelectedIndex = pick.Item2 Then Continue For
       total.Text = ""
-      ' Picked in the box, as a user does: the box has the focus (under Mono, a grid that takes it reloads within the reload).
+      ' Picked in the box, as a user does, with the focus in it: a reload that hands the focus to the grid fires the box's Validated.
       pick.Item1.Focus()
       pick.Item1.SelectedIndex = pick.Item2
       Assert.True(Pump(Function() total.Text <> ""), "no list")
