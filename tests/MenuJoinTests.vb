@@ -124,17 +124,19 @@ Public Class MenuJoinTests
   <Fact>
   Public Sub ClientAndDeliveryNoteReportsPrintTheirRows()
     Dim w = NewName()
-    Insert("client", "code,shortname,areacode", {w, "客户" & w, "01"})
+    Insert("client", "code,shortname,areacode", {w, "客户" & w, NewNode("area", "area", w)})
+    NewNode("area", "area", w & "b")
     Dim c As New hr.frmClientRpt
     c.Show()
-    Assert.Contains(w, Print(c.s_menu_print).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("code"))))
+    ' Each client once, however many areas there are.
+    Assert.Single(Print(c.s_menu_print).Rows.Cast(Of DataRow).Where(Function(r) CStr(r("code")) = w))
     c.Dispose()
     Insert("inventory", "itemno,descn,unit,typecode", {w, "甲", "个", NewNode("invtype", "type", w)})
     Insert("ship", "shipno,shipdate,code", {w, Date.Today.ToString("yyyy-MM-dd"), w})
     Insert("ship_s", "shipno,seq,itemno,qty", {w, "1", w, "3"})
     Dim s As New hr.frmShipRpt
     s.Show()
-    Assert.Contains(w, Print(s.s_menu_print).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("shipno"))))
+    Assert.Single(Print(s.s_menu_print).Rows.Cast(Of DataRow).Where(Function(r) CStr(r("shipno")) = w))
     s.Dispose()
   End Sub
 
@@ -378,7 +380,7 @@ Public Class MenuJoinTests
     Assert.Equal("1条记录", f.lblTotRec.Text)
     Assert.Equal("", Value("bank", "seqid", "billno='" & w & "a'"))
     Session.Answer(Of hr.frmCashBankAdd)(Sub(d)
-                                           d.txtBankType.Text = "银行"
+                                           d.txtBankType.Text = "银行存款类"
                                            d.txtBankName.Text = "新户" & w
                                            d.txtBillNo.Text = w & "c"
                                            d.txtBaseAmount.Text = "60"

@@ -45,6 +45,8 @@ Public Class TreeTests
     btns(2).PerformClick()
     Assert.Equal(0, rows("left(" & key & ",2)='" & code & "'").Rows.Count)
     Assert.DoesNotContain(node, tv.Nodes(0).Nodes.Cast(Of TreeNode))
+    ' Deleting the level's last node ends without an exception.
+    Assert.DoesNotContain(Messages, Function(m) m.Contains("Exception"))
   End Sub
 
   <Fact>
@@ -74,8 +76,6 @@ Public Class TreeTests
     Dim f As New hr.frmInvType
     f.Show()
     AddEditDelete(f.TV, f.txtType, {f.btnAdd, f.btnEdit, f.btnDel}, "请输入商品名称！", "invtype", "type")
-    ' Deleting the top-level category ends without an exception.
-    Assert.DoesNotContain(Messages, Function(m) m.Contains("Exception"))
     f.Dispose()
   End Sub
 

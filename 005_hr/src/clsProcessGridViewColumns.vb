@@ -48,6 +48,7 @@ Public Class clsProcessGridViewColumns
         End Set
     End Property
     Public Event ProcessComplete_GridviewColumns(ByVal e As String)
+    Private mNames As List(Of String), mOrder As List(Of Integer), mWidths As List(Of Integer)
 
     ''' <summary>
     ''' Saves the order and widths of m_GridView's columns into the fields of the custom view m_ViewName
@@ -57,14 +58,7 @@ Public Class clsProcessGridViewColumns
     Public Sub SetColumnsSequence()
         Try
             ' The grid belongs to the UI thread, so its columns are read there.
-            Dim mNames As New List(Of String), mOrder As New List(Of Integer), mWidths As New List(Of Integer)
-            m_GridView.Invoke(New MethodInvoker(Sub()
-                                                    For Each mCol As DataGridViewColumn In m_GridView.Columns
-                                                        mNames.Add(mCol.Name)
-                                                        mOrder.Add(mCol.DisplayIndex)
-                                                        mWidths.Add(mCol.Width)
-                                                    Next
-                                                End Sub))
+            m_GridView.Invoke(New MethodInvoker(AddressOf ReadColumns))
             Dim mType As Type = Reflection.Assembly.LoadFrom(pub_DllPath & "searchservice.dll").GetType("SearchData")
             Dim ds As DataSet = mType.GetMethod("GetCustomerGroupSQLDsWithCustWhereDs").Invoke(Activator.CreateInstance(mType), New Object() {m_UserId, m_Password, "custview_s", "seqid,fielddescn", "", New clsCommon().ConditionDs("viewname", "=", m_ViewName & ""), "", "seq"})
             Dim mSave As New DataSet
@@ -85,5 +79,14 @@ Public Class clsProcessGridViewColumns
         Catch ex As Exception
             RaiseEvent ProcessComplete_GridviewColumns(ex.ToString)
         End Try
+    End Sub
+
+    Private Sub ReadColumns()
+        mNames = New List(Of String) : mOrder = New List(Of Integer) : mWidths = New List(Of Integer)
+        For Each mCol As DataGridViewColumn In m_GridView.Columns
+            mNames.Add(mCol.Name)
+            mOrder.Add(mCol.DisplayIndex)
+            mWidths.Add(mCol.Width)
+        Next
     End Sub
 End Class

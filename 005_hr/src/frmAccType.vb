@@ -284,6 +284,7 @@ Public Class frmAccType
 
                     ' After the removal, the tree's new selection supplies the code whose details
                     ' are shown.
+                    If TV.SelectedNode Is Nothing Then Exit Sub
                     TagCode = TV.SelectedNode.Tag
                     Call GetNodeValueDs(TagCode)
                 Else

@@ -260,6 +260,7 @@ Public Class frmArea
                     TagCode = ""
                     TV.SelectedNode.Remove()
                     ClearValue()
+                    If TV.SelectedNode Is Nothing Then Exit Sub
                     TagCode = TV.SelectedNode.Tag
                     GetNodeValueDs(TagCode)
                 Else

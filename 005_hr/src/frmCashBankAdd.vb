@@ -8,7 +8,7 @@ Public Class frmCashBankAdd
     Dim CurrentSeqid As String = ""
     Dim MyCommon As New clsCommon
     Private Sub frmCashBankAdd_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        txtBankType.Items.AddRange(New Object() {"现金", "银行"})
+        txtBankType.Items.AddRange(New Object() {"现金类", "银行存款类"})
         If pub_tmpValue = "edit" And Len(pub_tmpSeqId & "") > 0 Then
             If MyCommon.LoadRecord("bank", Fields, pub_tmpSeqId, Boxes) Then
                 CurrentSeqid = pub_tmpSeqId

@@ -14,6 +14,6 @@ Public Class frmClientRpt
     End Sub
 
     Private Sub doReportMenuClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        PrintRecords("Print_Client", "", sender.ToString, GetType(frmShowReport))
+        PrintRecords("Print_Client", "A.areacode=B.code", sender.ToString, GetType(frmShowReport))
     End Sub
 End Class

@@ -112,6 +112,7 @@ Public Class frmImportInventory
             m_ImportProc.m_ThreadId = ThreadId
 
             '----------------使用并发线程取服务器数-----------------------------------
+            AddHandler m_ImportProc.ProcessComplete_OpenExcelFile, AddressOf ProcessCompleteOpenExcelFile
             Dim MyThread As Thread = New Thread(AddressOf m_ImportProc.OpenExcelFile)
             OpenThreadId = ThreadId
             MyThread.Start()
@@ -119,7 +120,6 @@ Public Class frmImportInventory
             picProgress.Visible = False
             btnConnect.Enabled = False
             Timer1.Enabled = True
-            AddHandler m_ImportProc.ProcessComplete_OpenExcelFile, AddressOf ProcessCompleteOpenExcelFile
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question Or MsgBoxStyle.OkOnly, "信息提示")
         End Try
@@ -465,6 +465,7 @@ Public Class frmImportInventory
                     Dim ReturnValue As String = m.Invoke(obj, MyParm)
                     TagCode = ""
                     TV.SelectedNode.Remove()
+                    If TV.SelectedNode Is Nothing Then Exit Sub
                     TagCode = TV.SelectedNode.Tag
                     GetNodeValueDs(TagCode)
                 Catch ex As Exception
@@ -644,6 +645,7 @@ Public Class frmImportInventory
             m_ImportProc.m_ThreadId = ThreadId
 
             '----------------使用并发线程取服务器数-----------------------------------
+            AddHandler m_ImportProc.ProcessComplete_ImportToInventory, AddressOf ProcessCompleteImportToInventory
             Dim MyThread As Thread = New Thread(AddressOf m_ImportProc.ImportToInventory)
             ImportThreadId = ThreadId
             MyThread.Start()
@@ -651,7 +653,6 @@ Public Class frmImportInventory
             picProgress.Visible = True
             btnImport.Enabled = False
             Timer1.Enabled = True
-            AddHandler m_ImportProc.ProcessComplete_ImportToInventory, AddressOf ProcessCompleteImportToInventory
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question Or MsgBoxStyle.OkOnly, "信息提示")
         End Try

@@ -234,6 +234,7 @@ Public Class frmInvType_Property
                 TagCode = ""
                 TV.SelectedNode.Remove()
                 ClearValue()
+                If TV.SelectedNode Is Nothing Then Exit Sub
                 TagCode = TV.SelectedNode.Tag
                 GetNodeValueDs(TagCode)
             Catch err As Exception

@@ -8,6 +8,7 @@ Imports System.Configuration
 ''' </summary>
 Public Class frmLogin
     Dim BuildThreadId As String = ""
+    Dim web As clsWebReferences, net As clsWebReferences2
 
     Private Sub frmLogin_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If Not IO.File.Exists(pub_DllPath & "searchservice.dll") Then BuildWebReferences()
@@ -17,7 +18,7 @@ Public Class frmLogin
         Dim comm As New clsCommon
         BuildThreadId = comm.GetEmptyThreadLine()
         comm = Nothing
-        Dim web As New clsWebReferences
+        web = New clsWebReferences
         web.set_m_serverName = ConfigurationManager.AppSettings("ServerName")
         web.set_m_IISName = ConfigurationManager.AppSettings("IISName")
         web.set_m_serverName2 = ConfigurationManager.AppSettings("ServerName2")
@@ -25,19 +26,21 @@ Public Class frmLogin
         web.set_m_ThreadId = BuildThreadId
         AddHandler web.ProcessComplete_CreateWebReferences, AddressOf ProcessCompleteWebReferences
         ' The common service's proxy too, as frmMainMenu.RefreshNetTongService builds it (初始系统数据 needs it).
-        Dim net As New clsWebReferences2
+        net = New clsWebReferences2
         net.m_serverName1 = web.set_m_serverName
         net.m_IISName1 = web.set_m_IISName
         net.m_asmxName1 = "service.asmx"
         net.m_dllName1 = pub_DllPath & "nettongservice.dll"
         net.m_ThreadId = BuildThreadId
         btnOK.Enabled = False
-        Dim th As New System.Threading.Thread(Sub()
-                                                  net.ProcessCreateWebReferences()
-                                                  web.ProcessCreateWebReferences()
-                                              End Sub)
+        Dim th As New System.Threading.Thread(AddressOf CreateWebReferences)
         th.Start()
         Timer1.Enabled = True
+    End Sub
+
+    Private Sub CreateWebReferences()
+        net.ProcessCreateWebReferences()
+        web.ProcessCreateWebReferences()
     End Sub
 
     Private Sub ProcessCompleteWebReferences(ByVal e As String, ByVal ThreadId As String)

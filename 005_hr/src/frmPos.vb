@@ -259,6 +259,7 @@ Public Class frmPos
                     TV.SelectedNode.Remove()
                     ClearValue()
 
+                    If TV.SelectedNode Is Nothing Then Exit Sub
                     TagCode = TV.SelectedNode.Tag
                     GetNodeValueDs(TagCode)
                 Else

@@ -257,8 +257,8 @@ Public Class frmRoleRight
                 TagCode = ""
                 TV.SelectedNode.Remove() '删除选择节点
                 ClearValue()
-                ' If no node is selected after the removal, this throws and the catch below shows
-                ' the exception.
+                ' If no node is selected after the removal, the form stays cleared.
+                If TV.SelectedNode Is Nothing Then Exit Sub
                 TagCode = TV.SelectedNode.Tag
                 GetNodeValueDs(TagCode)
             Catch oExp As Exception

@@ -92,9 +92,9 @@ Partial Public Class frmShipAdd
         '双击单元格的处理事件
         If AddMode Or EditMode Then
             ' Under Mono the double-click also starts editing the cell: the edit ends first, so its old value can't overwrite
-            ' the pick. Mono has also made the clicked new row a line (and more empty ones): a line without an item is a new one.
+            ' the pick. Mono has also made the clicked new row a line (and more empty ones): a line without an item, or the header, is a new one.
             GV.EndEdit()
-            If e.RowIndex = GV.NewRowIndex Or Len(GV.Rows(e.RowIndex).Cells(ItemColIdx).Value & "") = 0 Then
+            If e.RowIndex = GV.NewRowIndex OrElse e.RowIndex < 0 OrElse Len(GV.Rows(e.RowIndex).Cells(ItemColIdx).Value & "") = 0 Then
                 SearchIsAddNew = True
             Else
                 SearchIsAddNew = False

@@ -195,20 +195,21 @@ Partial Public Class frmShipAdd
             MsgBox("线程已用尽，请稍候再试！", MsgBoxStyle.Information, "信息提示")
             Exit Sub
         End If
-        Dim mOdrStr As String = CurrentSeqId & ":"
-        Dim TH As New System.Threading.Thread(Sub()
-                                                  Dim ret As String
-                                                  Try
-                                                      ret = New clsCommon().CallService("reapproveservice.dll", "ReApproveData", "ReApproveFormOrder", "ship", mOdrStr)
-                                                  Catch ex As Exception
-                                                      ret = ex.ToString
-                                                  End Try
-                                                  ProcessCompleteThreadStr(ret, mThreadId)
-                                              End Sub)
+        Dim TH As New System.Threading.Thread(AddressOf ReApproveInThread)
         ReApproveThreadId = mThreadId
         DisabledMenuBar()
-        TH.Start()
+        TH.Start(New String() {CurrentSeqId & ":", mThreadId})
         Timer1.Enabled = True
+    End Sub
+
+    Private Sub ReApproveInThread(ByVal Args As Object)
+        Dim ret As String
+        Try
+            ret = New clsCommon().CallService("reapproveservice.dll", "ReApproveData", "ReApproveFormOrder", "ship", Args(0))
+        Catch ex As Exception
+            ret = ex.ToString
+        End Try
+        ProcessCompleteThreadStr(ret, Args(1))
     End Sub
 
     Private Sub DealApprove(ByVal result As String)
@@ -256,7 +257,7 @@ Partial Public Class frmShipAdd
         End If
         Dim ThreadMdl As New clsPrintDataThread
         ThreadMdl.m_procedureName = "Print_ship"
-        ThreadMdl.m_whereStr = ""
+        ThreadMdl.m_whereStr = "A.shipno=B.shipno and A.code=E.code and B.itemno=C.itemno and C.typecode=D.code"
         ThreadMdl.m_whereDs = New clsCommon().ConditionDs("A.seqid", "=", CurrentSeqId)
         ThreadMdl.m_WhereDsSubWhereStr = ""
         ThreadMdl.m_reportfilename = sender.ToString.ToLower

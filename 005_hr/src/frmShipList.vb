@@ -25,7 +25,7 @@ Public Class frmShipList
         End If
         Dim f As New frmShipAdd
         ' The list shows what was saved there once the note is closed.
-        AddHandler f.FormClosed, Sub() ListNotes()
+        AddHandler f.FormClosed, AddressOf ListNotes
         f.Show()
     End Sub
 End Class

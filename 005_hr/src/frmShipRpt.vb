@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The delivery notes' report: a report of the "ship" list prints the lines of every note through Print_ship into
-''' frmShowReport.
+''' frmShowReport (its tables joined as frmShipAdd joins them for one note).
 ''' </summary>
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Public Class frmShipRpt
@@ -15,6 +15,6 @@ Public Class frmShipRpt
     End Sub
 
     Private Sub doReportMenuClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        PrintRecords("Print_ship", "", sender.ToString, GetType(frmShowReport))
+        PrintRecords("Print_ship", "A.shipno=B.shipno and A.code=E.code and B.itemno=C.itemno and C.typecode=D.code", sender.ToString, GetType(frmShowReport))
     End Sub
 End Class

@@ -229,6 +229,7 @@ Public Class frmWrh
                 TV.SelectedNode.Remove()
                 ClearValue()
                 ' TagCode is reloaded from whichever node is selected after the removal.
+                If TV.SelectedNode Is Nothing Then Exit Sub
                 TagCode = TV.SelectedNode.Tag
                 GetNodeValueDs(TagCode)
             Catch Excep As System.Exception

@@ -24,7 +24,7 @@ public partial class PrintData
         { "Print_Salary", new[] { "(select *,cast(salyear*100+salmonth as integer) as period from salary) as A left join dept as B on B.code=A.deptcode", "A.*,B.dept", "A.period,A.deptcode,A.workno" } },
         { "Print_StrOnhand", new[] { "stronhand as A,inventory as B,wrh as C,invtype as D", "A.*,B.descn,B.norm,C.wrh,D.type", "A.strid,A.itemno" } },
         { "Print_Summary", new[] { "summary as A,acctype as B", "A.*,B.type", "A.acctypecode,A.summid" } },
-        { "Print_ship", new[] { "ship as A,ship_s as B,inventory as C,invtype as D,client as E", "A.shipno,A.shipdate,E.shortname,B.itemno,B.descn,B.qty,B.unit,B.price,B.amount,D.type", "A.shipdate,A.shipno,B.seq", "A.shipno=B.shipno and A.code=E.code and B.itemno=C.itemno and C.typecode=D.code" } },
+        { "Print_ship", new[] { "ship as A,ship_s as B,inventory as C,invtype as D,client as E", "A.shipno,A.shipdate,E.shortname,B.itemno,B.descn,B.qty,B.unit,B.price,B.amount,D.type", "A.shipdate,A.shipno,B.seq" } },
     };
 
     // The rows of the report: the procedure's columns where WhereStr, WhereDsSubWhereStr and the conditions of WhereDs hold.

@@ -148,3 +148,5 @@ insert into salary (empid,salyear,salmonth,deptcode,workno,name,saltype,bankno,c
   select e.empid,cast(strftime('%Y',m.d) as integer),cast(strftime('%m',m.d) as integer),e.deptcode,e.workno,e.name,e.saltype,e.bankno,e.cardno,
     21+e.seqid%2,e.seqid*2,e.seqid%2,e.basicsalaryA,e.basicsalaryB,e.basicsalaryA,e.basicsalaryB,200,150 from employee e,
     (select date('now','localtime','start of month') d union select date('now','localtime','start of month','-1 month')) m where e.seqid>1;
+insert into employee (empid,workno,name,sex,deptcode,poscode,retire,enterdate) values ('E0005','0005','赵强','男','02','01',1,'2023-07-01 00:00:00');
+insert into bank (banktype,bankname,fullname,billno,createdate,baseamount,amount) values ('现金类','现金','现金','XJ001','2024-01-01 00:00:00',1000,1000);
