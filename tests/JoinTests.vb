@@ -339,6 +339,32 @@ Public Class JoinTests
     Return sa
   End Function
 
+  ''' <summary>Adds the client code and two items; their numbers.</summary>
+  Private Shared Function AddClientAndTwoItems(ByVal code As String) As String()
+    Dim items = {NewId(10), NewId(10)}
+    AddRows("client", "code,shortname", {code, "客" & code})
+    AddRows("inventory", "itemno,descn,unit,retailb", {items(0), "螺丝", "个", "1.5"}, {items(1), "螺母", "个", "0.8"})
+    Return items
+  End Function
+
+  ''' <summary>
+  ''' A double-click on the new row's item number as Mono takes it: each click makes the cell current (the first one
+  ''' adds a line for it), the second starts its edit, then comes the double-click; the picker adds 10 of item.
+  ''' </summary>
+  Private Shared Sub PickInNewRow(ByVal sa As hr.frmShipAdd, ByVal item As String)
+    Answer(Of hr.frmShipAddEdit)(Sub(d)
+                                   d.txtFind.Text = item
+                                   d.btnFind.PerformClick()
+                                   d.txtQty.Text = "10"
+                                   d.btnOK.PerformClick()
+                                 End Sub)
+    Dim r = sa.GV.NewRowIndex
+    sa.GV.CurrentCell = sa.GV.Rows(r).Cells(2)
+    sa.GV.CurrentCell = sa.GV.Rows(r).Cells(2)
+    sa.GV.BeginEdit(True)
+    GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sa.GV, {New DataGridViewCellEventArgs(2, r)})
+  End Sub
+
   ''' <summary>Runs a menu item of frmShipAdd once it is enabled, and waits for the message it ends with.</summary>
   Private Shared Sub Run(ByVal item As ToolStripMenuItem, ByVal msg As String)
     Dim before = Messages.Count
@@ -351,16 +377,7 @@ Public Class JoinTests
   Public Sub J77_ShipListOpensDeliveryNotesToAddBrowseApproveAndDelete()
     Session.SignIn()
     AnswerMessages()
-    Dim code = NewId(8), items = {NewId(10), NewId(10)}
-    AddRows("client", "code,shortname", {code, "客" & code})
-    AddRows("inventory", "itemno,descn,unit,retailb", {items(0), "螺丝", "个", "1.5"}, {items(1), "螺母", "个", "0.8"})
-    Dim pick = ""
-    Answer(Of hr.frmShipAddEdit)(Sub(d)
-                                   d.txtFind.Text = pick
-                                   d.btnFind.PerformClick()
-                                   d.txtQty.Text = "10"
-                                   d.btnOK.PerformClick()
-                                 End Sub)
+    Dim code = NewId(8), items = AddClientAndTwoItems(code)
     Dim sa As hr.frmShipAdd = Nothing
     ' A note's lines are loaded once the timer stops.
     Dim loaded = Function() sa.s_menu_add.Enabled AndAlso Not sa.Timer1.Enabled
@@ -379,14 +396,7 @@ Public Class JoinTests
       Next
       If n = 2 Then Assert.Contains("客户编号:无" & code & "  不存在！", Messages)
       For Each it In items
-        pick = it
-        ' A double-click on the new row's item number as Mono takes it: each click makes the cell current (the first one
-        ' adds a line for it), the second starts its edit, then comes the double-click.
-        Dim r = sa.GV.NewRowIndex
-        sa.GV.CurrentCell = sa.GV.Rows(r).Cells(2)
-        sa.GV.CurrentCell = sa.GV.Rows(r).Cells(2)
-        sa.GV.BeginEdit(True)
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sa.GV, {New DataGridViewCellEventArgs(2, r)})
+        PickInNewRow(sa, it)
       Next
       Run(sa.s_menu_save, "送货单已保存")
     Next
@@ -429,6 +439,26 @@ Public Class JoinTests
     Assert.False(sa.s_menu_del.Enabled)
     Dim note = Rows("ship", "approve,reapprove", "shipno='" & shipno & "'")(0)
     Assert.True(CBool(note("approve")) And CBool(note("reapprove")))
+    sa.Dispose()
+  End Sub
+
+  ''' <summary>A click on a header of a note's item grid leaves its lines in their order, and the next pick lands in the new line.</summary>
+  <Fact>
+  Public Sub J77_AHeaderClickOnANotesItemsLeavesThemUnsorted()
+    Session.SignIn()
+    AnswerMessages()
+    Dim code = NewId(8), items = AddClientAndTwoItems(code)
+    Dim sa = OpenShip()
+    sa.txtCode.Text = code
+    GetType(Control).GetMethod("OnValidated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sa.txtCode, {EventArgs.Empty})
+    For Each it In items
+      PickInNewRow(sa, it)
+      GetType(DataGridView).GetMethod("OnColumnHeaderMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sa.GV, {New DataGridViewCellMouseEventArgs(2, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))})
+      ' Mono's grid, sorted, adds and removes its new row without end on the next pick.
+      Assert.Null(sa.GV.SortedColumn)
+    Next
+    Assert.Equal(items, sa.GV.Rows.Cast(Of DataGridViewRow).Take(2).Select(Function(r) r.Cells(2).Value & ""))
+    Assert.Equal(2, sa.GV.NewRowIndex)
     sa.Dispose()
   End Sub
 

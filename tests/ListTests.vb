@@ -237,4 +237,28 @@ Public Class ListTests
       f.Dispose()
     Next
   End Sub
+
+  ''' <summary>
+  ''' A saved view chosen in a list that copies the view from index 3 (frmCashBankList) and in one
+  ''' that copied it from 2 (frmEmpVacant): each of its columns shows its own saved width.
+  ''' </summary>
+  <Fact>
+  Public Sub ASavedViewShowsEachColumnAtItsSavedWidth()
+    SignIn()
+    AnswerMessages()
+    For Each list In {New With {.Table = "bank", .Form = CType(New hr.frmCashBankList, Form), .Fields = {"A.bankname", "A.amount"}},
+                      New With {.Table = "empvacant", .Form = CType(New hr.frmEmpVacant, Form), .Fields = {"A.name", "A.tel"}}}
+      Dim v = Unique()
+      Add("custview", {"viewname", v, "viewtable", list.Table, "isfilterheader", "0", "username", "admin"})
+      Add("custview_s", {"viewname", v, "fieldname", list.Fields(0), "fielddescn", "甲", "fieldwidth", "81", "seq", "1"}, {"viewname", v, "fieldname", list.Fields(1), "fielddescn", "乙", "fieldwidth", "97", "seq", "2"})
+      Dim f = list.Form, timer = Ctl(Of Timer)(f, "Timer1"), box = Ctl(Of ComboBox)(f, "txtCustView"), gv = Ctl(Of DataGridView)(f, "GV")
+      f.Show()
+      Assert.True(Pump(Function() Not timer.Enabled))
+      Fire(box, "OnGotFocus")
+      box.SelectedItem = v
+      Assert.True(Pump(Function() Not timer.Enabled AndAlso gv.Columns.Contains("乙")))
+      Assert.Equal({81, 97}, {gv.Columns("甲").Width, gv.Columns("乙").Width})
+      f.Dispose()
+    Next
+  End Sub
 End Class

@@ -1186,7 +1186,7 @@ Public Class frmAccClientList
     Private Sub ResetCustView()
         ' Sets IsReset so the next DealGridList reapplies widths. The arrays take the length of
         ' pub_tmpWidthArr, read right after GetCustViewSQLStr. Entries from 3 on are copied from
-        ' the pub_tmp arrays, and columns 0 and 1 get fixed widths here.
+        ' the pub_tmp arrays, and columns 0 to 2 get fixed widths here.
         Try
             Dim orilen As Integer
             Dim i As Integer
@@ -1200,6 +1200,7 @@ Public Class frmAccClientList
             i = 0
             WidthArr(0) = 50
             WidthArr(1) = 30
+            WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
             AlignArr(1) = 32
             For i = 3 To orilen
                 FieldArr(i) = pub_tmpFieldArr(i)

@@ -1119,10 +1119,10 @@ Public Class frmCardList
             Dim I As Int32
             IsReset = True
             Dim ClsObj As New clsCommon
-            ViewSQLStr = ClsObj.GetCustViewSQLStr(CustViewName, 2)
+            ViewSQLStr = ClsObj.GetCustViewSQLStr(CustViewName, 3)
 
             ' All three arrays take their length from pub_tmpWidthArr after GetCustViewSQLStr.
-            ' Entries 0 and 1 are set here, and the rest are copied from index 2 on.
+            ' Entries 0 to 2 are set here, and the rest are copied from index 3 on.
             Dim J As Int32 = pub_tmpWidthArr.Length - 1
 
             ReDim FieldArr(J)
@@ -1132,8 +1132,9 @@ Public Class frmCardList
             I = 0
             WidthArr(0) = 50
             WidthArr(1) = 30
+            WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
             AlignArr(1) = 32
-            For I = 2 To J
+            For I = 3 To J
                 FieldArr(I) = pub_tmpFieldArr(I)
                 WidthArr(I) = pub_tmpWidthArr(I)
                 AlignArr(I) = pub_tmpAlignArr(I)

@@ -1042,7 +1042,7 @@ Public Class frmCashBankList
             Dim tmpLen As Integer = pub_tmpWidthArr.Length - 1
             ReDim FieldArr(tmpLen) : ReDim WidthArr(tmpLen) : ReDim AlignArr(tmpLen)
             Dim i As Integer = 0
-            WidthArr(0) = 50 : WidthArr(1) = 30 : AlignArr(1) = 32
+            WidthArr(0) = 50 : WidthArr(1) = 30 : AlignArr(1) = 32 : WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
             For i = 3 To tmpLen
                 FieldArr(i) = pub_tmpFieldArr(i)
                 WidthArr(i) = pub_tmpWidthArr(i)

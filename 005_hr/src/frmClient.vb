@@ -691,15 +691,16 @@ Public Class frmClient
             IsReset = True
             '根据业务表名和视图名获取视图SQL表达式字符串(页面定义)
             Dim Common As New clsCommon
-            ViewSQLStr = Common.GetCustViewSQLStr(CustViewName, 2)
+            ViewSQLStr = Common.GetCustViewSQLStr(CustViewName, 3)
             Dim iarrlen As Integer = pub_tmpWidthArr.Length - 1
             ReDim WidthArr(iarrlen)
             ReDim AlignArr(iarrlen)
             Dim iCount As Integer = 0
             WidthArr(0) = 50
             WidthArr(1) = 30
+            WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
             AlignArr(1) = 32
-            For iCount = 2 To iarrlen
+            For iCount = 3 To iarrlen
                 WidthArr(iCount) = pub_tmpWidthArr(iCount)
                 AlignArr(iCount) = pub_tmpAlignArr(iCount)
             Next

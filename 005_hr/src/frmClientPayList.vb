@@ -981,6 +981,7 @@ Public Class frmClientPayList
             Dim m As Integer = 0
             WidthArr(0) = 50
             WidthArr(1) = 30
+            WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
             AlignArr(1) = 32
             For m = 3 To myMaxId
                 FieldArr(m) = pub_tmpFieldArr(m)

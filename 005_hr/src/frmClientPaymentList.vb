@@ -1129,6 +1129,7 @@ Public Class frmClientPaymentList
             Dim I As Integer = 0
             WidthArr(0) = 50
             WidthArr(1) = 30
+            WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
             AlignArr(1) = 32
             For I = 3 To UBnd
                 FieldArr(I) = pub_tmpFieldArr(I)

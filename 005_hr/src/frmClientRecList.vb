@@ -1100,6 +1100,7 @@ processFinish:
                 WidthArr(i) = 30
                 AlignArr(i) = 32
             Next
+            WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
             For i = 3 To iCount
                 FieldArr(i) = pub_tmpFieldArr(i)
                 WidthArr(i) = pub_tmpWidthArr(i)

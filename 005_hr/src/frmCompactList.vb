@@ -1173,7 +1173,7 @@ Public Class frmCompactList
     End Sub
     ''' <summary>
     ''' Loads a saved view. GetCustViewSQLStr gives the column list, and the pub_tmp arrays are read
-    ''' right after it. Slots 0 and 1 get fixed widths here, and entries from 2 on are copied from
+    ''' right after it. Slots 0 to 2 get fixed widths here, and entries from 3 on are copied from
     ''' the saved view.
     ''' </summary>
     Private Sub ResetCustView()
@@ -1181,7 +1181,7 @@ Public Class frmCompactList
             IsReset = True
 
             Dim ptr As New hr.clsCommon
-            ViewSQLStr = ptr.GetCustViewSQLStr(CustViewName, 2)
+            ViewSQLStr = ptr.GetCustViewSQLStr(CustViewName, 3)
             Dim mMaxId As Integer = pub_tmpWidthArr.Length - 1
 
             ReDim FieldArr(mMaxId)
@@ -1192,8 +1192,9 @@ Public Class frmCompactList
             WidthArr(0) = 50
 
             WidthArr(1) = 30
+            WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
             AlignArr(1) = DataGridViewContentAlignment.MiddleCenter
-            For i = 2 To mMaxId
+            For i = 3 To mMaxId
                 FieldArr(i) = pub_tmpFieldArr(i)
                 WidthArr(i) = pub_tmpWidthArr(i)
                 AlignArr(i) = pub_tmpAlignArr(i)

@@ -910,7 +910,7 @@ Public Class frmEmpVacant
         Try
             IsReset = True
             Dim [myClass] As New clsCommon
-            ViewSQLStr = [myClass].GetCustViewSQLStr(CustViewName, 2)
+            ViewSQLStr = [myClass].GetCustViewSQLStr(CustViewName, 3)
 
             ' pub_tmpWidthArr and pub_tmpAlignArr are read straight after GetCustViewSQLStr, so
             ' that call must leave them holding the chosen view's layout. Their length sets how
@@ -920,12 +920,13 @@ Public Class frmEmpVacant
             ReDim AlignArr(tmpCount)
             Dim i As Integer = 0
 
-            ' Columns 0 and 1 are fixed whatever the view says. Column 1 is 30 wide and centred
+            ' Columns 0 to 2 are fixed whatever the view says. Column 1 is 30 wide and centred
             ' (32 is MiddleCenter). AlignArr(0) stays Nothing, which CInt turns into 0, NotSet.
             WidthArr(0) = 50
             WidthArr(1) = 30
+            WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
             AlignArr(1) = 32
-            For i = 2 To tmpCount
+            For i = 3 To tmpCount
                 WidthArr(i) = pub_tmpWidthArr(i)
                 AlignArr(i) = pub_tmpAlignArr(i)
             Next

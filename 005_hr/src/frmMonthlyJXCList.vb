@@ -1218,17 +1218,18 @@ Public Class frmMonthlyJXCList
             ' IsReset makes the next DealGridList apply these widths and alignments.
             IsReset = True
             common = New clsCommon
-            ViewSQLStr = common.GetCustViewSQLStr(CustViewName, 2)
+            ViewSQLStr = common.GetCustViewSQLStr(CustViewName, 3)
             ' The arrays are sized from pub_tmpWidthArr, which is read right after
-            ' GetCustViewSQLStr. Positions 0 and 1 get fixed sizes, and only positions from 2 on
+            ' GetCustViewSQLStr. Positions 0 to 2 get fixed sizes, and only positions from 3 on
             ' are copied.
             tmpDim = pub_tmpWidthArr.Length - 1
             ReDim FieldArr(tmpDim), WidthArr(tmpDim), AlignArr(tmpDim)
             i = 0
             WidthArr(0) = 50 ' width 
             WidthArr(1) = 30 'width
+            WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
             AlignArr(1) = 32 'align
-            For i = 2 To tmpDim
+            For i = 3 To tmpDim
                 FieldArr(i) = pub_tmpFieldArr(i)
                 WidthArr(i) = pub_tmpWidthArr(i)
                 AlignArr(i) = pub_tmpAlignArr(i)

@@ -1252,7 +1252,7 @@ Public Class frmMonthlyOnhandList
     End Sub
     ''' <summary>
     ''' Loads a saved view. The arrays are sized from pub_tmpWidthArr after GetCustViewSQLStr, and
-    ''' positions 0 and 1 get fixed widths instead of the saved ones.
+    ''' positions 0 to 2 get fixed widths instead of the saved ones.
     ''' </summary>
     Private Sub ResetCustView()
         Dim i1, i As Integer
@@ -1260,7 +1260,7 @@ Public Class frmMonthlyOnhandList
             IsReset = True
             Dim [myclass] As clsCommon
             [myclass] = New clsCommon
-            ViewSQLStr = [myclass].GetCustViewSQLStr(CustViewName, 2)
+            ViewSQLStr = [myclass].GetCustViewSQLStr(CustViewName, 3)
             i1 = pub_tmpWidthArr.Length - 1
             ReDim FieldArr(i1)
             ReDim WidthArr(i1)
@@ -1273,8 +1273,9 @@ Public Class frmMonthlyOnhandList
                     AlignArr(1) = 32
                 End If
             Next
-            ' Saved view settings are copied from position 2 onward.
-            For i = 2 To i1
+            WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
+            ' Saved view settings are copied from position 3 onward.
+            For i = 3 To i1
                 FieldArr(i) = pub_tmpFieldArr(i)
                 WidthArr(i) = pub_tmpWidthArr(i)
                 AlignArr(i) = pub_tmpAlignArr(i)

@@ -398,7 +398,7 @@ Partial Public Class frmOnHandList
 
             IsReset = True
             Dim comClass As New clsCommon
-            ViewSQLStr = comClass.GetCustViewSQLStr(CustViewName, 2)
+            ViewSQLStr = comClass.GetCustViewSQLStr(CustViewName, 3)
 
             Dim i As Integer
             ' Every array is sized from pub_tmpWidthArr, so pub_tmpFieldArr and pub_tmpAlignArr
@@ -410,13 +410,14 @@ Partial Public Class frmOnHandList
 
             i = 0
 
-            ' Columns 0 and 1 get fixed settings and no field name. Only columns from 2 on come
+            ' Columns 0 to 2 get fixed settings and no field name. Only columns from 3 on come
             ' from the saved view.
             WidthArr(0) = 50
             WidthArr(1) = 30
+            WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
             AlignArr(1) = 32
 
-            For i = 2 To Max
+            For i = 3 To Max
                 FieldArr(i) = pub_tmpFieldArr(i)
                 WidthArr(i) = pub_tmpWidthArr(i)
                 AlignArr(i) = pub_tmpAlignArr(i)

@@ -26,6 +26,8 @@ Partial Public Class frmShipAdd
         For i = 0 To AlignArr.Length - 1
             GV.Columns(i).DefaultCellStyle.Alignment = AlignArr(i)
             GV.Columns(i).Width = WidthArr(i)
+            ' The lines keep their own order (seq), and a pick is written to the row above the new one.
+            GV.Columns(i).SortMode = DataGridViewColumnSortMode.NotSortable
 
             If UCase(FieldArr(i)) = "ITEMNOID" Or UCase(FieldArr(i)) = "DESCN" Or UCase(FieldArr(i)) = "NORM" Or UCase(FieldArr(i)) = "LASTPRICE" Or UCase(FieldArr(i)) = "PURPRICE" Or UCase(FieldArr(i)) = "GAIN" Or UCase(FieldArr(i)) = "AMOUNT" Or _
                 UCase(FieldArr(i)) = "ONHAND" Then

@@ -995,6 +995,7 @@ Public Class frmSummaryList
             ' centred layout of the selection column.
             WidthArr(0) = 50
             WidthArr(1) = 30
+            WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
             AlignArr(1) = DataGridViewContentAlignment.MiddleCenter
             ' From index 3 on, the fields, widths and alignments come from the chosen custom view.
             For i = 3 To Size

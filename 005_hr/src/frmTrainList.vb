@@ -1261,7 +1261,7 @@ Public Class frmTrainList
             IsReset = True
             Dim myCommon As New clsCommon
 
-            ViewSQLStr = myCommon.GetCustViewSQLStr(CustViewName, 2)
+            ViewSQLStr = myCommon.GetCustViewSQLStr(CustViewName, 3)
 
             ' The saved widths and alignments are read from pub_tmpWidthArr and pub_tmpAlignArr
             ' after GetCustViewSQLStr returns. Their length sets how many columns get styled.
@@ -1271,12 +1271,13 @@ Public Class frmTrainList
             ReDim AlignArr(mAlignCount)
 
             Dim i As Integer = 0
-            ' Columns 0 and 1 always take these fixed values. Only columns 2 onward come from the
+            ' Columns 0 to 2 always take these fixed values. Only columns 3 onward come from the
             ' saved view. AlignArr(0) stays unset.
             WidthArr(0) = 50    'seqid
             WidthArr(1) = 30    'selitem
+            WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
             AlignArr(1) = 32
-            For i = 2 To mAlignCount
+            For i = 3 To mAlignCount
                 WidthArr(i) = pub_tmpWidthArr(i)
                 AlignArr(i) = pub_tmpAlignArr(i)
             Next
