@@ -239,8 +239,8 @@ Public Class ListTests
   End Sub
 
   ''' <summary>
-  ''' A saved view chosen in a list that copies the view from index 3 (frmCashBankList) and in one
-  ''' that copied it from 2 (frmEmpVacant): each of its columns shows its own saved width.
+  ''' A saved view chosen in an account list (frmCashBankList, whose seq column once got width 0) and in
+  ''' a list that read the view from index 2 (frmEmpVacant): each of its columns shows its own saved width.
   ''' </summary>
   <Fact>
   Public Sub ASavedViewShowsEachColumnAtItsSavedWidth()
