@@ -240,10 +240,11 @@ Public Class ListTests
 
   ''' <summary>
   ''' A saved view chosen in an account list (frmCashBankList, whose seq column once got width 0) and in
-  ''' a list that read the view from index 2 (frmEmpVacant): each of its columns shows its own saved width.
+  ''' a list that read the view from index 2 (frmEmpVacant): each of its columns shows its own saved width,
+  ''' and a width changed there is saved with the view (frmCashBankList once never saved one).
   ''' </summary>
   <Fact>
-  Public Sub ASavedViewShowsEachColumnAtItsSavedWidth()
+  Public Sub ASavedViewShowsEachColumnAtItsSavedWidthAndKeepsAChangedOne()
     SignIn()
     AnswerMessages()
     For Each list In {New With {.Table = "bank", .Form = CType(New hr.frmCashBankList, Form), .Fields = {"A.bankname", "A.amount"}},
@@ -258,6 +259,8 @@ Public Class ListTests
       box.SelectedItem = v
       Assert.True(Pump(Function() Not timer.Enabled AndAlso gv.Columns.Contains("乙")))
       Assert.Equal({81, 97}, {gv.Columns("甲").Width, gv.Columns("乙").Width})
+      gv.Columns("乙").Width = 123
+      Assert.True(Pump(Function() New hr.clsCommon().ReturnValue("custview_s", "fieldwidth", "viewname='" & v & "' and fielddescn='乙'") = "123"))
       f.Dispose()
     Next
   End Sub

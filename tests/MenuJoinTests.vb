@@ -122,6 +122,16 @@ Public Class MenuJoinTests
   End Sub
 
   <Fact>
+  Public Sub StockOnHandGuideOpensInOutHistoryAndProducts()
+    Dim f = OpenFromMenu(Of hr.frmOnHandList)(Function(m) m.m_store_onhand)
+    f.m_guide_InOutHis.PerformClick()
+    Application.OpenForms.OfType(Of hr.frmInOutHisList).Single.Dispose()
+    f.m_guide_inventory.PerformClick()
+    Application.OpenForms.OfType(Of hr.frmInventory).Single.Dispose()
+    f.Dispose()
+  End Sub
+
+  <Fact>
   Public Sub ClientAndDeliveryNoteReportsPrintTheirRows()
     Dim w = NewName()
     Insert("client", "code,shortname,areacode", {w, "客户" & w, NewNode("area", "area", w)})

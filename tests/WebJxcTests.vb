@@ -1,6 +1,7 @@
 ''' <summary>
 ''' clsCommonServiceDataSet and clsExportServiceDataThread, which nothing in the program calls, against the
-''' stand-in's webjxc_service (the client's second server): three records of a name of their own.
+''' stand-in's webjxc_service (the client's second server): three records of a name of their own. So too the
+''' picture calls of clsProcessUploadImageToService and clsCollectEcardData.ProcessCollectCustomerData.
 ''' </summary>
 Public Class WebJxcTests
   ReadOnly tag As String = "w" & Guid.NewGuid.ToString("N").Substring(0, 8)
@@ -74,6 +75,69 @@ Public Class WebJxcTests
     Assert.Equal("记录已成功导出到:" & file, msg)
     Assert.True(New FileInfo(file).Length > 0)
     Directory.Delete(Path.GetDirectoryName(file), True)
+  End Sub
+
+  ''' <summary>A picture sent up as frmEmployeeAdd sends a photo, into a folder of the test's name; its class.</summary>
+  Private Function Uploaded(ByVal dir As String) As hr.clsProcessUploadImageToService
+    Dim png = Path.Combine(dir, "up.png"), msg = ""
+    Using b As New Drawing.Bitmap(3, 2)
+      b.Save(png, Drawing.Imaging.ImageFormat.Png)
+    End Using
+    Dim up As New hr.clsProcessUploadImageToService
+    up.set_m_FileName = png
+    up.set_m_HttpPathSubDirectory = tag
+    up.set_m_destFileName = "back"
+    up.set_m_ThreadId = slot
+    AddHandler up.ProcessComplete_UploadImageToLocation, Sub(e, id) msg = e
+    up.UploadImageToLocation()
+    Assert.Equal("OK:back.png", msg)
+    up.set_m_imagetableid = New hr.clsCommon().ReturnValue("UploadImageInfo", "seqid", "filepath like '%" & tag & "%'")
+    Return up
+  End Function
+
+  <Fact>
+  Public Sub ADownloadedPictureLandsInItsSubfolder()
+    Dim dir = NewFolder(), up = Uploaded(dir), msg = ""
+    up.set_m_Directory = Path.Combine(dir, "dl")
+    up.set_m_subDirectory = "sub"
+    up.set_m_picname = "back.png"
+    up.set_m_extensionType = ".PNG"
+    AddHandler up.ProcessComplete_DownloadRemoteImage, Sub(e, id) msg = e
+    up.DownloadRemoteImage()
+    hr.ThreadIsLock(CInt(slot)) = False
+    Assert.Equal("OK", msg)
+    Using img = Drawing.Image.FromFile(Path.Combine(dir, "dl", "sub", "back.png"))
+      Assert.Equal(3, img.Width)
+    End Using
+    Directory.Delete(dir, True)
+  End Sub
+
+  <Fact>
+  Public Sub APictureSentToTheWebIsMarkedUploaded()
+    Dim dir = NewFolder(), up = Uploaded(dir), msg = ""
+    AddHandler up.ProcessComplete_UploadImageToWeb, Sub(e, id) msg = e
+    up.UploadImageToWeb()
+    hr.ThreadIsLock(CInt(slot)) = False
+    Assert.Equal("OK", msg)
+    Assert.Equal("True", New hr.clsCommon().ReturnValue("UploadImageInfo", "isupload", "seqid=" & up.set_m_imagetableid))
+    Directory.Delete(dir, True)
+  End Sub
+
+  <Fact>
+  Public Sub CollectedSwipesOfACardNumberAreSaved()
+    ProcessTests.Add("employee", "empid", "E" & tag, "name", tag, "cardno", tag)
+    Dim ds As New DataSet, msg = ""
+    ds.Tables.Add().Columns.AddRange({"cardno", "cardtime", "flag", "sn", "iscardno"}.Select(Function(n) New DataColumn(n)).ToArray())
+    ds.Tables(0).Rows.Add(tag, "2024-03-01 08:00:00", "01", "1", "0")
+    ds.Tables(0).Rows.Add(tag, "2024-03-01 17:30:00", "02", "1", "0")
+    Dim c As New hr.clsCollectEcardData
+    c.set_m_CustDs = ds
+    c.set_m_ThreadId = slot
+    AddHandler c.ProcessComplete_CollectCustomer, Sub(e, id) msg = e
+    c.ProcessCollectCustomerData()
+    hr.ThreadIsLock(CInt(slot)) = False
+    Assert.Equal("OK", msg)
+    Assert.Equal("2", New hr.clsCommon().ReturnValue("ecard", "count(*)", "empid='E" & tag & "'"))
   End Sub
 
 End Class

@@ -184,13 +184,13 @@ Public Class clsProcessUploadImageToService
         PicName = Me.m_picName
         pImageExtension = Me.m_extensionType
 
-        If Right(pImagedirectory, 1) <> "\" Then
-            pImagedirectory = pImagedirectory & "\"
+        If Right(pImagedirectory, 1) <> Path.DirectorySeparatorChar Then
+            pImagedirectory = pImagedirectory & Path.DirectorySeparatorChar
         End If
         Dim localSubDir As String = ""
         localSubDir = pImagedirectory & imageSubDirectory
-        If Right(localSubDir, 1) <> "\" Then
-            localSubDir = localSubDir & "\"
+        If Right(localSubDir, 1) <> Path.DirectorySeparatorChar Then
+            localSubDir = localSubDir & Path.DirectorySeparatorChar
         End If
 
         If Not Directory.Exists(Path.GetDirectoryName(localSubDir)) Then

@@ -495,6 +495,10 @@ Public Class frmCashBankList
         Return rtnstr
     End Function
 
+    Private Sub GV_ColumnsChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles GV.ColumnDisplayIndexChanged, GV.ColumnWidthChanged
+        If ReadyChangeColumns = True Then ReSetColumnsSequence()
+    End Sub
+
     Private Sub GV_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GV.CellEnter
         Try
             OldValue = GV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString

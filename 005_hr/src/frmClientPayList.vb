@@ -463,6 +463,10 @@ Public Class frmClientPayList
         End If
         Return tmpStr
     End Function
+    Private Sub GV_ColumnsChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles GV.ColumnDisplayIndexChanged, GV.ColumnWidthChanged
+        If ReadyChangeColumns = True Then ReSetColumnsSequence()
+    End Sub
+
     Private Sub GV_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GV.CellEnter
         Try
             OldValue = GV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString

@@ -552,11 +552,11 @@ Partial Public Class frmOnHandList
         clsCom.SetGvSelection(GV, 1, False)
         clsCom = Nothing
     End Sub
-    Private Sub m_guide_Po_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub m_guide_Po_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_guide_InOutHis.Click
         Dim frm As New frmInOutHisList
         frm.Show()
     End Sub
-    Private Sub m_guide_PoRpt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub m_guide_PoRpt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_guide_inventory.Click
         Dim frm As New frmInventory
         frm.Show()
     End Sub
@@ -645,6 +645,10 @@ Partial Public Class frmOnHandList
     ''' New-row placeholders carry no data and are skipped. Cell 0 holds the seq id, cell 7 the
     ''' warehouse, and cells 4 and 3 the description and its code.
     ''' </summary>
+    Private Sub GV_ColumnsChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles GV.ColumnDisplayIndexChanged, GV.ColumnWidthChanged
+        If ReadyChangeColumns = True Then ReSetColumnsSequence()
+    End Sub
+
     Private Sub GV_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GV.RowEnter
         Dim newrow As Boolean = GV.Rows(e.RowIndex).IsNewRow
         Try
