@@ -260,7 +260,7 @@ Public Class ListTests
       Assert.True(Pump(Function() Not timer.Enabled AndAlso gv.Columns.Contains("乙")))
       Assert.Equal({81, 97}, {gv.Columns("甲").Width, gv.Columns("乙").Width})
       gv.Columns("乙").Width = 123
-      Assert.True(Pump(Function() New hr.clsCommon().ReturnValue("custview_s", "fieldwidth", "viewname='" & v & "' and fielddescn='乙'") = "123"))
+      Assert.True(Pump(Function() Value("custview_s", "fieldwidth", "viewname='" & v & "' and fielddescn='乙'") = "123"))
       f.Dispose()
     Next
   End Sub

@@ -91,7 +91,7 @@ Public Class WebJxcTests
     AddHandler up.ProcessComplete_UploadImageToLocation, Sub(e, id) msg = e
     up.UploadImageToLocation()
     Assert.Equal("OK:back.png", msg)
-    up.set_m_imagetableid = New hr.clsCommon().ReturnValue("UploadImageInfo", "seqid", "filepath like '%" & tag & "%'")
+    up.set_m_imagetableid = Value("UploadImageInfo", "seqid", "filepath like '%" & tag & "%'")
     Return up
   End Function
 
@@ -119,7 +119,7 @@ Public Class WebJxcTests
     up.UploadImageToWeb()
     hr.ThreadIsLock(CInt(slot)) = False
     Assert.Equal("OK", msg)
-    Assert.Equal("True", New hr.clsCommon().ReturnValue("UploadImageInfo", "isupload", "seqid=" & up.set_m_imagetableid))
+    Assert.Equal("True", Value("UploadImageInfo", "isupload", "seqid=" & up.set_m_imagetableid))
     Directory.Delete(dir, True)
   End Sub
 
@@ -137,7 +137,7 @@ Public Class WebJxcTests
     c.ProcessCollectCustomerData()
     hr.ThreadIsLock(CInt(slot)) = False
     Assert.Equal("OK", msg)
-    Assert.Equal("2", New hr.clsCommon().ReturnValue("ecard", "count(*)", "empid='E" & tag & "'"))
+    Assert.Equal("2", Value("ecard", "count(*)", "empid='E" & tag & "'"))
   End Sub
 
 End Class

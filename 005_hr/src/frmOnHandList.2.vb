@@ -641,14 +641,14 @@ Partial Public Class frmOnHandList
     End Sub
 #End Region
 #Region "主表格操作函数"
-    ''' <summary>
-    ''' New-row placeholders carry no data and are skipped. Cell 0 holds the seq id, cell 7 the
-    ''' warehouse, and cells 4 and 3 the description and its code.
-    ''' </summary>
     Private Sub GV_ColumnsChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles GV.ColumnDisplayIndexChanged, GV.ColumnWidthChanged
         If ReadyChangeColumns = True Then ReSetColumnsSequence()
     End Sub
 
+    ''' <summary>
+    ''' New-row placeholders carry no data and are skipped. Cell 0 holds the seq id, cell 7 the
+    ''' warehouse, and cells 4 and 3 the description and its code.
+    ''' </summary>
     Private Sub GV_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GV.RowEnter
         Dim newrow As Boolean = GV.Rows(e.RowIndex).IsNewRow
         Try
