@@ -4,7 +4,7 @@
 [System.CodeDom.Compiler.GeneratedCode("Hr", "1.0.0.0")]
 public class InsertData : System.Web.Services.Protocols.SoapHttpClientProtocol {
     public InsertData() {
-        this.Url = "http://hrservice.example/hr_service/insertdata.asmx";
+        this.Url = "https://hrservice.example/hr_service/insertdata.asmx";
     }
     [System.Web.Services.Protocols.SoapDocumentMethod("http://tempuri.org/InsertTreeNodes", RequestNamespace="http://tempuri.org/", ResponseNamespace="http://tempuri.org/", Use=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)]
     public string InsertTreeNodes(string UserId, string Password, string tbName, string nodeName, string nodeValue, string SQLStr1, string SQLStr2) {
