@@ -13,7 +13,7 @@ namespace Hr {
     public class ApproveData : System.Web.Services.Protocols.SoapHttpClientProtocol {
         
         public ApproveData() {
-            this.Url = "http://hrservice.example/hr_service/approvedata.asmx";
+            this.Url = "https://hrservice.example/hr_service/approvedata.asmx";
         }
         
         [System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/ApproveFormOrder", RequestNamespace="http://tempuri.org/", ResponseNamespace="http://tempuri.org/", Use=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)]

@@ -4,7 +4,7 @@
 [System.CodeDom.Compiler.GeneratedCode("Hr", "1.0.0.0")]
 public class ViewData : System.Web.Services.Protocols.SoapHttpClientProtocol {
     public ViewData() {
-        this.Url = "http://service.example/hr_service/viewdata.asmx";
+        this.Url = "https://service.example/hr_service/viewdata.asmx";
     }
     [System.Web.Services.Protocols.SoapDocumentMethod("http://tempuri.org/GetPageDataSetBySeqId", RequestNamespace = "http://tempuri.org/", ResponseNamespace = "http://tempuri.org/", Use = System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle = System.Web.Services.Protocols.SoapParameterStyle.Wrapped)]
     public System.Data.DataSet GetPageDataSetBySeqId(string UserId, string Password, string SQLStr, string TableStr, string WhereStr, System.Data.DataSet CustWhereDs, string OrderKey, string PageNo, string pageSize) {
