@@ -4,8 +4,8 @@ Imports NPOI.HSSF.UserModel
 
 ''' <summary>
 ''' The dialogs as their callers open them: advanced search, column views and export of the
-''' recruitment list (J13, J14, J16), users of the role screen (J11), department and retire state of
-''' an attendance and a salary record (J46, J50), export of the attendance list (J46).
+''' recruitment list, users of the role screen, department and retire state of
+''' an attendance and a salary record, export of the attendance list.
 ''' </summary>
 Public Class DialogTests
 
@@ -51,7 +51,7 @@ Public Class DialogTests
   End Function
 
   <Fact>
-  Public Sub J13AdvancedSearchFiltersTheListAndCancelKeepsIt()
+  Public Sub AdvancedSearchFiltersTheListAndCancelKeepsIt()
     Session.SignIn()
     Dim t = Tag()
     Dim f = NewVacantList(t)
@@ -81,7 +81,7 @@ Public Class DialogTests
   End Sub
 
   <Fact>
-  Public Sub J14ACustomViewShowsItsColumns()
+  Public Sub ACustomViewShowsItsColumns()
     Session.SignIn()
     Dim t = Tag()
     Dim f = NewVacantList(t)
@@ -107,7 +107,7 @@ Public Class DialogTests
   End Sub
 
   <Fact>
-  Public Sub J16ExportWritesTheListedRowsToTheFile()
+  Public Sub ExportWritesTheListedRowsToTheFile()
     Session.SignIn()
     Dim t = Tag()
     Dim f = NewVacantList(t)
@@ -136,7 +136,7 @@ Public Class DialogTests
   End Function
 
   <Fact>
-  Public Sub J11AddAndEditAUser()
+  Public Sub AddAndEditAUser()
     Session.SignIn()
     Dim t = Tag()
     Dim f As New hr.frmRoleRight
@@ -212,7 +212,7 @@ Public Class DialogTests
   End Sub
 
   <Fact>
-  Public Sub J46ChangeDepartmentAndRetireStateOfAnAttendanceRecord()
+  Public Sub ChangeDepartmentAndRetireStateOfAnAttendanceRecord()
     Session.SignIn()
     Dim t = Tag()
     Dim id = NewSalaryRow(t)
@@ -230,7 +230,7 @@ Public Class DialogTests
   End Sub
 
   <Fact>
-  Public Sub J46ExportWritesTheAttendanceList()
+  Public Sub ExportWritesTheAttendanceList()
     Session.SignIn()
     Dim t = Tag()
     NewSalaryRow(t)
@@ -243,7 +243,7 @@ Public Class DialogTests
   End Sub
 
   <Fact>
-  Public Sub J50ChangeDepartmentAndRetireStateOfASalaryRecord()
+  Public Sub ChangeDepartmentAndRetireStateOfASalaryRecord()
     Session.SignIn()
     Dim t = Tag()
     Dim id = NewSalaryRow(t)

@@ -17,7 +17,7 @@ Public Class EditDialogTests
   End Sub
 
   <Fact>
-  Public Sub J20_RecruitmentRecordsAreAddedAndEdited()
+  Public Sub RecruitmentRecordsAreAddedAndEdited()
     Session.SignIn()
     Dim name = "应聘" & Guid.NewGuid().ToString("N").Substring(0, 8)
     Session.AnswerMessages()
@@ -56,7 +56,7 @@ Public Class EditDialogTests
   End Sub
 
   <Fact>
-  Public Sub J29_TrainingRecordsAreAddedAndEdited()
+  Public Sub TrainingRecordsAreAddedAndEdited()
     Session.SignIn()
     Session.AnswerMessages()
     Messages.Clear()
@@ -96,7 +96,7 @@ Public Class EditDialogTests
   End Sub
 
   <Fact>
-  Public Sub J72_AQuotationIsAddedForAPickedClientAndEdited()
+  Public Sub AQuotationIsAddedForAPickedClientAndEdited()
     Session.SignIn()
     Session.AnswerMessages()
     Messages.Clear()

@@ -3,12 +3,12 @@ Imports System.Windows.Forms
 
 Public Class EmployeeTests
 
-  ''' <summary>J21: the contract list opens the employee picked by a double-click; the record is edited (a work number
+  ''' <summary>The contract list opens the employee picked by a double-click; the record is edited (a work number
   ''' already taken is refused), gets a photo uploaded and viewed, and is saved.</summary>
   <Fact>
   Public Sub EmployeeRecordIsEditedFromTheListAndGetsAPhoto()
     Session.SignIn()
-    Dim tag = "J21" & DateTime.Now.ToString("HHmmssfff")
+    Dim tag = "Emp" & DateTime.Now.ToString("HHmmssfff")
     Dim ds As New DataSet
     Dim tb = ds.Tables.Add("employee")
     For Each c In {"workno", "name", "deptcode", "poscode", "comstart"} : tb.Columns.Add(c) : Next

@@ -56,7 +56,7 @@ Public Class JoinTests
   End Function
 
   <Fact>
-  Public Sub J08_IniSystemDataReloadsTheMasterListsAndRefusesAWrongPassword()
+  Public Sub IniSystemDataReloadsTheMasterListsAndRefusesAWrongPassword()
     Session.SignIn()
     AnswerMessages()
     If Not File.Exists(hr.pub_DllPath & "nettongservice.dll") Then
@@ -88,7 +88,7 @@ Public Class JoinTests
   End Sub
 
   <Fact>
-  Public Sub J36_CollectEcardSavesTheTerminalsRecordsThenClearsIt()
+  Public Sub CollectEcardSavesTheTerminalsRecordsThenClearsIt()
     Session.SignIn()
     AnswerMessages()
     Dim sn = NewId(12), card1 = NewId(8), card2 = NewId(8)
@@ -127,7 +127,7 @@ Public Class JoinTests
   End Sub
 
   <Fact>
-  Public Sub J67_InventoryImportsProductsFromAnExcelWorkbook()
+  Public Sub InventoryImportsProductsFromAnExcelWorkbook()
     Session.SignIn()
     AnswerMessages()
     Dim ids = {NewId(10), NewId(10), NewId(10)}
@@ -166,7 +166,7 @@ Public Class JoinTests
   End Sub
 
   <Fact>
-  Public Sub J30_EmpRptShowsTheEmployeesFound()
+  Public Sub EmpRptShowsTheEmployeesFound()
     Session.SignIn()
     AnswerMessages()
     Dim name = NewId(8)
@@ -184,7 +184,7 @@ Public Class JoinTests
   End Sub
 
   <Fact>
-  Public Sub J31_RetireRptShowsOnlyThoseWhoLeft()
+  Public Sub RetireRptShowsOnlyThoseWhoLeft()
     Session.SignIn()
     AnswerMessages()
     Dim name = NewId(8)
@@ -203,7 +203,7 @@ Public Class JoinTests
   End Sub
 
   <Fact>
-  Public Sub J43_CardCntRptShowsTheSwipesAndTheShiftsOfTheDays()
+  Public Sub CardCntRptShowsTheSwipesAndTheShiftsOfTheDays()
     Session.SignIn()
     AnswerMessages()
     Dim ids = AddEmployees(NewId(8))
@@ -242,7 +242,7 @@ Public Class JoinTests
   End Sub
 
   <Fact>
-  Public Sub J48_CheckinReportsShowTheMonthsAttendance()
+  Public Sub CheckinReportsShowTheMonthsAttendance()
     Session.SignIn()
     AnswerMessages()
     Dim period = AddSalaries()
@@ -259,7 +259,7 @@ Public Class JoinTests
   End Sub
 
   <Fact>
-  Public Sub J54_SalaryReportsShowTheMonthsPay()
+  Public Sub SalaryReportsShowTheMonthsPay()
     Session.SignIn()
     AnswerMessages()
     Dim period = AddSalaries()
@@ -290,7 +290,7 @@ Public Class JoinTests
   End Function
 
   <Fact>
-  Public Sub J37_CardCntOpensTheEmployeesSwipes()
+  Public Sub CardCntOpensTheEmployeesSwipes()
     Session.SignIn()
     AnswerMessages()
     Dim dt = OpenCardCntDt(New Date(1990, 1, 1).AddDays(New Random().Next(10000)))
@@ -305,7 +305,7 @@ Public Class JoinTests
   End Sub
 
   <Fact>
-  Public Sub J35_CardCntDtSavesTheDaysShift()
+  Public Sub CardCntDtSavesTheDaysShift()
     Session.SignIn()
     AnswerMessages()
     Dim day = New Date(1990, 1, 1).AddDays(New Random().Next(10000))
@@ -374,7 +374,7 @@ Public Class JoinTests
   End Sub
 
   <Fact>
-  Public Sub J77_ShipListOpensDeliveryNotesToAddBrowseApproveAndDelete()
+  Public Sub ShipListOpensDeliveryNotesToAddBrowseApproveAndDelete()
     Session.SignIn()
     AnswerMessages()
     Dim code = NewId(8), items = AddClientAndTwoItems(code)
@@ -444,7 +444,7 @@ Public Class JoinTests
 
   ''' <summary>A click on a header of a note's item grid leaves its lines in their order, and the next pick lands in the new line.</summary>
   <Fact>
-  Public Sub J77_AHeaderClickOnANotesItemsLeavesThemUnsorted()
+  Public Sub AHeaderClickOnANotesItemsLeavesThemUnsorted()
     Session.SignIn()
     AnswerMessages()
     Dim code = NewId(8), items = AddClientAndTwoItems(code)
@@ -463,7 +463,7 @@ Public Class JoinTests
   End Sub
 
   <Fact>
-  Public Sub J77_ShipListOpensTheChosenNoteForEditing()
+  Public Sub ShipListOpensTheChosenNoteForEditing()
     Session.SignIn()
     AnswerMessages()
     Dim shipno = NewId(10)

@@ -108,7 +108,7 @@ Public Class ListTests
   End Sub
 
   <Fact>
-  Public Sub J26ContractsOfADepartment()
+  Public Sub ContractsOfADepartment()
     Dim dept = NewNode("dept", "dept"), u = Unique()
     Dim names = {u & "1", u & "2", u & "3"}
     Add("employee", names.Select(Function(n) {"empid", n, "workno", n, "name", n, "deptcode", dept, "poscode", "01", "comstart", "2024/1/1"}).ToArray())
@@ -116,7 +116,7 @@ Public Class ListTests
   End Sub
 
   <Fact>
-  Public Sub J38RawSwipesOfADepartment()
+  Public Sub RawSwipesOfADepartment()
     Dim dept = NewNode("dept", "dept"), u = Unique()
     Dim names = {u & "1", u & "2", u & "3"}
     Add("employee", names.Select(Function(n) {"empid", n, "workno", n, "name", n, "deptcode", dept, "poscode", "01"}).ToArray())
@@ -137,7 +137,7 @@ Public Class ListTests
   End Sub
 
   <Fact>
-  Public Sub J20RecruitmentRecords()
+  Public Sub RecruitmentRecords()
     SignIn()
     AnswerMessages()
     Dim u = Unique()
@@ -147,7 +147,7 @@ Public Class ListTests
   End Sub
 
   <Fact>
-  Public Sub J29TrainingRecords()
+  Public Sub TrainingRecords()
     SignIn()
     AnswerMessages()
     Dim u = Unique()
@@ -157,7 +157,7 @@ Public Class ListTests
   End Sub
 
   <Fact>
-  Public Sub J75MonthlyBalanceOfACategory()
+  Public Sub MonthlyBalanceOfACategory()
     Dim type = NewNode("invtype", "type"), u = Unique()
     Dim names = {u & "1", u & "2", u & "3"}
     Add("inventory", names.Select(Function(n) {"itemno", n, "descn", n, "typecode", type, "unit", "个"}).ToArray())
@@ -166,7 +166,7 @@ Public Class ListTests
   End Sub
 
   <Fact>
-  Public Sub J70ClientsAddedAreListed()
+  Public Sub ClientsAddedAreListed()
     SignIn()
     AnswerMessages()
     Dim u = Unique()
@@ -194,7 +194,7 @@ Public Class ListTests
   End Sub
 
   <Fact>
-  Public Sub J72QuotationsOfTheClientsOfAnArea()
+  Public Sub QuotationsOfTheClientsOfAnArea()
     Dim area = NewNode("area", "area"), u = Unique()
     Dim names = Enumerable.Range(10, 27).Select(Function(i) u & i).ToArray()
     Add("client", names.Select(Function(n) {"code", n, "shortname", n, "coname", n, "areacode", area, "clienttype", "经销商"}).ToArray())

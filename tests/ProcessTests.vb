@@ -6,7 +6,7 @@ Imports System.Windows.Forms
 Public Class ProcessTests
 
   <Fact>
-  Public Sub J44HolidaysAreAddedAndDeleted()
+  Public Sub HolidaysAreAddedAndDeleted()
     Session.SignIn()
     Session.AnswerMessages()
     Dim f As New hr.frmDailyHoliday : f.Show()
@@ -30,7 +30,7 @@ Public Class ProcessTests
   End Sub
 
   <Fact>
-  Public Sub J09CustomCaptionsAreSavedAndShownAgain()
+  Public Sub CustomCaptionsAreSavedAndShownAgain()
     Session.SignIn()
     Session.AnswerMessages()
     Dim name = Guid.NewGuid.ToString("N").Substring(0, 8)
@@ -47,7 +47,7 @@ Public Class ProcessTests
   End Sub
 
   <Fact>
-  Public Sub J27ContractTemplateIsSavedAndLoadedAgain()
+  Public Sub ContractTemplateIsSavedAndLoadedAgain()
     Session.SignIn()
     Session.AnswerMessages()
     Dim html = "<p>第一条 " & Guid.NewGuid.ToString("N") & "</p><p>第二条 试用期三个月</p>"
@@ -65,7 +65,7 @@ Public Class ProcessTests
   End Sub
 
   <Fact>
-  Public Sub J50SalaryFiguresAreEditedAndARecordDeleted()
+  Public Sub SalaryFiguresAreEditedAndARecordDeleted()
     Dim names = TwoSalaries(1)
     Dim f As New hr.frmSalaryEdit : f.Show()
     ShowMonth(f.txtYear, f.txtMonth, 1, f.lblTotEmpRec)
@@ -86,7 +86,7 @@ Public Class ProcessTests
   End Sub
 
   <Fact>
-  Public Sub J46AttendanceFiguresAreEditedAndARecordDeleted()
+  Public Sub AttendanceFiguresAreEditedAndARecordDeleted()
     Dim names = TwoSalaries(2)
     Dim f As New hr.frmCheckInEdit : f.Show()
     ShowMonth(f.txtYear, f.txtMonth, 2, f.lblTotEmpRec)
@@ -107,7 +107,7 @@ Public Class ProcessTests
   End Sub
 
   <Fact>
-  Public Sub J49BasicSalariesAreEditedForTheMonthAndTheEmployee()
+  Public Sub BasicSalariesAreEditedForTheMonthAndTheEmployee()
     Dim names = TwoSalaries(3)
     Dim f As New hr.frmBasicSalaryEdit : f.Show()
     ShowMonth(f.txtYear, f.txtMonth, 3, f.lblTotEmpRec)
@@ -127,7 +127,7 @@ Public Class ProcessTests
   End Sub
 
   <Fact>
-  Public Sub J52ApprovedSalaryIsLockedUntilRestored()
+  Public Sub ApprovedSalaryIsLockedUntilRestored()
     TwoSalaries(4)
     Dim f As New hr.frmSalaryApprove : f.Show()
     f.txtYear.Text = ""
@@ -152,7 +152,7 @@ Public Class ProcessTests
   End Sub
 
   <Fact>
-  Public Sub J74MonthEndBalancesAreAnalysedApprovedAndCarried()
+  Public Sub MonthEndBalancesAreAnalysedApprovedAndCarried()
     Session.SignIn()
     Session.AnswerMessages()
     Dim tag = Guid.NewGuid.ToString("N").Substring(0, 6)

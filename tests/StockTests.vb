@@ -1,5 +1,5 @@
 ''' <summary>
-''' The stock jobs: J60 stock on hand (frmOnHandList) and J78 delivery sales summary (frmShipSummaryList).
+''' The stock jobs: stock on hand (frmOnHandList) and delivery sales summary (frmShipSummaryList).
 ''' Their records are put in through the server stand-in, under a name of their own.
 ''' </summary>
 Public Class StockTests

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 
 ''' <summary>
-''' J32 and J33: the attendance terminals (frmEcardDevice, opened from the main menu's 终端设备) through the
+''' The attendance terminals (frmEcardDevice, opened from the main menu's 终端设备) through the
 ''' terminal SDK stand-in, whose simulated terminals live in ECardTerminals.txt beside the program.
 ''' </summary>
 Public Class TerminalTests

@@ -50,7 +50,7 @@ Public Class TreeTests
   End Sub
 
   <Fact>
-  Public Sub J71AreasAreAddedEditedAndDeleted()
+  Public Sub AreasAreAddedEditedAndDeleted()
     SignIn()
     AnswerMessages()
     Dim f As New hr.frmArea
@@ -60,7 +60,7 @@ Public Class TreeTests
   End Sub
 
   <Fact>
-  Public Sub J25PositionsAreAddedEditedAndDeleted()
+  Public Sub PositionsAreAddedEditedAndDeleted()
     SignIn()
     AnswerMessages()
     Dim f As New hr.frmPos
@@ -70,7 +70,7 @@ Public Class TreeTests
   End Sub
 
   <Fact>
-  Public Sub J62CategoriesAreAddedEditedAndDeleted()
+  Public Sub CategoriesAreAddedEditedAndDeleted()
     SignIn()
     AnswerMessages()
     Dim f As New hr.frmInvType
@@ -80,7 +80,7 @@ Public Class TreeTests
   End Sub
 
   <Fact>
-  Public Sub J73WarehousesAreAddedEditedAndDeleted()
+  Public Sub WarehousesAreAddedEditedAndDeleted()
     SignIn()
     AnswerMessages()
     Dim f As New hr.frmWrh
@@ -90,7 +90,7 @@ Public Class TreeTests
   End Sub
 
   <Fact>
-  Public Sub J11RolesAreAddedEditedAndDeletedAndGivenRights()
+  Public Sub RolesAreAddedEditedAndDeletedAndGivenRights()
     SignIn()
     AnswerMessages()
     Dim f As New hr.frmRoleRight

@@ -1,7 +1,7 @@
 Imports System.Text.RegularExpressions
 
 ''' <summary>
-''' J04 and J05 out of process, since the download goes beside hr.exe (Application.StartupPath): hr.exe started from
+''' The version check and update.exe out of process, since the download goes beside hr.exe (Application.StartupPath): hr.exe started from
 ''' a folder of the test's own, signed in through its login window (xdotool), fetches the newer version's files into
 ''' its temp folder; update.exe then puts them beside it.
 ''' </summary>
