@@ -28,13 +28,13 @@ Public Class clsCopyFiles
       ' through Catch. Only top-level files are copied.
       Dim arrfi As System.IO.FileInfo() = dirInfo.GetFiles()
       Dim fileInfo As System.IO.FileInfo
-      Dim strsrc As String = ""
+      Dim strdst As String = ""
       If System.IO.Directory.Exists(srcfilepath) Then
         For Each fileInfo In arrfi
-          strsrc = dstfilepath & fileInfo.Name
-          pub_tmpValue = "正在更新:" & strsrc
+          strdst = dstfilepath & fileInfo.Name
+          pub_tmpValue = "正在更新:" & strdst
           ' True overwrites an existing file of the same name in the program folder.
-          Call fileInfo.CopyTo(strsrc, True)
+          Call fileInfo.CopyTo(strdst, True)
         Next fileInfo
       End If
       e = "文件更新成功！"

@@ -27,13 +27,13 @@ Public Class clsDeleteFiles
       ' left in place.
       Dim arrfi As System.IO.FileInfo() = dirInfo.GetFiles()
       Dim fileInfo As System.IO.FileInfo
-      Dim strsrc As String = ""
+      Dim strdst As String = ""
       If System.IO.Directory.Exists(srcfilepath) Then
         For Each fileInfo In arrfi
           ' This path names the program-folder copy and is used only for the status text; the temp
           ' file is what gets deleted.
-          strsrc = dstfilepath & fileInfo.Name
-          pub_tmpValue = "正在删除:" & strsrc
+          strdst = dstfilepath & fileInfo.Name
+          pub_tmpValue = "正在删除:" & strdst
           Call fileInfo.Delete()
         Next fileInfo
       End If
