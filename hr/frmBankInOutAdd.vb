@@ -37,7 +37,7 @@ Public Class frmBankInOutAdd
         Dim DllPath As String
         Dim objAssembly As Assembly
         Dim args() As Object
-        Dim Dllean As MethodInfo
+        Dim searchMethod As MethodInfo
         Dim classInstance As Object
         Dim classType As System.Type
 
@@ -51,11 +51,11 @@ Public Class frmBankInOutAdd
             objAssembly = Assembly.LoadFrom(DllPath)
             classType = objAssembly.GetType("SearchData")
             classInstance = Activator.CreateInstance(classType)
-            Dllean = classType.GetMethod("GetSQLDataSet")
+            searchMethod = classType.GetMethod("GetSQLDataSet")
             ' New Object(4) holds five items, passed by position to GetSQLDataSet: user, password,
             ' table, field list, condition.
             args = New Object(4) {User, PassWord, TableName, strFieldList, strCondition}
-            ds = Dllean.Invoke(classInstance, args)
+            ds = searchMethod.Invoke(classInstance, args)
             If ds.Tables(0).Rows.Count > 0 Then
                 ' Appending "" turns a DBNull field into an empty string before it is assigned to
                 ' Text.
@@ -87,7 +87,7 @@ Public Class frmBankInOutAdd
                  "createdate", txtsBank, txtsBank.Text)
     End Sub
 
-    Private Sub txtsBrands_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtsBank.Validated
+    Private Sub txtsBank_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtsBank.Validated
         Try
             If Len(txtsBank.Text) > 0 Then
                 ' The bill number is taken from SelectedValue, not from the typed text. The save
@@ -108,7 +108,7 @@ Public Class frmBankInOutAdd
                  "createdate", txtdBank, txtdBank.Text)
     End Sub
 
-    Private Sub txtdBrands_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtdBank.Validated
+    Private Sub txtdBank_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtdBank.Validated
         Try
             If Len(txtdBank.Text) > 0 Then
                 mdBillNo = txtdBank.SelectedValue.ToString
@@ -182,7 +182,7 @@ Public Class frmBankInOutAdd
         Dim DllPath As String
         Dim objAssembly As Assembly
         Dim args() As Object
-        Dim InDllean As MethodInfo
+        Dim insertMethod As MethodInfo
         Dim classInstance As Object
         Dim classType As System.Type
         ' Values go in by column index, so the order of the column adds above must stay formno,
@@ -209,11 +209,11 @@ Public Class frmBankInOutAdd
             objAssembly = Assembly.LoadFrom(DllPath)
             classType = objAssembly.GetType("InsertData")
             classInstance = Activator.CreateInstance(classType)
-            InDllean = classType.GetMethod("InsertRecords")
+            insertMethod = classType.GetMethod("InsertRecords")
             ' New Object(3) holds four items. They are passed by position, so their order must
             ' match the InsertRecords parameters.
             args = New Object(3) {LogonUser, PassWord, TableName, ds}
-            Errmsg = InDllean.Invoke(classInstance, args)
+            Errmsg = insertMethod.Invoke(classInstance, args)
             ' Only a reply starting with "OK" counts as saved. Any other reply text is shown to
             ' the user as the error.
             If Mid(Errmsg, 1, 2) = "OK" Then

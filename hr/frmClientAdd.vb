@@ -47,7 +47,7 @@ Public Class frmClientAdd
             Call GetClientDt()
         End If
     End Sub
-    Private Sub frmEmployeeAdd_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmClientAdd_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
     Private Sub GetDftSetting()

@@ -346,15 +346,11 @@ Partial Public Class frmMainMenu
         fTrain.Show()
     End Sub
 
-    ''' <summary>
-    ''' The Handles clause binds this handler to picEmp_Train, whatever its name says. Renaming the
-    ''' handler does not change what it is attached to.
-    ''' </summary>
-    Private Sub PicEmp_Bonus_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picEmp_Train.MouseEnter
+    Private Sub PicEmp_Train_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picEmp_Train.MouseEnter
         PicMouseEnter2(picEmp_Train)
     End Sub
 
-    Private Sub PicEmp_Bonus_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picEmp_Train.MouseLeave
+    Private Sub PicEmp_Train_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picEmp_Train.MouseLeave
         PicMouseLeave2(picEmp_Train)
     End Sub
 

@@ -75,7 +75,7 @@ Partial Public Class frmOnHandList
     End Sub
 
     Private Sub SumInOutListAmount()
-        Dim mTotCol As Integer
+        Dim mRow As Integer
         Dim Valpos As Integer = 0
         Dim i As Integer = 0
         Dim mRecCount, mInRecCount As Integer
@@ -95,10 +95,10 @@ Partial Public Class frmOnHandList
                     mRecCount = inGV.Rows.Count - 1
                     Valpos = 0
                     If mRecCount > 0 Then
-                        For mTotCol = 0 To mRecCount
+                        For mRow = 0 To mRecCount
                             ' Val turns an empty or null cell into 0 and reads only the leading
                             ' number. For example, 5 and 2.5 give 7.5.
-                            mInTotAmt = mInTotAmt + Val(inGV.Rows(mTotCol).Cells(3).Value & "")
+                            mInTotAmt = mInTotAmt + Val(inGV.Rows(mRow).Cells(3).Value & "")
                         Next
                         txtTotInRec.Text = CStr(mRecCount + 1)
                         txtTotInQty.Text = mInTotAmt
@@ -112,8 +112,8 @@ Partial Public Class frmOnHandList
                     mRecCount = outGV.Rows.Count - 1
                     Valpos = 0
                     If mRecCount > 0 Then
-                        For mTotCol = 0 To mRecCount
-                            mOutToTAmt = mOutToTAmt + Val(outGV.Rows(mTotCol).Cells(3).Value & "")
+                        For mRow = 0 To mRecCount
+                            mOutToTAmt = mOutToTAmt + Val(outGV.Rows(mRow).Cells(3).Value & "")
                         Next
                         txtTotOutRec.Text = CStr(mRecCount + 1)
                         txtTotOutQty.Text = mOutToTAmt
@@ -129,11 +129,11 @@ Partial Public Class frmOnHandList
                     mRecCount = inoutGV.Rows.Count - 1
                     Valpos = 0
                     If mRecCount > 0 Then
-                        For mTotCol = 0 To mRecCount
+                        For mRow = 0 To mRecCount
                             ' In the combined grid, column 4 holds receipt quantity and column 5
                             ' holds issue quantity; they are summed separately.
-                            mInTotAmt = mInTotAmt + Val(inoutGV.Rows(mTotCol).Cells(4).Value & "")
-                            mOutToTAmt = mOutToTAmt + Val(inoutGV.Rows(mTotCol).Cells(5).Value & "")
+                            mInTotAmt = mInTotAmt + Val(inoutGV.Rows(mRow).Cells(4).Value & "")
+                            mOutToTAmt = mOutToTAmt + Val(inoutGV.Rows(mRow).Cells(5).Value & "")
                         Next
                         txtTotInOutRec.Text = CStr(mRecCount + 1)
                         txtTotInQtys.Text = mInTotAmt
@@ -552,11 +552,11 @@ Partial Public Class frmOnHandList
         clsCom.SetGvSelection(GV, 1, False)
         clsCom = Nothing
     End Sub
-    Private Sub m_guide_Po_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_guide_InOutHis.Click
+    Private Sub m_guide_InOutHis_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_guide_InOutHis.Click
         Dim frm As New frmInOutHisList
         frm.Show()
     End Sub
-    Private Sub m_guide_PoRpt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_guide_inventory.Click
+    Private Sub m_guide_inventory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_guide_inventory.Click
         Dim frm As New frmInventory
         frm.Show()
     End Sub

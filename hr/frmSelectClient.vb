@@ -22,7 +22,7 @@ Public Class frmSelectClient
         Call GetDefaultView()
     End Sub
 
-    Private Sub frmCardCntDt_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+    Private Sub frmSelectClient_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
 
     End Sub
     Private Sub GetDefaultView()

@@ -33,7 +33,7 @@ Public Class frmSelectSummary
         Call GetGridViewList()
     End Sub
 
-    Private Sub frmCardCntDt_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+    Private Sub frmSelectSummary_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
     End Sub
 
     Private Sub GetDefaultView()

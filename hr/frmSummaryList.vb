@@ -173,18 +173,18 @@ Public Class frmSummaryList
     End Sub
 
     Private Sub GetPageCount()
-        Dim clsLogin As clsCommon = New clsCommon
+        Dim clsCm As clsCommon = New clsCommon
         ' Any slot still held by an earlier page-count request is released first, so a newer
         ' request replaces it rather than queuing behind it.
-        PageCountThreadId = clsLogin.ReleaseThreadLine(PageCountThreadId)
-        Dim ThreadId As String = clsLogin.GetEmptyThreadLine
+        PageCountThreadId = clsCm.ReleaseThreadLine(PageCountThreadId)
+        Dim ThreadId As String = clsCm.GetEmptyThreadLine
         ' An empty id means no free thread slot; nothing is started and the counts stay as they
         ' are.
         If Len(ThreadId) = 0 Then
             MsgBox("线程已用尽，请稍候再试！", MsgBoxStyle.Information, "信息提示")
             Exit Sub
         End If
-        clsLogin = Nothing
+        clsCm = Nothing
 
         Dim tbNameStr As String = "summary as A,acctype as B"
         Dim SQLStr As String = "count(*) as totrec"
@@ -287,14 +287,14 @@ Public Class frmSummaryList
         panFind.Visible = True
     End Sub
     Private Sub GetGridList()
-        Dim clsLogin As clsCommon = New clsCommon
-        OrderDtThreadId = clsLogin.ReleaseThreadLine(OrderDtThreadId)
-        Dim ThreadId As String = clsLogin.GetEmptyThreadLine
+        Dim clsCm As clsCommon = New clsCommon
+        OrderDtThreadId = clsCm.ReleaseThreadLine(OrderDtThreadId)
+        Dim ThreadId As String = clsCm.GetEmptyThreadLine
         If Len(ThreadId) = 0 Then
             MsgBox("线程已用尽，请稍候再试！", MsgBoxStyle.Information, "信息提示")
             Exit Sub
         End If
-        clsLogin = Nothing
+        clsCm = Nothing
 
         ' Advanced conditions hide the quick filter panel, since GetWhereStr ignores its boxes
         ' while they apply.
@@ -310,7 +310,7 @@ Public Class frmSummaryList
         Dim tbNameStr As String = "summary as A,acctype as B"
         Dim whereStr As String = GetWhereStr()
 
-        ' Pages are ordered by account code, then summary text; export at 1435 uses the same
+        ' Pages are ordered by account code, then summary text; ExportRecords uses the same
         ' order.
         Dim orderKey As String = "A.acctypecode,A.summary"
 
@@ -450,7 +450,7 @@ Public Class frmSummaryList
     End Sub
 
     Private Sub GV_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GV.CellDoubleClick
-        EditCashBank("edit")
+        EditSummary("edit")
     End Sub
 
     Private Sub GV_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles GV.CellFormatting
@@ -481,19 +481,19 @@ Public Class frmSummaryList
     End Sub
 
     Private Sub t_menu_file_add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_menu_File_add.Click
-        EditCashBank("add")
+        EditSummary("add")
     End Sub
     Private Sub s_menu_add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s_menu_add.Click
-        EditCashBank("add")
+        EditSummary("add")
     End Sub
     Private Sub s_menu_edit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s_menu_edit.Click
-        EditCashBank("edit")
+        EditSummary("edit")
     End Sub
     Private Sub t_menu_file_edit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_menu_file_edit.Click
-        EditCashBank("edit")
+        EditSummary("edit")
     End Sub
 
-    Private Sub EditCashBank(ByVal actStr As String)
+    Private Sub EditSummary(ByVal actStr As String)
         '启动交易编辑程序
         If actStr = "edit" Then
             ' pub_tmpSeqId passes the record to frmSummaryAdd. It stays empty for add and is
@@ -686,9 +686,9 @@ Public Class frmSummaryList
     End Sub
 
     Private Sub PrintRecords(ByVal rptname As String)
-        Dim clsLogin As clsCommon = New clsCommon
-        PrintThreadId = clsLogin.ReleaseThreadLine(PrintThreadId)
-        Dim ThreadId As String = clsLogin.GetEmptyThreadLine
+        Dim clsCm As clsCommon = New clsCommon
+        PrintThreadId = clsCm.ReleaseThreadLine(PrintThreadId)
+        Dim ThreadId As String = clsCm.GetEmptyThreadLine
         If Len(ThreadId) = 0 Then
             MsgBox("线程已用尽，请稍候再试！", MsgBoxStyle.Information, "信息提示")
             Exit Sub
@@ -1037,8 +1037,8 @@ Public Class frmSummaryList
         clsColumns.m_GridView = GV
         clsColumns.m_UserId = mUserId
         clsColumns.m_Password = mPassword
-        Dim OffersThread As ThreadStart = New ThreadStart(AddressOf clsColumns.SetColumnsSequence)
-        Dim UpdThread As Thread = New Thread(OffersThread)
+        Dim columnsStart As ThreadStart = New ThreadStart(AddressOf clsColumns.SetColumnsSequence)
+        Dim UpdThread As Thread = New Thread(columnsStart)
         ' The column order is saved on a worker thread, and ReadyChangeColumns stays False until
         ' ProcessCompleteGridviewColumns runs.
         AddHandler clsColumns.ProcessComplete_GridviewColumns, AddressOf ProcessCompleteGridviewColumns
