@@ -215,7 +215,7 @@ Public Class clsExportDataThread
                     workSheet.Name = dt.TableName
                     ' The range must match the objData size exactly: header plus data rows, by
                     ' column count. For example, 3 rows and 5 columns give "A1:E4".
-                    Dim selectString As String = String.Format("A1:{0}{1}", colName, CType((dt.Rows.Count + 1), Object))
+                    Dim selectString As String = String.Format("A1:{0}{1}", colName, dt.Rows.Count + 1)
                     workSheet.Range(selectString).Value2 = objData
                     workSheet.Rows(1).font.bold = True
                     workSheet = Nothing
@@ -402,7 +402,7 @@ Public Class clsExportServiceDataThread
                     colName = colName + str.Substring(((dt.Columns.Count - 1) Mod leng), 1)
                     Dim workSheet As Excel.Worksheet = workBook.Sheets.Add(workBook.Sheets(sheetNum), Type.Missing, 1)
                     workSheet.Name = dt.TableName
-                    Dim selectString As String = String.Format("A1:{0}{1}", colName, CType((dt.Rows.Count + 1), Object))
+                    Dim selectString As String = String.Format("A1:{0}{1}", colName, dt.Rows.Count + 1)
                     workSheet.Range(selectString).Value2 = objData
                     workSheet.Rows(1).font.bold = True
                     workSheet = Nothing

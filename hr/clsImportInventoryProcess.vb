@@ -58,11 +58,11 @@ Public Class clsImportInventoryProcess
         Dim errstr As String = ""
         Dim ds As New DataSet
 
-        Dim strMDBFile As String = ""
+        Dim strConn As String = ""
         ' Jet 4.0 with Extended Properties=Excel 8.0 opens .xls workbooks. The Jet provider is
         ' 32-bit only.
-        strMDBFile = String.Format(" Provider = Microsoft.Jet.OLEDB.4.0 ; Data Source = {0};Extended Properties=Excel 8.0", FileName)
-        Dim oleConn As New OleDb.OleDbConnection(strMDBFile)
+        strConn = String.Format(" Provider = Microsoft.Jet.OLEDB.4.0 ; Data Source = {0};Extended Properties=Excel 8.0", FileName)
+        Dim oleConn As New OleDb.OleDbConnection(strConn)
         Try
             oleConn.Open()
 
@@ -73,13 +73,12 @@ Public Class clsImportInventoryProcess
             ' Brackets let the SELECT accept sheet names that contain spaces.
             Dim tableName As String = "[" + sheetNames.Replace(" ' ", " ") + "]"
 
-            Dim strSheetName As String = tableName
 
-            Dim strSql As String = " SELECT * FROM " + strSheetName
+            Dim strSql As String = " SELECT * FROM " + tableName
             Dim daImportData As New OleDb.OleDbDataAdapter(strSql, oleConn)
             ds = New DataSet()
             ' The filled DataTable is named with the brackets included, for example "[Sheet1$]".
-            daImportData.Fill(ds, strSheetName)
+            daImportData.Fill(ds, tableName)
 
             errstr = "ok"
             RaiseEvent ProcessComplete_OpenExcelFile(ds, errstr, threadid)

@@ -112,7 +112,7 @@ Public Class frmAccType
         lblType.Text = ""
         txtRemk.Text = ""
 
-        Dim dsDept As DataSet = New DataSet
+        Dim dsAccType As DataSet = New DataSet
         ' The search service is loaded from pub_DllPath on every call and reached through
         ' reflection by type and method name.
         Dim pDllPath As String = pub_DllPath & "searchservice.dll"
@@ -127,34 +127,34 @@ Public Class frmAccType
         ' Single quotes are doubled so the code stays one SQL string literal.
         Dim args() As Object = New Object() {mUserId, mPassword, "acctype", "code,typeid,type,remk", "code='" & Replace(myCode, "'", "''") & "'", "code"}
         Try
-            dsDept = methodInfo.Invoke(rmObj, args)
-            Dim irows As Integer = dsDept.Tables(0).Rows.Count
+            dsAccType = methodInfo.Invoke(rmObj, args)
+            Dim irows As Integer = dsAccType.Tables(0).Rows.Count
             If irows > 0 Then
-                txtTypeId.Text = dsDept.Tables(0).Rows(0).Item("typeid").ToString
-                txtType.Text = dsDept.Tables(0).Rows(0).Item("type").ToString
-                lblType.Text = dsDept.Tables(0).Rows(0).Item("type").ToString
-                txtRemk.Text = dsDept.Tables(0).Rows(0).Item("remk").ToString
+                txtTypeId.Text = dsAccType.Tables(0).Rows(0).Item("typeid").ToString
+                txtType.Text = dsAccType.Tables(0).Rows(0).Item("type").ToString
+                lblType.Text = dsAccType.Tables(0).Rows(0).Item("type").ToString
+                txtRemk.Text = dsAccType.Tables(0).Rows(0).Item("remk").ToString
             End If
         Catch ex As Exception
-            MsgBox(ex.ToString, 0 + 32, "信息提示")
+            MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
-        dsDept.Dispose()
+        dsAccType.Dispose()
     End Sub
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         If Len(txtTypeId.Text) = 0 Then
-            MsgBox("请输入科目编号！", 1)
+            MsgBox("请输入科目编号！", MsgBoxStyle.OkCancel)
             txtTypeId.Focus()
             Exit Sub
         End If
         If Len(txtType.Text) = 0 Then
-            MsgBox("请输入科目名称！", 1)
+            MsgBox("请输入科目名称！", MsgBoxStyle.OkCancel)
             txtType.Focus()
             Exit Sub
         End If
         ' A parent code of 22 characters is the deepest level, so nothing may be added below it.
         If Len(TagCode) = 22 Then
-            MsgBox("已达到最大层数，不能再往下添加！", 1)
+            MsgBox("已达到最大层数，不能再往下添加！", MsgBoxStyle.OkCancel)
             txtType.Focus()
             Exit Sub
         End If
@@ -181,9 +181,7 @@ Public Class frmAccType
             ' for the new node.
             Dim args() As Object = New Object() {mUserId, mPassword, "acctype", "code", TagCode, pField, pValue}
 
-            Dim strResult As String = methodInfo.Invoke(rmObj, args)
-
-            sTreeCode = strResult
+            sTreeCode = methodInfo.Invoke(rmObj, args)
 
             ' A two-character result is a new top-level node, so the category tree is reloaded.
             ' Any other code is added as a leaf under the parent.
@@ -197,23 +195,23 @@ Public Class frmAccType
             Call ClearValue()
 
         Catch ex As Exception
-            MsgBox(ex.ToString, 0 + 0)
+            MsgBox(ex.ToString, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
     Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         ' A two-character code is a top-level category, which cannot be renamed.
         If Len(TagCode) = 2 Then
-            MsgBox("不能修改最顶层科目名称！", 1)
+            MsgBox("不能修改最顶层科目名称！", MsgBoxStyle.OkCancel)
             Exit Sub
         End If
         If Len(txtTypeId.Text) = 0 Then
-            MsgBox("请输入科目编号！", 1)
+            MsgBox("请输入科目编号！", MsgBoxStyle.OkCancel)
             txtTypeId.Focus()
             Exit Sub
         End If
         If Len(txtType.Text) = 0 Then
-            MsgBox("请输入科目名称！", 1)
+            MsgBox("请输入科目名称！", MsgBoxStyle.OkCancel)
             txtType.Focus()
             Exit Sub
         End If
@@ -248,7 +246,7 @@ Public Class frmAccType
 
             TV.SelectedNode.Text = pType
         Catch ex As Exception
-            MsgBox(ex.ToString, 0 + 0)
+            MsgBox(ex.ToString, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
@@ -263,7 +261,7 @@ Public Class frmAccType
             Exit Sub
         End If
 
-        If MsgBox("确定删除当前科目及下级所有科目吗？", 4) = MsgBoxResult.Yes Then
+        If MsgBox("确定删除当前科目及下级所有科目吗？", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             '调用删除函数实现数据删除
             Try
                 Dim DllPath As String = pub_DllPath & "deleteservice.dll"
@@ -288,10 +286,10 @@ Public Class frmAccType
                     TagCode = TV.SelectedNode.Tag
                     Call GetNodeValueDs(TagCode)
                 Else
-                    MsgBox(strResult, 0 + 64, "信息提示")
+                    MsgBox(strResult, MsgBoxStyle.Information, "信息提示")
                 End If
             Catch ex As Exception
-                MsgBox(ex.ToString, 0 + 64, "信息提示")
+                MsgBox(ex.ToString, MsgBoxStyle.Information, "信息提示")
             End Try
         End If
     End Sub

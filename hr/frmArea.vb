@@ -49,7 +49,7 @@ Public Class frmArea
     End Sub
     Private Sub GetNodeValueDs(ByVal myCode As String)
         Dim oDs As New DataSet
-        Dim oEmpl() As Object
+        Dim oArgs() As Object
         Dim Str1 As String
         Dim n As Double
         Dim oAssem As System.Reflection.Assembly
@@ -78,9 +78,9 @@ Public Class frmArea
             oSearch = Activator.CreateInstance(oType)
             oMe = oType.GetMethod("GetSQLDataSetByOrderKey")
             ' Single quotes are doubled because the filter is built as SQL text.
-            oEmpl = New Object() {mUserId, mPassword, "area", "seq,code,area,charge,busincode,remk", "code='" & Replace(myCode, "'", "''") & "'", "code"}
+            oArgs = New Object() {mUserId, mPassword, "area", "seq,code,area,charge,busincode,remk", "code='" & Replace(myCode, "'", "''") & "'", "code"}
             Try
-                oDs = oMe.Invoke(oSearch, oEmpl)
+                oDs = oMe.Invoke(oSearch, oArgs)
                 r = oDs.Tables(0).Rows.Count
                 If r > 0 Then
                     txtSeq.Text = oDs.Tables(0).Rows(0)("seq").ToString()
@@ -138,33 +138,31 @@ Public Class frmArea
             Dim oAssem As System.Reflection.Assembly
             Dim oMe As System.Reflection.MethodInfo
             Dim oInsert As Object
-            Dim oEmpl() As Object
+            Dim oArgs() As Object
             Dim oType As Type
-            Dim Str6 As String
 
             Str0 = pub_DllPath & "insertservice.dll"
             oAssem = System.Reflection.Assembly.LoadFrom(Str0)
             oType = oAssem.GetType("InsertData")
             oInsert = Activator.CreateInstance(oType)
             oMe = oType.GetMethod("InsertTreeNodes")
-            oEmpl = New Object() {mUserId, mPassword, "area", "code", TagCode, FieldsNa, FieldsVl}
-            Str5 = oMe.Invoke(oInsert, oEmpl)
+            oArgs = New Object() {mUserId, mPassword, "area", "code", TagCode, FieldsNa, FieldsVl}
+            Str5 = oMe.Invoke(oInsert, oArgs)
             ' The service reports failure as text starting with "err". Any other return is taken
             ' as the new region's code.
             If Microsoft.VisualBasic.Left(Str5, 3) = "err" Then
                 MsgBox(Str5, MsgBoxStyle.Information, "信息提示")
                 Exit Sub
             End If
-            Str6 = Str5
             ' A two-character code is a new top-level region, so the tree is reloaded with that
             ' code.
-            If Len(Str6) = 2 Then
-                GetTreeViewList(Str6)
+            If Len(Str5) = 2 Then
+                GetTreeViewList(Str5)
             Else
                 Dim oClsProcessTree As clsProcessTree
                 oClsProcessTree = New clsProcessTree
                 ' Otherwise the new node is loaded under the current parent code.
-                oClsProcessTree.ReturnTreeViewLeafNodeList(TV, "area", "code,area as descn", TagCode, Str6, "", "seq")
+                oClsProcessTree.ReturnTreeViewLeafNodeList(TV, "area", "code,area as descn", TagCode, Str5, "", "seq")
             End If
             ClearValue()
         Catch ex As Exception
@@ -200,7 +198,7 @@ Public Class frmArea
             Dim oAssem As System.Reflection.Assembly
             Dim oMe As System.Reflection.MethodInfo
             Dim oInsert As Object
-            Dim oEmpl() As Object
+            Dim oArgs() As Object
             Dim oType As Type
 
 
@@ -211,8 +209,8 @@ Public Class frmArea
             oMe = oType.GetMethod("UpdateTreeNodes")
             ' Arguments are positional. The trailing empty strings fill the remaining
             ' UpdateTreeNodes parameters, which this form does not use.
-            oEmpl = New Object() {mUserId, mPassword, "area", TagCode, iSeq, Str1, Str2, Str3, Str4, "", "", "", "", "", "", "", "", "", ""}
-            Str5 = oMe.Invoke(oInsert, oEmpl)
+            oArgs = New Object() {mUserId, mPassword, "area", TagCode, iSeq, Str1, Str2, Str3, Str4, "", "", "", "", "", "", "", "", "", ""}
+            Str5 = oMe.Invoke(oInsert, oArgs)
             If Microsoft.VisualBasic.Left(Str5, 3) = "err" Then
                 MsgBox(Str5, MsgBoxStyle.Information, "信息提示")
                 Exit Sub
@@ -240,7 +238,7 @@ Public Class frmArea
             Dim oAssem As System.Reflection.Assembly
             Dim oMe As System.Reflection.MethodInfo
             Dim oDelete As Object
-            Dim oEmpl() As Object
+            Dim oArgs() As Object
             Dim oType As Type
             Try
 
@@ -249,9 +247,9 @@ Public Class frmArea
                 oType = oAssem.GetType("DeleteData")
                 oDelete = Activator.CreateInstance(oType)
                 oMe = oType.GetMethod("DeleteTreeNodes")
-                oEmpl = New Object() {mUserId, mPassword, "area", TagCode}
+                oArgs = New Object() {mUserId, mPassword, "area", TagCode}
                 Dim Str2 As String
-                Str2 = oMe.Invoke(oDelete, oEmpl)
+                Str2 = oMe.Invoke(oDelete, oArgs)
                 ' Success is any reply starting with "ok", in any case. Every other reply is shown
                 ' to the user as it stands.
                 If UCase(Mid(Str2, 1, 2)) = "OK" Then

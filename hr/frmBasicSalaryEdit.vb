@@ -312,10 +312,7 @@ Public Class frmBasicSalaryEdit
             para(2) = ViewSQLStr
             para(3) = WhereStr
             para(4) = OrderBy
-            Dim para1 As Object()
-            para1 = para
-
-            ds = DllFunc.Invoke(DllClassObj, para1)
+            ds = DllFunc.Invoke(DllClassObj, para)
             ' Mono makes the first cell current on binding and EditOnEnter would edit the hidden seqid there, taking the focus (the
             ' month box's Validated then reloads within the reload); a read-only column is not edited.
             ds.Tables(0).Columns(0).ReadOnly = True
@@ -559,13 +556,10 @@ Public Class frmBasicSalaryEdit
             para(1) = pub_Password
             para(2) = tablename
             para(3) = TempDs
-            Dim para1 As Object()
-            para1 = para
-
             ' Success is any result starting with "OK". Anything else is shown and the cell
             ' reverted. The revert raises CellValueChanged, and resetting IsChanged below keeps it
             ' from being sent again.
-            xl = DllFunc.Invoke(DllClassObj, para1)
+            xl = DllFunc.Invoke(DllClassObj, para)
             If Mid(xl, 1, 2) <> "OK" Then
                 MsgBox(xl, MsgBoxStyle.Information, "信息提示")
                 GV.Rows(CurrentRowIndex).Cells(CurrentColIndex).Value = OldValue

@@ -263,8 +263,8 @@ Public Class frmCustEmpGroup
 
             If Len(text1) > 0 Then
                 ' The selected text is moved, and Remove takes out the first entry with that text.
-                lst2.Items.Add(CType(lst1.Text, String))
-                lst1.Items.Remove(CType(lst1.Text, String))
+                lst2.Items.Add(lst1.Text)
+                lst1.Items.Remove(lst1.Text)
             End If
         End If
     End Sub
@@ -278,7 +278,7 @@ Public Class frmCustEmpGroup
             ' remaining items up.
             For ij = 0 To n - 1
                 lst1.SelectedIndex = 0
-                lst2.Items.Add(CType(lst1.Text, String))
+                lst2.Items.Add(lst1.Text)
                 lst1.Items.RemoveAt(0)
             Next
         End If
@@ -309,8 +309,8 @@ Public Class frmCustEmpGroup
             Dim text2 As String = lst2.Text
 
             If Len(text2) > 0 Then
-                lst1.Items.Add(CType(lst2.Text, String))
-                lst2.Items.Remove(CType(lst2.Text, String))
+                lst1.Items.Add(lst2.Text)
+                lst2.Items.Remove(lst2.Text)
             End If
         End If
     End Sub
@@ -322,7 +322,7 @@ Public Class frmCustEmpGroup
         If n > 0 Then
             For ij = 0 To n - 1
                 lst2.SelectedIndex = 0
-                lst1.Items.Add(CType(lst2.Text, String))
+                lst1.Items.Add(lst2.Text)
                 lst2.Items.RemoveAt(0)
             Next
         End If

@@ -434,8 +434,7 @@ Public Class frmImportInventory
             Dim obj As Object = Activator.CreateInstance(tp)
             Dim m As System.Reflection.MethodInfo = tp.GetMethod("InsertTreeNodes")
             Dim MyParm() As Object = New Object() {mUserId, mPassword, "invtype", "code", mTypeCode, fld, val}
-            Dim ReturnValue As String = m.Invoke(obj, MyParm)
-            Dim tmpRecordNo As String = ReturnValue
+            Dim tmpRecordNo As String = m.Invoke(obj, MyParm)
             If Len(tmpRecordNo) = 2 Then
                 Call GetTreeViewList(tmpRecordNo)
             Else
@@ -520,20 +519,20 @@ Public Class frmImportInventory
             ' This is the form-level OldValue, not the local one in ShowExcelInvTypeLst.
             OldValue = HeaderMatchGV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
             If CurrentHeaderCol = 1 AndAlso Not TypeOf HeaderMatchGV.Rows(e.RowIndex).Cells(1) Is DataGridViewComboBoxCell Then
-                Dim myComboBoxColumn As New System.Windows.Forms.DataGridViewComboBoxCell()
+                Dim myComboBoxCell As New System.Windows.Forms.DataGridViewComboBoxCell()
                 '增加列表项
                 Dim i, j As Integer
                 i = 0
                 For j = 0 To dFieldArr1.Length - 1
                     If Len(dFieldArr1(j)) > 0 Then
-                        myComboBoxColumn.Items.Add(dFieldArr1(j))
+                        myComboBoxCell.Items.Add(dFieldArr1(j))
                     End If
                 Next
                 Dim oldCell As DataGridViewCell = HeaderMatchGV.Rows(CurrentHeaderRow).Cells(CurrentHeaderCol)
-                HeaderMatchGV.Rows(CurrentHeaderRow).Cells(CurrentHeaderCol) = myComboBoxColumn
+                HeaderMatchGV.Rows(CurrentHeaderRow).Cells(CurrentHeaderCol) = myComboBoxCell
                 ' Mono has already made the replaced cell current; the new one takes its place.
-                If HeaderMatchGV.CurrentCell Is oldCell Then HeaderMatchGV.CurrentCell = myComboBoxColumn
-                myComboBoxColumn = Nothing
+                If HeaderMatchGV.CurrentCell Is oldCell Then HeaderMatchGV.CurrentCell = myComboBoxCell
+                myComboBoxCell = Nothing
                 OldHeaderRow = CurrentHeaderRow
                 If Len(OldValue) > 0 Then
                     HeaderMatchGV.Rows(CurrentHeaderRow).Cells(CurrentHeaderCol).Value = OldValue

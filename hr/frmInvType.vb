@@ -85,7 +85,7 @@ Public Class frmInvType
         Dim DllAsmName As String = pub_DllPath & "searchservice.dll"
         Dim DllTypeName As String
         Dim tb2 As System.Type
-        Dim DllGetData As System.Reflection.MethodInfo
+        Dim DllMethod As System.Reflection.MethodInfo
         Dim DllObj As Object
 
         Dim retRows As Integer
@@ -99,13 +99,13 @@ Public Class frmInvType
         DllObj = System.Activator.CreateInstance(tb2)
 
         '取得方法GetSQLDataSetByOrderKey
-        DllGetData = tb2.GetMethod("GetSQLDataSetByOrderKey")
+        DllMethod = tb2.GetMethod("GetSQLDataSetByOrderKey")
         '设置参数值
         Str = New String() {mUserId, mPassword, tbname, "seq,code,type,retailaper,retailbper,limitpriceper,bonusper,remk", "code='" & Replace(myCode, "'", "''") & "'", "code"}
         Try
             ' The string array supplies the six method arguments in order. The result is converted
             ' to a DataSet at runtime.
-            retds = DllGetData.Invoke(DllObj, Str)  '执行方法
+            retds = DllMethod.Invoke(DllObj, Str)  '执行方法
 
             retRows = retds.Tables(0).Rows.Count
             If retRows > 0 Then
@@ -175,25 +175,24 @@ Public Class frmInvType
             '创建对象实例
             Dim DllObj As Object = System.Activator.CreateInstance(tb2)
             '取得方法InsertTreeNodes
-            Dim DllGetData As System.Reflection.MethodInfo = tb2.GetMethod("InsertTreeNodes")
+            Dim DllMethod As System.Reflection.MethodInfo = tb2.GetMethod("InsertTreeNodes")
             '设置参数值
-            Dim GetDataParams() As Object = New Object() {mUserId, mPassword, tbname, "code", TagCode, tbcol, tbvalue}
-            Dim InsertRetStr As String = DllGetData.Invoke(DllObj, GetDataParams)
+            Dim DllArgs() As Object = New Object() {mUserId, mPassword, tbname, "code", TagCode, tbcol, tbvalue}
+            Dim InsertRetStr As String = DllMethod.Invoke(DllObj, DllArgs)
             '=========处理返回信息，成功or失败=============
             If Microsoft.VisualBasic.Left(InsertRetStr, 3) = "err" Then
                 MsgBox(InsertRetStr, MsgBoxStyle.Information, "信息提示")
                 Exit Sub
             Else
                 '返回成功信息
-                Dim NewProdRetStr As String = InsertRetStr
                 ' A two-character returned code goes through GetTreeViewList, which keeps the
                 ' existing nodes. A longer code is added as a leaf under the selected node.
-                If Len(NewProdRetStr) = 2 Then
-                    GetTreeViewList(NewProdRetStr)
+                If Len(InsertRetStr) = 2 Then
+                    GetTreeViewList(InsertRetStr)
                 Else
                     '取叶节点
                     Dim clsPTree As New clsProcessTree
-                    clsPTree.ReturnTreeViewLeafNodeList(TV, tbname, "code,type as descn", TagCode, NewProdRetStr, "", "seq")
+                    clsPTree.ReturnTreeViewLeafNodeList(TV, tbname, "code,type as descn", TagCode, InsertRetStr, "", "seq")
                 End If
                 Call ClearValue()
             End If
@@ -239,13 +238,13 @@ Public Class frmInvType
             Dim DllTypeName As String = "UpdateData"
             Dim tb2 As System.Type = mDbAssembly.GetType(DllTypeName)
             Dim DllObj As Object = System.Activator.CreateInstance(tb2)
-            Dim DllGetData As System.Reflection.MethodInfo = tb2.GetMethod("UpdateTreeNodes")
-            Dim GetDataParams() As Object
+            Dim DllMethod As System.Reflection.MethodInfo = tb2.GetMethod("UpdateTreeNodes")
+            Dim DllArgs() As Object
             ' Arguments are positional and must match the order of UpdateTreeNodes. The eight
             ' trailing empty strings fill the remaining parameters.
-            GetDataParams = New Object() {mUserId, mPassword, tbname, TagCode, myseq, mytype, myRetailA, myRetailB, myLimitprice, myBonus, myRemk, "", "", "", "", "", "", "", ""}
+            DllArgs = New Object() {mUserId, mPassword, tbname, TagCode, myseq, mytype, myRetailA, myRetailB, myLimitprice, myBonus, myRemk, "", "", "", "", "", "", "", ""}
 
-            Dim UpdateRetStr As String = DllGetData.Invoke(DllObj, GetDataParams)
+            Dim UpdateRetStr As String = DllMethod.Invoke(DllObj, DllArgs)
 
             If Microsoft.VisualBasic.Left(UpdateRetStr, 3) = "err" Then
                 MsgBox(UpdateRetStr, MsgBoxStyle.Information, "信息提示")
@@ -276,10 +275,10 @@ Public Class frmInvType
                 Dim DllTypeName As String = "DeleteData"
                 Dim tb2 As System.Type = mDbAssembly.GetType(DllTypeName)
                 Dim DllObj As Object = System.Activator.CreateInstance(tb2)
-                Dim DllGetData As System.Reflection.MethodInfo = tb2.GetMethod("DeleteTreeNodes")
-                Dim GetDataParams() As Object = New Object() {mUserId, mPassword, tbname, TagCode}
+                Dim DllMethod As System.Reflection.MethodInfo = tb2.GetMethod("DeleteTreeNodes")
+                Dim DllArgs() As Object = New Object() {mUserId, mPassword, tbname, TagCode}
 
-                Dim DeleteRetStr As String = DllGetData.Invoke(DllObj, GetDataParams)
+                Dim DeleteRetStr As String = DllMethod.Invoke(DllObj, DllArgs)
 
                 ' Deletion counts as successful only when the reply starts with "OK", in any case.
                 ' Any other reply is shown to the user unchanged.

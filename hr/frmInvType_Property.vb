@@ -117,18 +117,17 @@ Public Class frmInvType_Property
         If TagCode = "000000" Then
             TagCode = ""
         End If
-        Dim A2, A3 As String
-        Dim A1 As Integer
-        Dim Code As String = ""
+        Dim myDescn, myRemk As String
+        Dim mySeq As Integer
         ' Val gives 0 for text that is not a number and stops at the first bad character. For
         ' example "12ab" becomes 12.
-        A1 = Val(txtSeq.Text) '序号
-        A2 = txtDescn.Text
-        A3 = txtRemk.Text '备注
+        mySeq = Val(txtSeq.Text) '序号
+        myDescn = txtDescn.Text
+        myRemk = txtRemk.Text '备注
         '----
         Dim Col As String = "seq,descn,remk"
         ' Single quotes are doubled for the SQL literal, so O'Neil is stored as 'O''Neil'.
-        Dim Value As String = "'" & A1 & "','" & A2.Replace("'", "''") & "','" & A3.Replace("'", "''") & "'"
+        Dim Value As String = "'" & mySeq & "','" & myDescn.Replace("'", "''") & "','" & myRemk.Replace("'", "''") & "'"
         Dim myPath As String
         Dim myAsm As Reflection.Assembly
         Dim args() As Object
@@ -145,8 +144,7 @@ Public Class frmInvType_Property
             myMethodInfo = myType.GetMethod("InsertTreeNodes")
             args = New Object() {mUserId, mPassword, "invtype_property", _
                                  "code", TagCode, Col, Value}
-            Code = myMethodInfo.Invoke(myObject, args)
-            FocusNode = Code
+            FocusNode = myMethodInfo.Invoke(myObject, args)
             ' A 2-character code is a new top-level node, so it is loaded through the top-level
             ' list. Deeper codes reload the parent's leaves.
             If Len(FocusNode) = 2 Then '第一层
@@ -170,11 +168,11 @@ Public Class frmInvType_Property
             txtDescn.Focus()
             Exit Sub
         End If
-        Dim A1, A2, A3 As String
-        Dim num As String
-        A1 = Val(txtSeq.Text) '序号
-        A2 = txtDescn.Text
-        A3 = txtRemk.Text '备注
+        Dim mySeq, myDescn, myRemk As String
+        Dim result As String
+        mySeq = Val(txtSeq.Text) '序号
+        myDescn = txtDescn.Text
+        myRemk = txtRemk.Text '备注
         Dim myPath As String
         Dim myAsm As Reflection.Assembly
         Dim args() As Object
@@ -188,16 +186,16 @@ Public Class frmInvType_Property
             myObject = Activator.CreateInstance(myType)
             myMethodInfo = myType.GetMethod("UpdateTreeNodes")
             ' The trailing empty strings fill the rest of UpdateTreeNodes' parameters.
-            args = New Object() {mUserId, mPassword, "invtype_property", TagCode, A1, A2, A3, _
+            args = New Object() {mUserId, mPassword, "invtype_property", TagCode, mySeq, myDescn, myRemk, _
                              "", "", "", "", "", "", "", "", "", "", "", ""}
-            num = myMethodInfo.Invoke(myObject, args)
+            result = myMethodInfo.Invoke(myObject, args)
             ' The update service reports failure as a returned string starting with "err", not as
             ' an exception.
-            If Strings.Left(num, 3) = "err" Then
-                MsgBox(num)
+            If Strings.Left(result, 3) = "err" Then
+                MsgBox(result)
                 Exit Sub
             End If
-            TV.SelectedNode.Text = A2
+            TV.SelectedNode.Text = myDescn
         Catch Err As Exception
             MsgBox(Err.ToString)
         End Try

@@ -1207,9 +1207,7 @@ Partial Public Class frmMainMenu
             ' CanCheckSoftwareVer back to True.
             AddHandler tmp.ProcessComplete_CreateWebReferences, AddressOf ProcessComplete
         Catch ex As Exception
-            Dim tmpex As Exception
-            tmpex = ex
-            MsgBox(tmpex.ToString, MsgBoxStyle.Question, "信息提示")
+            MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
 
     End Sub
@@ -1219,7 +1217,7 @@ Partial Public Class frmMainMenu
     ''' ThreadIsLock for the slot, so that index counts as free again. It then sets
     ''' CanCheckSoftwareVer to True; CheckSoftVersion sets it to False when it starts.
     ''' </summary>
-    Private Sub ProcessComplete(ByVal ds As String, ByVal ThreadId As String)
+    Private Sub ProcessComplete(ByVal result As String, ByVal ThreadId As String)
         ThreadIsBegin(CInt(ThreadId)) = False
 
         ThreadIsLock(CInt(ThreadId)) = False
@@ -1274,10 +1272,10 @@ Partial Public Class frmMainMenu
     ''' ThreadIsBegin is cleared. Unlike ProcessComplete, ThreadIsLock stays as it was for this
     ''' slot, and ThreadId already arrives as an Integer, so there is no CInt conversion here.
     ''' </summary>
-    Private Sub ProcessCompleteCheckVersion(ByVal ds As String, ByVal ds2 As DataSet, ByVal ThreadId As Integer)
+    Private Sub ProcessCompleteCheckVersion(ByVal result As String, ByVal ds As DataSet, ByVal ThreadId As Integer)
 
         ThreadDs(ThreadId) = New DataSet()
-        ThreadDs(ThreadId) = ds2
+        ThreadDs(ThreadId) = ds
         ThreadIsBegin(ThreadId) = False
 
     End Sub

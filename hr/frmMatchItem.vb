@@ -44,16 +44,15 @@ Public Class frmMatchItem
             StrList += ":"
         End If
 
-        Dim StrDataList As String = StrList
-        If Len(StrDataList) > 0 Then
-            iLen = Len(StrDataList)
+        If Len(StrList) > 0 Then
+            iLen = Len(StrList)
             posStart = 1
             IDX = 0
 
             Do While True
-                Pos = InStr(posStart, StrDataList, ":")
+                Pos = InStr(posStart, StrList, ":")
                 If Pos > 0 Then
-                    MyStr = Mid(StrDataList, posStart, Pos - posStart)
+                    MyStr = Mid(StrList, posStart, Pos - posStart)
                     Dim seqId As Long
                     ' Empty or non-numeric pieces are skipped, so "12::x:7" still yields two ids.
                     ' The ids are formatted with the invariant culture, so the filter gets only
@@ -277,7 +276,7 @@ Public Class frmMatchItem
             SaveThreadId = ThreadId
             myThread.Start()
 
-            AddHandler myCls.ProcessComplete_SaveOrder, AddressOf ProcessCompleteSaveShipGroup
+            AddHandler myCls.ProcessComplete_SaveOrder, AddressOf ProcessCompleteSaveMatchItem
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -287,7 +286,7 @@ Public Class frmMatchItem
     ''' The Begin and Lock flags of this thread line are reset. ErrMsg is "OK" on success and
     ''' otherwise holds the message to show.
     ''' </summary>
-    Private Sub ProcessCompleteSaveShipGroup(ByVal ErrMsg As String, ByVal ThreadId As Integer)
+    Private Sub ProcessCompleteSaveMatchItem(ByVal ErrMsg As String, ByVal ThreadId As Integer)
         ThreadIsBegin(ThreadId) = False
         ThreadIsLock(ThreadId) = False
 

@@ -167,9 +167,9 @@ Public Class frmRoleRight
         If chkIsSuper.Checked = True Then
             isSup = 1
         End If
-        Dim newids As String
+        Dim fieldList As String
         Dim matchval As String
-        newids = "seq,role,issuper"
+        fieldList = "seq,role,issuper"
         ' All three values go as quoted literals. For seq 5, name x'y and the box checked, this
         ' gives '5','x''y','1'.
         matchval = "'" & seq & "','" & Replace(myDescn, "'", "''") & "','" & isSup & "'"
@@ -181,7 +181,7 @@ Public Class frmRoleRight
         Dim oType As Type = oAssembly.GetType("InsertData")
         Dim oObject As Object = System.Activator.CreateInstance(oType)
         Dim oMethodInfo As System.Reflection.MethodInfo = oType.GetMethod("InsertTreeNodes")
-        Dim Args() As Object = {mUserId, mPassword, "role", "code", TagCode, newids, matchval}
+        Dim Args() As Object = {mUserId, mPassword, "role", "code", TagCode, fieldList, matchval}
         Dim Result As String = oMethodInfo.Invoke(oObject, Args)
 
         ' A two-character result is a new top-level code, so the whole tree is rebuilt. Otherwise
@@ -286,7 +286,7 @@ Public Class frmRoleRight
     End Sub
 
     Private Sub GetRoleRightList(ByVal myCode As String)
-        Dim newids As String = "A.seqid as 标识, A.rightstr as 权限名称, A.rightdescn as 权限内容描述, " & _
+        Dim fieldList As String = "A.seqid as 标识, A.rightstr as 权限名称, A.rightdescn as 权限内容描述, " & _
                                 "A.isview as 查询, A.isedit as 编辑, A.isdel as 删除, " & _
                                 "A.isprint as 打印, A.isapprove as 批核, A.isreapprove as 复核, 所属权限组=(select rightdescn from rightgroup as Z where left(Z.code,2)=left(A.rightid,2) and len(Z.code)=2)"
         Dim ftables As String = "RoleRights as A,role as B"
@@ -304,7 +304,7 @@ Public Class frmRoleRight
         oObject = System.Activator.CreateInstance(oType)
         Dim oMethodInfo As System.Reflection.MethodInfo
         oMethodInfo = oType.GetMethod("GetSQLDataSetByOrderKey")
-        Dim Args() As Object = {mUserId, mPassword, ftables, newids, matchval, "A.seqid"}
+        Dim Args() As Object = {mUserId, mPassword, ftables, fieldList, matchval, "A.seqid"}
         Try
             myDs = oMethodInfo.Invoke(oObject, Args)
             dgRole.DataSource = myDs.Tables(0)
@@ -335,7 +335,7 @@ Public Class frmRoleRight
     End Sub
 
     Private Sub GetUserList(ByVal myCode As String)
-        Dim newids As String = "A.seqid as 标识, A.username as 用户名, B.name as 姓名, C.dept as 所属部门, D.pos as 职位, E.role as 角色"
+        Dim fieldList As String = "A.seqid as 标识, A.username as 用户名, B.name as 姓名, C.dept as 所属部门, D.pos as 职位, E.role as 角色"
         Dim ftables As String = "pw as A,employee as B,dept as C,pos as D,role as E"
         Dim matchval As String = "A.empid=B.seqid and  B.deptcode=C.code and B.poscode=D.code and A.roleid=E.seqid"
         Dim mylen As Integer = Len(myCode)
@@ -358,7 +358,7 @@ Public Class frmRoleRight
         oObject = System.Activator.CreateInstance(oType)
         Dim oMethodInfo As System.Reflection.MethodInfo
         oMethodInfo = oType.GetMethod("GetSQLDataSetByOrderKey")
-        Dim Args() As Object = {mUserId, mPassword, ftables, newids, matchval, "B.deptcode,B.workno"}
+        Dim Args() As Object = {mUserId, mPassword, ftables, fieldList, matchval, "B.deptcode,B.workno"}
         Try
             myDs = oMethodInfo.Invoke(oObject, Args)
             dgUser.DataSource = myDs.Tables(0)
@@ -382,10 +382,9 @@ Public Class frmRoleRight
 
     '页面切换
     Private Sub tabControl_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tabControl.MouseClick
-        Dim strTabId As String = tabControl.SelectedIndex
         ' The grids refresh only on a mouse click on the tab control, so switching pages by
         ' keyboard leaves TabId unchanged.
-        TabId = strTabId
+        TabId = tabControl.SelectedIndex
         GetGridList(TagCode)
     End Sub
 

@@ -130,8 +130,8 @@ Public Class frmWrh
         Dim address As String = txtAddress.Text
         Dim remk As String = txtRemk.Text
 
-        Dim strValue As String = "seq,wrh,contact,tel,phone,address,remk"
-        ' Values must stay in the same order as the columns in strValue. Each is quoted and has
+        Dim strFields As String = "seq,wrh,contact,tel,phone,address,remk"
+        ' Values must stay in the same order as the columns in strFields. Each is quoted and has
         ' its single quotes doubled.
         Dim strValue2 As String = "'" & Seq & "','" & Replace(wrh, "'", "''") & "','" & Replace(contact, "'", "''") & "','" & Replace(tel, "'", "''") & "','" & Replace(phone, "'", "''") & "','" & Replace(address, "'", "''") & "','" & Replace(remk, "'", "''") & "'"
 
@@ -141,7 +141,7 @@ Public Class frmWrh
             Dim myType As Type = MyAssembly.GetType("InsertData")
             Dim Obj As Object = Activator.CreateInstance(myType)
             Dim method As Reflection.MethodInfo = myType.GetMethod("InsertTreeNodes")
-            Dim args As Object() = New Object() {mUserId, mPassword, "wrh", "strid", TagCode, strValue, strValue2} '值
+            Dim args As Object() = New Object() {mUserId, mPassword, "wrh", "strid", TagCode, strFields, strValue2} '值
             Dim strNewCode As String = method.Invoke(Obj, args)
             Dim NewCode As String = strNewCode
             ' A 2-character code is a new top-level entry, so the whole tree is rebuilt. Otherwise
