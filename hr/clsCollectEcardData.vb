@@ -270,7 +270,7 @@ Public Class clsCollectEcardData
         Dim Ds As DataSet = m_CustDs
         Dim iRow As Integer
         Dim strCardNo As String
-        Dim dtDatetime, ChangeDateTime As String
+        Dim dtDatetime, strFlag As String
         Dim iFlag As Integer
         Dim strSn As String
         Dim rstResult As String
@@ -283,7 +283,7 @@ Public Class clsCollectEcardData
         iRow = 0
         strCardNo = ""
         dtDatetime = ""
-        ChangeDateTime = ""
+        strFlag = ""
         strSn = ""
         iFlag = 0
         rstResult = ""
@@ -297,12 +297,12 @@ Public Class clsCollectEcardData
                 ' Appending "" turns DBNull into an empty string rather than throwing.
                 strCardNo = Ds.Tables(0).Rows(iRow).Item("cardno") & ""
                 dtDatetime = Ds.Tables(0).Rows(iRow).Item("cardtime") & ""
-                ChangeDateTime = Ds.Tables(0).Rows(iRow).Item("flag") & ""
+                strFlag = Ds.Tables(0).Rows(iRow).Item("flag") & ""
                 strSn = Ds.Tables(0).Rows(iRow).Item("sn") & ""
                 ' A non-numeric iscardno becomes 0 through Val.
                 iFlag = Val(Ds.Tables(0).Rows(iRow).Item("iscardno") & "")
                 pub_collectStatus_msg = "正在处理ID号:" & strCardNo & "  日期:" & dtDatetime & " 的数据，请稍候....." & iFlag
-                rstResult = SaveECardrecords(strCardNo, dtDatetime, ChangeDateTime, strSn, iFlag)
+                rstResult = SaveECardrecords(strCardNo, dtDatetime, strFlag, strSn, iFlag)
 
             Next
             ' Only the last row's save result is reported. Earlier failures show only in their

@@ -126,10 +126,10 @@ Public Class clsEcardDevice
         ' No serial is passed, because the request goes to every terminal on the segment.
         CreateBstrFuncData = EcardDeviceKQ.CreateBstrFuncData("49", , , , , , , , , , , , , , 0)
         strSend.Text = strSend.Text & CreateBstrFuncData & vbCrLf
-        Dim formid As Boolean
+        Dim isFound As Boolean
         ' Broadcast on port 60000; the terminals found are read back through getIPInfo, not from
         ' this return value.
-        formid = EcardDeviceKQ.IpFindDervice("255.255.255.255", 60000, CreateBstrFuncData, "", 1)
+        isFound = EcardDeviceKQ.IpFindDervice("255.255.255.255", 60000, CreateBstrFuncData, "", 1)
         TbStartTime = 500
         UseTime = GetTickCount()
         If EcardDeviceKQ.getIPInfo = "" Then

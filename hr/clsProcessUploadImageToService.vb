@@ -196,7 +196,7 @@ Public Class clsProcessUploadImageToService
         If Not Directory.Exists(Path.GetDirectoryName(localSubDir)) Then
             Directory.CreateDirectory(Path.GetDirectoryName(localSubDir))
         End If
-        Dim uploadmsg As String = ""
+        Dim resultMsg As String = ""
         Try
             ThreadMsg(lThreadId) = "正在将图片:" & Me.m_picName & "传回本机"
             Dim a_file As String = pub_DllPath & "processservice.dll"
@@ -228,16 +228,16 @@ Public Class clsProcessUploadImageToService
                 Case ".ICO"
                     img.Save(localSubDir & PicName, System.Drawing.Imaging.ImageFormat.Icon)
                 Case Else
-                    uploadmsg = "上传失败，无法识别的文件格式！"
+                    resultMsg = "上传失败，无法识别的文件格式！"
             End Select
 
             img.Dispose()
             ms.Dispose()
 
-            If Len(uploadmsg) = 0 Then
-                uploadmsg = "OK"
+            If Len(resultMsg) = 0 Then
+                resultMsg = "OK"
             End If
-            RaiseEvent ProcessComplete_DownloadRemoteImage(uploadmsg, lThreadId)
+            RaiseEvent ProcessComplete_DownloadRemoteImage(resultMsg, lThreadId)
 
         Catch ex As Exception
             RaiseEvent ProcessComplete_DownloadRemoteImage(ex.ToString, lThreadId)
@@ -310,14 +310,14 @@ Public Class clsProcessUploadImageToService
 
         ThreadMsg(ThreadId) = "标识图片已提交处理,请稍候........."
         Dim tablename As String
-        Dim orderbyfieldname1 As String
+        Dim idName As String
         Dim item As String
         Dim item_value As String
         Dim returnvalue As String
 
         tablename = "UploadImageInfo"
 
-        orderbyfieldname1 = "seqid"            'ID字段
+        idName = "seqid"            'ID字段
         item = ImageTableID
         slabel = "isupload"    '更新的字段信息  
         sinfo = "1"             '更新的信息
@@ -331,7 +331,7 @@ Public Class clsProcessUploadImageToService
             Dim lm As MethodInfo = svcType.GetMethod("UpdateTableValueById")
 
             Dim lobjc_args() As Object
-            lobjc_args = New Object() {mUserId, mPassword, tablename, orderbyfieldname1, item, slabel, sinfo}
+            lobjc_args = New Object() {mUserId, mPassword, tablename, idName, item, slabel, sinfo}
             returnvalue = lm.Invoke(objc, lobjc_args)
         Catch ex As Exception
 

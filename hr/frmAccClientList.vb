@@ -385,11 +385,11 @@ Public Class frmAccClientList
             ' Ceiling of records per page. Example: 85 records at 40 per page gives Fix(2.125) =
             ' 2, and the remainder raises it to 3; 80 records gives exactly 2. With no records
             ' mPageCount stays 0. mPageSize must be greater than zero here.
-            Dim mockPages As Integer = Fix(mTotRec / mPageSize)
-            If (mTotRec / mPageSize) > mockPages Then
-                mockPages = mockPages + 1
+            Dim pages As Integer = Fix(mTotRec / mPageSize)
+            If (mTotRec / mPageSize) > pages Then
+                pages = pages + 1
             End If
-            mPageCount = mockPages
+            mPageCount = pages
         End If
         GetPageStatus()
     End Sub
@@ -500,9 +500,9 @@ Public Class frmAccClientList
 
     Function GetWhereStr() As String
         Dim WhereStr As String
-        Dim tmpDateStr As String
-        Dim mockshortname As String
-        Dim mockpaystatus As String
+        Dim shortNameLike As String
+        Dim shortNameKey As String
+        Dim billType As String
         Dim findkey1 As String
 
         Dim Field As String = ""
@@ -530,19 +530,19 @@ Public Class frmAccClientList
             End If
         End If
 
-        mockshortname = Replace(txtShortName.Text, "'", "''")
-        If Len(mockshortname) > 0 Then
-            tmpDateStr = "%" & mockshortname & "%"
+        shortNameKey = Replace(txtShortName.Text, "'", "''")
+        If Len(shortNameKey) > 0 Then
+            shortNameLike = "%" & shortNameKey & "%"
             If Len(WhereStr) > 0 Then WhereStr = WhereStr & " and "
             ' The customer box matches an exact code, or any short name containing the text.
-            WhereStr = WhereStr & "(A.code='" & mockshortname & "' or A.shortname like '" & tmpDateStr & "')"
+            WhereStr = WhereStr & "(A.code='" & shortNameKey & "' or A.shortname like '" & shortNameLike & "')"
         End If
 
-        mockpaystatus = txtBillType.Text
+        billType = txtBillType.Text
         ' Text that matches no Case, such as the all-bills entry, adds no bill-status condition.
         ' Unpaid means a nonzero payable still carrying a balance; paid means a nonzero payable
         ' with zero balance. Receivables work the same way.
-        Select Case mockpaystatus
+        Select Case billType
             Case "未付款单"
                 If Len(WhereStr) > 0 Then WhereStr = WhereStr & " and "
                 WhereStr = WhereStr & "(A.accpay<>0 and (A.accpay-A.accpayed<>0))"

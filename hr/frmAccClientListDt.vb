@@ -189,7 +189,7 @@ Public Class frmAccClientListDt
     Private Sub GV_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles GV.CellFormatting
         Dim iCol As Integer = e.ColumnIndex
         Dim mQtyDotLen As Integer = pub_DotLen
-        Dim mTmpPriceDotLen As Integer = pub_AmtDotLen
+        Dim mAmtDotLen As Integer = pub_AmtDotLen
         Dim mPriceDotLen As Integer = pub_PriceDotLen
         Try
             Dim iValue As String = e.Value & ""
@@ -205,7 +205,7 @@ Public Class frmAccClientListDt
                         e.Value = Math.Round(e.Value, mQtyDotLen)
                     End If
                     If UCase(Microsoft.VisualBasic.Right(FieldArr(iCol), 6)) = "AMOUNT" Then '金额
-                        e.Value = Math.Round(e.Value, mTmpPriceDotLen)
+                        e.Value = Math.Round(e.Value, mAmtDotLen)
                     End If
                 End If
             End If

@@ -167,7 +167,7 @@ Partial Public Class frmCardCntDt
     End Sub
 
     Private Sub GetTimeNameDetail(ByVal tbName As String, ByVal SQLStr As String, ByVal WhereStr As String)
-        Dim Mynet As New DataSet
+        Dim timeDs As New DataSet
         Dim ClassName As String = ""
         ' Every field is cleared first, so a day or template with no row shows blanks instead of
         ' the previous values.
@@ -201,9 +201,9 @@ Partial Public Class frmCardCntDt
         Try
             Dim aFile As String
             Dim oAssembly As [Assembly]
-            Dim oPerson As Type
+            Dim searchType As Type
             Dim obj As Object
-            Dim nCalculator As MethodInfo
+            Dim searchMethod As MethodInfo
             Dim args() As Object
 
 
@@ -212,80 +212,80 @@ Partial Public Class frmCardCntDt
             aFile = pub_DllPath & "searchservice.dll"
             oAssembly = [Assembly].LoadFrom(aFile)
 
-            oPerson = oAssembly.GetType("SearchData")
-            obj = (Activator.CreateInstance(oPerson))
+            searchType = oAssembly.GetType("SearchData")
+            obj = (Activator.CreateInstance(searchType))
 
-            nCalculator = oPerson.GetMethod("GetSQLDataSet")
+            searchMethod = searchType.GetMethod("GetSQLDataSet")
             args = New Object() {pub_UserName, pub_Password, tbName, SQLStr, WhereStr}
-            Mynet = CType(nCalculator.Invoke(obj, args), DataSet)
+            timeDs = CType(searchMethod.Invoke(obj, args), DataSet)
 
-            If Mynet.Tables(0).Rows.Count > 0 Then
-                txtTimeName.Text = Mynet.Tables(0).Rows(0).Item("timename") & ""
-                txtTimeFm.Text = Mynet.Tables(0).Rows(0).Item("timefm") & ""
-                txtTimeTo.Text = Mynet.Tables(0).Rows(0).Item("timeto") & ""
-                txtTime1.Text = Mynet.Tables(0).Rows(0).Item("time1") & ""
-                txtTime2.Text = Mynet.Tables(0).Rows(0).Item("time2") & ""
-                txtTime2s.Text = Mynet.Tables(0).Rows(0).Item("time2s") & ""
-                txtTime3.Text = Mynet.Tables(0).Rows(0).Item("time3") & ""
-                txtTime4.Text = Mynet.Tables(0).Rows(0).Item("time4") & ""
-                txtTime4s.Text = Mynet.Tables(0).Rows(0).Item("time4s") & ""
-                txtTime5.Text = Mynet.Tables(0).Rows(0).Item("time5") & ""
-                txtTime6.Text = Mynet.Tables(0).Rows(0).Item("time6") & ""
+            If timeDs.Tables(0).Rows.Count > 0 Then
+                txtTimeName.Text = timeDs.Tables(0).Rows(0).Item("timename") & ""
+                txtTimeFm.Text = timeDs.Tables(0).Rows(0).Item("timefm") & ""
+                txtTimeTo.Text = timeDs.Tables(0).Rows(0).Item("timeto") & ""
+                txtTime1.Text = timeDs.Tables(0).Rows(0).Item("time1") & ""
+                txtTime2.Text = timeDs.Tables(0).Rows(0).Item("time2") & ""
+                txtTime2s.Text = timeDs.Tables(0).Rows(0).Item("time2s") & ""
+                txtTime3.Text = timeDs.Tables(0).Rows(0).Item("time3") & ""
+                txtTime4.Text = timeDs.Tables(0).Rows(0).Item("time4") & ""
+                txtTime4s.Text = timeDs.Tables(0).Rows(0).Item("time4s") & ""
+                txtTime5.Text = timeDs.Tables(0).Rows(0).Item("time5") & ""
+                txtTime6.Text = timeDs.Tables(0).Rows(0).Item("time6") & ""
                 ' spacetime, startabsent and startearly are rounded to whole numbers; the others
                 ' keep one decimal. Math.Round uses banker's rounding, so 2.5 gives 2 and 7.25 to
                 ' one decimal gives 7.2. A DBNull here makes the conversion throw; the catch
                 ' reports it and the remaining fields stay blank.
-                txtSpaceTime.Text = Math.Round(Mynet.Tables(0).Rows(0).Item("spacetime"), 0)
-                txtIssueWorkDay.Text = Math.Round(Mynet.Tables(0).Rows(0).Item("issueworkday"), 1)
-                txtStartAbsent.Text = Math.Round(Mynet.Tables(0).Rows(0).Item("startabsent"), 0)
-                txtStartEarly.Text = Math.Round(Mynet.Tables(0).Rows(0).Item("startearly"), 0)
-                txtStartOt.Text = Math.Round(Mynet.Tables(0).Rows(0).Item("startot"), 1)
-                txtIssueOt.Text = Math.Round(Mynet.Tables(0).Rows(0).Item("issueot"), 1)
+                txtSpaceTime.Text = Math.Round(timeDs.Tables(0).Rows(0).Item("spacetime"), 0)
+                txtIssueWorkDay.Text = Math.Round(timeDs.Tables(0).Rows(0).Item("issueworkday"), 1)
+                txtStartAbsent.Text = Math.Round(timeDs.Tables(0).Rows(0).Item("startabsent"), 0)
+                txtStartEarly.Text = Math.Round(timeDs.Tables(0).Rows(0).Item("startearly"), 0)
+                txtStartOt.Text = Math.Round(timeDs.Tables(0).Rows(0).Item("startot"), 1)
+                txtIssueOt.Text = Math.Round(timeDs.Tables(0).Rows(0).Item("issueot"), 1)
                 ' Weekday codes A to D map to the mNormal, mOt1, mOt2 and mOt3 texts. Any other
                 ' code leaves that weekday blank.
-                ClassName = Mynet.Tables(0).Rows(0).Item("mon") & ""
+                ClassName = timeDs.Tables(0).Rows(0).Item("mon") & ""
                 Select Case ClassName
                     Case "A" : txtMon.Text = mNormal
                     Case "B" : txtMon.Text = mOt1
                     Case "C" : txtMon.Text = mOt2
                     Case "D" : txtMon.Text = mOt3
                 End Select
-                ClassName = Mynet.Tables(0).Rows(0).Item("tue") & ""
+                ClassName = timeDs.Tables(0).Rows(0).Item("tue") & ""
                 Select Case ClassName
                     Case "A" : txtTue.Text = mNormal
                     Case "B" : txtTue.Text = mOt1
                     Case "C" : txtTue.Text = mOt2
                     Case "D" : txtTue.Text = mOt3
                 End Select
-                ClassName = Mynet.Tables(0).Rows(0).Item("wed") & ""
+                ClassName = timeDs.Tables(0).Rows(0).Item("wed") & ""
                 Select Case ClassName
                     Case "A" : txtWed.Text = mNormal
                     Case "B" : txtWed.Text = mOt1
                     Case "C" : txtWed.Text = mOt2
                     Case "D" : txtWed.Text = mOt3
                 End Select
-                ClassName = Mynet.Tables(0).Rows(0).Item("thu") & ""
+                ClassName = timeDs.Tables(0).Rows(0).Item("thu") & ""
                 Select Case ClassName
                     Case "A" : txtThu.Text = mNormal
                     Case "B" : txtThu.Text = mOt1
                     Case "C" : txtThu.Text = mOt2
                     Case "D" : txtThu.Text = mOt3
                 End Select
-                ClassName = Mynet.Tables(0).Rows(0).Item("fri") & ""
+                ClassName = timeDs.Tables(0).Rows(0).Item("fri") & ""
                 Select Case ClassName
                     Case "A" : txtFri.Text = mNormal
                     Case "B" : txtFri.Text = mOt1
                     Case "C" : txtFri.Text = mOt2
                     Case "D" : txtFri.Text = mOt3
                 End Select
-                ClassName = Mynet.Tables(0).Rows(0).Item("sat") & ""
+                ClassName = timeDs.Tables(0).Rows(0).Item("sat") & ""
                 Select Case ClassName
                     Case "A" : txtSat.Text = mNormal
                     Case "B" : txtSat.Text = mOt1
                     Case "C" : txtSat.Text = mOt2
                     Case "D" : txtSat.Text = mOt3
                 End Select
-                ClassName = Mynet.Tables(0).Rows(0).Item("sun") & ""
+                ClassName = timeDs.Tables(0).Rows(0).Item("sun") & ""
                 Select Case ClassName
                     Case "A" : txtSun.Text = mNormal
                     Case "B" : txtSun.Text = mOt1
@@ -293,8 +293,8 @@ Partial Public Class frmCardCntDt
                     Case "D" : txtSun.Text = mOt3
                 End Select
 
-                txtMaxWorkDay1.Text = Math.Round(Mynet.Tables(0).Rows(0).Item("maxworkday1"), 1)
-                txtMaxWorkDay2.Text = Math.Round(Mynet.Tables(0).Rows(0).Item("maxworkday2"), 1)
+                txtMaxWorkDay1.Text = Math.Round(timeDs.Tables(0).Rows(0).Item("maxworkday1"), 1)
+                txtMaxWorkDay2.Text = Math.Round(timeDs.Tables(0).Rows(0).Item("maxworkday2"), 1)
             End If
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")

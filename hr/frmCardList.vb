@@ -596,10 +596,10 @@ Public Class frmCardList
     End Sub
     Private Sub txtDateFm_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDateFm.Validated
         If Len(txtDateFm.Text) > 0 Then
-            Dim TempDate As New clsCommon
+            Dim clc As New clsCommon
             ' Typed dates are normalised by GetDateFormat before GetWhereStr uses them.
-            txtDateFm.Text = TempDate.GetDateFormat(txtDateFm.Text)
-            TempDate = Nothing
+            txtDateFm.Text = clc.GetDateFormat(txtDateFm.Text)
+            clc = Nothing
         End If
     End Sub
     Private Sub txtDateTo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDateTo.GotFocus
@@ -607,9 +607,9 @@ Public Class frmCardList
     End Sub
     Private Sub txtDateTo_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDateTo.Validated
         If Len(txtDateTo.Text) > 0 Then
-            Dim TempDate As New clsCommon
-            txtDateTo.Text = TempDate.GetDateFormat(txtDateTo.Text)
-            TempDate = Nothing
+            Dim clc As New clsCommon
+            txtDateTo.Text = clc.GetDateFormat(txtDateTo.Text)
+            clc = Nothing
         End If
     End Sub
     Private Sub GetDateValue(ByVal mDatePos As Integer)
@@ -750,7 +750,7 @@ Public Class frmCardList
         Dim ReportFileName As String
         Dim whereStr As String
 
-        Dim WhereFlag As String
+        Dim WhereDsSubWhereStr As String
         Dim ds As New DataSet
 
         Dim clsCm As New clsCommon
@@ -769,13 +769,13 @@ Public Class frmCardList
         ReportFileName = rptname
         whereStr = GetWhereStr()
         ds = New DataSet
-        WhereFlag = ""
+        WhereDsSubWhereStr = ""
         ' Under advanced conditions the where string is emptied, and the join travels with the
         ' conditions DataSet instead; export does the same.
         If CustWhereDs.Tables.Count > 0 Then
             whereStr = ""
             ds = CustWhereDs
-            WhereFlag = "A.empid=B.empid and B.deptcode=C.code "
+            WhereDsSubWhereStr = "A.empid=B.empid and B.deptcode=C.code "
         End If
 
         Try
@@ -784,7 +784,7 @@ Public Class frmCardList
                 .m_procedureName = ProcedureName
                 .m_whereStr = whereStr
                 .m_whereDs = ds
-                .m_WhereDsSubWhereStr = WhereFlag
+                .m_WhereDsSubWhereStr = WhereDsSubWhereStr
                 .m_reportfilename = ReportFileName
                 .m_ThreadId = ThreadId
             End With
@@ -850,7 +850,7 @@ Public Class frmCardList
             Dim filename As String
             Dim whereStr As String
             Dim orderKey As String
-            Dim WhereFlag As String
+            Dim WhereDsSubWhereStr As String
 
             Dim ds As New DataSet
 
@@ -868,11 +868,11 @@ Public Class frmCardList
             orderKey = "A.cardtime,B.deptcode,B.workno"
             whereStr = GetWhereStr()
             ds = New DataSet
-            WhereFlag = ""
+            WhereDsSubWhereStr = ""
             If CustWhereDs.Tables.Count > 0 Then
                 whereStr = ""
                 ds = CustWhereDs
-                WhereFlag = "A.empid=B.empid and B.deptcode=C.code "
+                WhereDsSubWhereStr = "A.empid=B.empid and B.deptcode=C.code "
             End If
 
             Try
@@ -881,7 +881,7 @@ Public Class frmCardList
                     .m_tbNameStr = "ecard as A,employee as B,dept as C"
                     .m_whereStr = whereStr
                     .m_whereDs = ds
-                    .m_WhereDsSubWhereStr = WhereFlag
+                    .m_WhereDsSubWhereStr = WhereDsSubWhereStr
                     .m_SQLStr = ViewSQLStr
                     .m_groupKey = ""
                     .m_orderKey = orderKey
@@ -930,8 +930,8 @@ Public Class frmCardList
 
     End Sub
     Private Sub m_help_AboutJXC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_help_AboutHr.Click
-        Dim rept As New frmAboutHR
-        rept.Show()
+        Dim aboutForm As New frmAboutHR
+        aboutForm.Show()
     End Sub
     Private Sub m_help_OnlineHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_help_OnlineHelp.Click
         System.Diagnostics.Process.Start("http://www.vendor.example")

@@ -770,7 +770,7 @@ Public Class frmCheckInEdit
         Dim dllInstanceResult As Object
         Dim ResultStr As String = ""
 
-        Dim dllTypeStr As Type
+        Dim dllType As Type
         Dim TbNameStr As String
         Dim DotLen As Integer
 
@@ -824,10 +824,10 @@ Public Class frmCheckInEdit
             ' "UpdateData" with no namespace.
             dllAssem = [Assembly].LoadFrom(DllName)
             ' 通过反射获取类型 
-            dllTypeStr = dllAssem.GetType("UpdateData")
+            dllType = dllAssem.GetType("UpdateData")
             '创建DLL类实例 
-            dllInstance = Activator.CreateInstance(dllTypeStr)
-            dllMethodInfo = dllTypeStr.GetMethod("UpdateGridValueById")
+            dllInstance = Activator.CreateInstance(dllType)
+            dllMethodInfo = dllType.GetMethod("UpdateGridValueById")
             args = New Object() {pub_UserName, pub_Password, TbNameStr, Ds}
             infoStr = dllMethodInfo.Invoke(dllInstance, args)
             ' Success is tested on the first two characters only, so any reply beginning "OK"
@@ -868,7 +868,7 @@ Public Class frmCheckInEdit
         Dim dllMethodInfo As System.Reflection.MethodInfo
         Dim dllInstanceResult As Object
         Dim ResultStr As String = ""
-        Dim dllTypeStr As Type
+        Dim dllType As Type
         Dim TbNameStr As String
 
         Try
@@ -902,10 +902,10 @@ Public Class frmCheckInEdit
             DllName = pub_DllPath + "updateservice.dll"
             dllAssem = [Assembly].LoadFrom(DllName)
             ' 通过反射获取类型 
-            dllTypeStr = dllAssem.GetType("UpdateData")
+            dllType = dllAssem.GetType("UpdateData")
             '创建DLL类实例 
-            dllInstance = Activator.CreateInstance(dllTypeStr)
-            dllMethodInfo = dllTypeStr.GetMethod("UpdateGridValueById")
+            dllInstance = Activator.CreateInstance(dllType)
+            dllMethodInfo = dllType.GetMethod("UpdateGridValueById")
             args = New Object() {pub_UserName, pub_Password, TbNameStr, Ds}
             infoStr = dllMethodInfo.Invoke(dllInstance, args)
             If Mid(infoStr, 1, 2) <> "OK" Then
@@ -939,7 +939,7 @@ Public Class frmCheckInEdit
         Dim dllMethodInfo As System.Reflection.MethodInfo
         Dim dllInstanceResult As Object
         Dim ResultStr As String = ""
-        Dim dllTypeStr As Type
+        Dim dllType As Type
         Dim TbNameStr As String
 
         Try
@@ -973,10 +973,10 @@ Public Class frmCheckInEdit
             DllName = pub_DllPath + "updateservice.dll"
             dllAssem = [Assembly].LoadFrom(DllName)
             ' 通过反射获取类型 
-            dllTypeStr = dllAssem.GetType("UpdateData")
+            dllType = dllAssem.GetType("UpdateData")
             '创建DLL类实例 
-            dllInstance = Activator.CreateInstance(dllTypeStr)
-            dllMethodInfo = dllTypeStr.GetMethod("UpdateGridValueById")
+            dllInstance = Activator.CreateInstance(dllType)
+            dllMethodInfo = dllType.GetMethod("UpdateGridValueById")
             args = New Object() {pub_UserName, pub_Password, TbNameStr, Ds}
             infoStr = dllMethodInfo.Invoke(dllInstance, args)
 
@@ -1067,7 +1067,7 @@ Public Class frmCheckInEdit
         Dim dllAssem As [Assembly]
         Dim dllInstance As Object
         Dim args() As Object
-        Dim dllTypeStr As Type
+        Dim dllType As Type
         Dim dllMethodInfo As System.Reflection.MethodInfo
         Dim dllInstanceResult As Object
         Dim ResultStr As String = ""
@@ -1080,9 +1080,9 @@ Public Class frmCheckInEdit
             TbNameStr = "salary"
             DllName = pub_DllPath + "deleteservice.dll"
             dllAssem = [Assembly].LoadFrom(DllName)
-            dllTypeStr = dllAssem.GetType("DeleteData")
-            dllInstance = Activator.CreateInstance(dllTypeStr)
-            dllMethodInfo = dllTypeStr.GetMethod("DeleteRecords")
+            dllType = dllAssem.GetType("DeleteData")
+            dllInstance = Activator.CreateInstance(dllType)
+            dllMethodInfo = dllType.GetMethod("DeleteRecords")
             args = New Object() {pub_UserName, pub_Password, TbNameStr, CurrentSeqId}
             infoStr = dllMethodInfo.Invoke(dllInstance, args)
             ' Only an exact "OK" counts as success here, unlike the update calls, which accept any

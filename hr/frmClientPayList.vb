@@ -216,10 +216,10 @@ Public Class frmClientPayList
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
     End Sub
-    Private Sub ProcessCompleteGetPageCount(ByVal ds As String, ByVal ThreadId As Integer)
+    Private Sub ProcessCompleteGetPageCount(ByVal ProcessResult As String, ByVal ThreadId As Integer)
         ThreadIsBegin(ThreadId) = False
-        If ds.ToString <> "OK" Then
-            MsgBox(ds.ToString)
+        If ProcessResult.ToString <> "OK" Then
+            MsgBox(ProcessResult.ToString)
         End If
     End Sub
     Private Sub DealPageCount(ByVal ds As DataSet)
@@ -275,10 +275,10 @@ Public Class frmClientPayList
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
     End Sub
-    Private Sub ProcessCompleteSumAmount(ByVal ds As String, ByVal ThreadId As Integer)
+    Private Sub ProcessCompleteSumAmount(ByVal ProcessResult As String, ByVal ThreadId As Integer)
         ThreadIsBegin(ThreadId) = False
-        If ds.ToString <> "OK" Then
-            MsgBox(ds.ToString)
+        If ProcessResult.ToString <> "OK" Then
+            MsgBox(ProcessResult.ToString)
         End If
     End Sub
     Private Sub DealSumAmount(ByVal ds As DataSet)
@@ -365,10 +365,10 @@ Public Class frmClientPayList
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
     End Sub
-    Private Sub ProcessCompleteGridList(ByVal ds As String, ByVal ThreadId As Integer)
+    Private Sub ProcessCompleteGridList(ByVal ProcessResult As String, ByVal ThreadId As Integer)
         ThreadIsBegin(ThreadId) = False
-        If ds.ToString <> "OK" Then
-            MsgBox(ds.ToString)
+        If ProcessResult.ToString <> "OK" Then
+            MsgBox(ProcessResult.ToString)
         End If
     End Sub
     Private Sub DealGridList(ByVal ds As DataSet)

@@ -16,15 +16,15 @@ Public Class frmClientPayListDt
 
     Private DatePos As Int32 = 1
     Private Sub frmClientPayListDt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim ff As New clsLoginChecking
-        RightStr = ff.GetUserRight("accpay", True)
+        Dim loginCheck As New clsLoginChecking
+        RightStr = loginCheck.GetUserRight("accpay", True)
         ' An empty rights string means no access to "accpay"; the form closes before anything is
         ' queried.
         If Len(RightStr) = 0 Then
             Me.Dispose()
             Exit Sub
         End If
-        ff = Nothing
+        loginCheck = Nothing
 
         GetDefaultView()
 

@@ -1107,9 +1107,9 @@ Public Class frmClientPaymentList
 
     Private Sub getDefaultCustView(ByVal tableid As String)
         Try
-            Dim GetDefaultView As New clsCommon
-            Dim newCustViewName As String = GetDefaultView.GetDefaultCustViewName(tableid, True)
-            GetDefaultView = Nothing
+            Dim cm As New clsCommon
+            Dim newCustViewName As String = cm.GetDefaultCustViewName(tableid, True)
+            cm = Nothing
             If Len(newCustViewName) > 0 Then
                 txtCustView.Text = newCustViewName
                 CustViewName = newCustViewName

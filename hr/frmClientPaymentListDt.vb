@@ -15,14 +15,14 @@ Public Class frmClientPaymentListDt
 
 #Region "Render"
     Private Sub frmClientPaymentListDt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim mRet As clsLoginChecking = New clsLoginChecking
-        RightStr = mRet.GetUserRight("recpay", True)
+        Dim clsLoginChkObj As clsLoginChecking = New clsLoginChecking
+        RightStr = clsLoginChkObj.GetUserRight("recpay", True)
         ' An empty right string closes the form before any query is built or started.
         If Len(RightStr) = 0 Then
             Me.Dispose()
             Exit Sub
         End If
-        mRet = Nothing
+        clsLoginChkObj = Nothing
         ' Must run before GetGridList, which sends ViewSQLStr as the selected column list.
         Call GetDefaultView()
         IsReady = True
@@ -90,20 +90,20 @@ Public Class frmClientPaymentListDt
     End Sub
 
     Private Sub GetGridList(ByVal mSeqId As String)
-        Dim clsEarly As clsCommon = New clsCommon
+        Dim clsCm As clsCommon = New clsCommon
         ' The previous thread line is released before a new one is taken, so a reload does not
         ' keep two lines.
-        ItemDtThreadId = clsEarly.ReleaseThreadLine(ItemDtThreadId)
+        ItemDtThreadId = clsCm.ReleaseThreadLine(ItemDtThreadId)
         Dim Ds As DataSet
         Dim TbNameStr As String
         Dim WhereStr As String
         Dim orderKey As String
-        Dim MyThreadId As String = clsEarly.GetEmptyThreadLine
+        Dim MyThreadId As String = clsCm.GetEmptyThreadLine
         If Len(MyThreadId) = 0 Then
             MsgBox("线程已用尽，请稍候再试！", MsgBoxStyle.Information, "信息提示")
             Exit Sub
         Else
-            clsEarly = Nothing
+            clsCm = Nothing
         End If
         TbNameStr = "accclientHis as A,ClientpaymentHis as B,Client as C"
         ' Quotes are doubled so the id stays inside the SQL literal. A Nothing id becomes an empty
@@ -130,11 +130,11 @@ Public Class frmClientPaymentListDt
         End Try
     End Sub
 
-    Private Sub ProcessCompleteGridList(ByVal SQLStr As String, ByVal ThreadId As Integer)
+    Private Sub ProcessCompleteGridList(ByVal ProcessResult As String, ByVal ThreadId As Integer)
         ' Clearing this flag is what Timer1_Tick waits for. Any text other than "OK" is shown to
         ' the user.
         ThreadIsBegin(ThreadId) = False
-        If SQLStr.ToString <> "OK" Then MsgBox(SQLStr.ToString)
+        If ProcessResult.ToString <> "OK" Then MsgBox(ProcessResult.ToString)
     End Sub
 
     Private Sub DealGridList(ByVal ds As DataSet)

@@ -278,7 +278,7 @@ Public Class frmClientQutation
     End Sub
 
     Private Sub GetGridList()
-        Dim SQLStr As String
+        Dim OrderStr As String
         Dim whereStr As String
         Dim tbNameStr As String
         Dim ds As DataSet
@@ -302,7 +302,7 @@ Public Class frmClientQutation
         tbNameStr = "Client as A,Area as B"
 
         whereStr = GetWhereStr()
-        SQLStr = "A.areacode,A.code"
+        OrderStr = "A.areacode,A.code"
 
         ds = New DataSet
 
@@ -312,7 +312,7 @@ Public Class frmClientQutation
             tmpObj.m_whereStr = whereStr
             tmpObj.m_whereDs = CustWhereDs
             tmpObj.m_ViewSQLStr = ViewSQLStr
-            tmpObj.m_orderKey = SQLStr
+            tmpObj.m_orderKey = OrderStr
             tmpObj.m_Page = mPage.ToString
             tmpObj.m_PageSize = mPageSize.ToString
             tmpObj.m_ThreadId = ThreadId
@@ -457,7 +457,7 @@ Public Class frmClientQutation
     End Function
 
     Private Sub GetQutationList()
-        Dim TmpCondStr As String
+        Dim OrderStr As String
         Dim SQLStr As String
         Dim TbNameStr As String
         Dim ds As DataSet
@@ -492,9 +492,9 @@ Public Class frmClientQutation
         TbNameStr = "clientprice as A," & "inventory as B," & _
                     "InvCost as D"
 
-        TmpCondStr = ""
+        OrderStr = ""
 
-        TmpCondStr = "B.typecode,B.itemno"
+        OrderStr = "B.typecode,B.itemno"
 
         ' A quote line appears only when its unit matches either inventory unit column and a cost
         ' row exists for the same item and unit. Lines without a cost row are left out.
@@ -550,7 +550,7 @@ Public Class frmClientQutation
             Dim tmpObj As New clsCommonDataSet
             tmpObj.m_tbNameStr = TbNameStr
             tmpObj.m_whereStr = whereStr
-            tmpObj.m_orderKey = TmpCondStr
+            tmpObj.m_orderKey = OrderStr
             tmpObj.m_SQLStr = SQLStr
             tmpObj.m_ThreadId = ThreadId
 
@@ -1007,8 +1007,8 @@ Public Class frmClientQutation
 
             filename = pub_tmpValue
 
-            Dim TmpCondStr As String
-            TmpCondStr = "B.typecode,B.itemno"
+            Dim OrderStr As String
+            OrderStr = "B.typecode,B.itemno"
 
             Dim whereStr As String
             Dim whereDs As DataSet
@@ -1033,7 +1033,7 @@ Public Class frmClientQutation
                 tmpObj.m_WhereDsSubWhereStr = SubWhereStr
                 tmpObj.m_SQLStr = ViewSQLStr
                 tmpObj.m_groupKey = ""
-                tmpObj.m_orderKey = TmpCondStr
+                tmpObj.m_orderKey = OrderStr
                 tmpObj.m_filename = filename
                 tmpObj.m_ThreadId = ThreadId
                 tmpObj.m_ExportDs = New DataSet

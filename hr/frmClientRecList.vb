@@ -51,15 +51,15 @@ Public Class frmClientRecList
     Dim ShortNameColIdx As Integer = 0
 
     Private Sub frmClientRecList_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim x As New clsLoginChecking
-        RightStr = x.GetUserRight("accrec", True)
+        Dim aUserLogin As New clsLoginChecking
+        RightStr = aUserLogin.GetUserRight("accrec", True)
         ' An empty rights string means no access to this screen, so the form is disposed before
         ' anything loads.
         If Len(RightStr) = 0 Then
             Me.Dispose()
             Exit Sub
         End If
-        x = Nothing
+        aUserLogin = Nothing
         txtBillType.Items.Add("所有账单")
         txtBillType.Items.Add("未收款单")
         txtBillType.Items.Add("已收款单")
@@ -316,16 +316,16 @@ Public Class frmClientRecList
     End Sub
 
     Private Sub DealSumAmount(ByVal ds As DataSet)
-        ' The rounding below uses mDotLen, which holds pub_AmtDotLen. Joining the value with ""
+        ' The rounding below uses mAmtDotLen, which holds pub_AmtDotLen. Joining the value with ""
         ' before Val turns a null sum, when no bill matches, into 0.
-        Dim mAmtDotLen As Integer = pub_DotLen
-        Dim mDotLen As Integer = pub_AmtDotLen
+        Dim mDotLen As Integer = pub_DotLen
+        Dim mAmtDotLen As Integer = pub_AmtDotLen
         Try
             If ds.Tables.Count > 0 Then
                 If ds.Tables(0).Rows.Count > 0 Then
-                    txtTotAccRec.Text = [Round](Val(ds.Tables(0).Rows(0)("totaccrec") & ""), mDotLen)
-                    txtTotAccReced.Text = [Round](Val(ds.Tables(0).Rows(0)("totaccreced") & ""), mDotLen)
-                    txtTotAccBal.Text = [Round](Val(ds.Tables(0).Rows(0)("totaccbal") & ""), mDotLen)
+                    txtTotAccRec.Text = [Round](Val(ds.Tables(0).Rows(0)("totaccrec") & ""), mAmtDotLen)
+                    txtTotAccReced.Text = [Round](Val(ds.Tables(0).Rows(0)("totaccreced") & ""), mAmtDotLen)
+                    txtTotAccBal.Text = [Round](Val(ds.Tables(0).Rows(0)("totaccbal") & ""), mAmtDotLen)
                 End If
             Else
                 MsgBox("出错啦！无法进行统计总数!")
@@ -489,12 +489,12 @@ Public Class frmClientRecList
             tmpStr = tmpStr + "(A.code='" + FindStr + "' or A.shortname like '" + LikeStr + "')"
         End If
 
-        Dim TableId As String
-        TableId = txtBillType.Text
+        Dim BillType As String
+        BillType = txtBillType.Text
         ' The text must equal a case exactly. "所有账单" matches none, so no payment status condition
         ' is added. The receivable cases test the amount still due: unpaid when accrec-accreced is
         ' nonzero, paid when it is zero.
-        Select Case TableId
+        Select Case BillType
             Case "未付款单"
                 If Len(tmpStr) > 0 Then tmpStr = tmpStr + " and "
                 tmpStr = tmpStr + "(A.accpay<>0 and (A.accpay-A.accpayed<>0))"

@@ -53,13 +53,13 @@ Public Class frmCompactList
     ''' Without any rights string the form is disposed before any control is filled.
     ''' </summary>
     Private Sub frmCompactList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim ID As New clsLoginChecking
-        RightStr = ID.GetUserRight("emp", True)
+        Dim loginChecking As New clsLoginChecking
+        RightStr = loginChecking.GetUserRight("emp", True)
         If Len(RightStr) = 0 Then
             Me.Dispose()
             Exit Sub
         End If
-        ID = Nothing
+        loginChecking = Nothing
 
         txtPerPage.Items.Add("25")
         txtPerPage.Items.Add("30")
@@ -457,7 +457,7 @@ Public Class frmCompactList
             Return mWhereStr
         End If
 
-        Dim mValueFm As String
+        Dim mDateField As String
         Dim mDateType As String
 
         Dim mLen As Integer
@@ -472,14 +472,14 @@ Public Class frmCompactList
             mWhereStr = mWhereStr & " left(A.deptcode," & mLen & ")='" & mDeptCode.Replace("'", "''") & "'"
         End If
 
-        mValueFm = ""
+        mDateField = ""
         mDateType = txtDateType.Text
         If mDateType = "合同起始期" Then
-            mValueFm = "A.comstart"
+            mDateField = "A.comstart"
         ElseIf mDateType = "合同结束期" Then
-            mValueFm = "A.comstop"
+            mDateField = "A.comstop"
         ElseIf mDateType = "入职日期" Then
-            mValueFm = "A.enterdate"
+            mDateField = "A.enterdate"
         End If
         ' Both dates given gives a BETWEEN on the chosen date column. Only one given gives an open
         ' range. Neither given adds no date filter.
@@ -487,19 +487,19 @@ Public Class frmCompactList
             If Len(mWhereStr) > 0 Then
                 mWhereStr = mWhereStr & " and "
             End If
-            mWhereStr = mWhereStr & "" & mValueFm & " between '" & txtDateFm.Text.Replace("'", "''") & "' and '" & txtDateTo.Text.Replace("'", "''") & "'"
+            mWhereStr = mWhereStr & "" & mDateField & " between '" & txtDateFm.Text.Replace("'", "''") & "' and '" & txtDateTo.Text.Replace("'", "''") & "'"
         Else
             If Len(txtDateFm.Text) > 0 Then
                 If Len(mWhereStr) > 0 Then
                     mWhereStr = mWhereStr & " and "
                 End If
-                mWhereStr = mWhereStr & "" & mValueFm & ">='" & txtDateFm.Text.Replace("'", "''") & "'"
+                mWhereStr = mWhereStr & "" & mDateField & ">='" & txtDateFm.Text.Replace("'", "''") & "'"
             End If
             If Len(txtDateTo.Text) > 0 Then
                 If Len(mWhereStr) > 0 Then
                     mWhereStr = mWhereStr & " and "
                 End If
-                mWhereStr = mWhereStr & "" & mValueFm & "<='" & txtDateTo.Text.Replace("'", "''") & "'"
+                mWhereStr = mWhereStr & "" & mDateField & "<='" & txtDateTo.Text.Replace("'", "''") & "'"
             End If
         End If
 
@@ -1096,9 +1096,9 @@ Public Class frmCompactList
     ''' </summary>
     Private Sub GV_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles GV.CellFormatting
         Dim iCol As Integer = e.ColumnIndex
-        Dim mAmtDotLen As Integer = pub_DotLen
-        Dim mPriceDotLen As Integer = pub_AmtDotLen
-        Dim mQtyDotLen As Integer = pub_PriceDotLen
+        Dim mDotLen As Integer = pub_DotLen
+        Dim mAmtDotLen As Integer = pub_AmtDotLen
+        Dim mPriceDotLen As Integer = pub_PriceDotLen
 
         Try
             Dim mRetValue As String = e.Value & ""
@@ -1110,7 +1110,7 @@ Public Class frmCompactList
                         e.Value = System.Math.Round(e.Value, 0)
                     End If
                     If Microsoft.VisualBasic.Strings.Right(UCase(FieldArr(iCol)), 5) = "LIMIT" Then
-                        e.Value = System.Math.Round(e.Value, mAmtDotLen)
+                        e.Value = System.Math.Round(e.Value, mDotLen)
                     End If
                 End If
             End If

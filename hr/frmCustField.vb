@@ -43,19 +43,19 @@ Public Class frmCustField
         txtBasicSalary5Name.Text = "其他补贴2"
 
         '取出系统默认设置数值
-        Dim strSQL As String
+        Dim tblName As String
         Dim strFlds As String
         Dim strFltr As String
-        Dim ADODB As DataSet
-        Dim ADODB_AS As Assembly
-        Dim ADODBFile As String
-        Dim ADODBType As Type
-        Dim ADODBInstance As Object
-        Dim ADODBMethod As System.Reflection.MethodInfo
+        Dim svcDs As DataSet
+        Dim svcAssembly As Assembly
+        Dim svcFile As String
+        Dim svcType As Type
+        Dim svc As Object
+        Dim svcMethod As System.Reflection.MethodInfo
         Dim args() As Object
-        Dim blnError As Boolean
+        Dim isLoaded As Boolean
 
-        strSQL = "dftvalue"
+        tblName = "dftvalue"
         ' These names must match both the Item lookups below and the columns built in btnOK_Click.
         ' A name missing from the returned table makes Item throw, which the Catch reports after
         ' the earlier boxes have already been filled.
@@ -69,101 +69,101 @@ Public Class frmCustField
         GetCustomerFieldValue = False
         ' Creating the DataSet here means the Dispose after the Try always has an object, even
         ' when Invoke throws before a result is assigned.
-        ADODB = New DataSet
+        svcDs = New DataSet
         '加载服务组件
-        ADODBFile = pub_DllPath & "searchservice.dll"
-        ADODB_AS = Assembly.LoadFrom(ADODBFile)
+        svcFile = pub_DllPath & "searchservice.dll"
+        svcAssembly = Assembly.LoadFrom(svcFile)
         ' The type is looked up by its full name with no namespace. If it is not found, GetType
         ' returns Nothing and CreateInstance then throws.
-        ADODBType = ADODB_AS.GetType("SearchData")
-        ADODBInstance = Activator.CreateInstance(ADODBType)
+        svcType = svcAssembly.GetType("SearchData")
+        svc = Activator.CreateInstance(svcType)
         ' GetMethod by name alone throws AmbiguousMatchException if the service declares overloads
         ' of this method.
-        ADODBMethod = ADODBType.GetMethod("GetSQLDataSet")
+        svcMethod = svcType.GetMethod("GetSQLDataSet")
         ' Arguments are positional, so their count and order must match the service method's
         ' parameters, or Invoke throws TargetParameterCountException or ArgumentException.
-        args = New Object() {pub_UserName, pub_Password, strSQL, strFlds, strFltr}
+        args = New Object() {pub_UserName, pub_Password, tblName, strFlds, strFltr}
         Try
             '取出系统默认设置数值
-            ADODB = ADODBMethod.Invoke(ADODBInstance, args)
-            blnError = True
+            svcDs = svcMethod.Invoke(svc, args)
+            isLoaded = True
             ' Only the first row is read; any further rows are ignored.
-            If ADODB.Tables(0).Rows.Count > 0 Then
+            If svcDs.Tables(0).Rows.Count > 0 Then
                 ' A null column comes back as DBNull, whose ToString is an empty string, so a
                 ' stored null blanks the box instead of keeping the built-in name.
-                txtCust_a.Text = ADODB.Tables(0).Rows(0).Item("cust_a").ToString
-                txtCust_b.Text = ADODB.Tables(0).Rows(0).Item("cust_b").ToString
-                txtCust_c.Text = ADODB.Tables(0).Rows(0).Item("cust_c").ToString
-                txtCust_d.Text = ADODB.Tables(0).Rows(0).Item("cust_d").ToString
-                txtCust_e.Text = ADODB.Tables(0).Rows(0).Item("cust_e").ToString
-                txtCust_f.Text = ADODB.Tables(0).Rows(0).Item("cust_f").ToString
-                txtCust_g.Text = ADODB.Tables(0).Rows(0).Item("cust_g").ToString
-                txtCust_h.Text = ADODB.Tables(0).Rows(0).Item("cust_h").ToString
-                txtCust_i.Text = ADODB.Tables(0).Rows(0).Item("cust_i").ToString
-                txtLeave_a.Text = ADODB.Tables(0).Rows(0).Item("leave_a").ToString
-                txtLeave_b.Text = ADODB.Tables(0).Rows(0).Item("leave_b").ToString
-                txtLeave_c.Text = ADODB.Tables(0).Rows(0).Item("leave_c").ToString
-                txtLeave_d.Text = ADODB.Tables(0).Rows(0).Item("leave_d").ToString
-                txtLeave_e.Text = ADODB.Tables(0).Rows(0).Item("leave_e").ToString
-                txtLeave_f.Text = ADODB.Tables(0).Rows(0).Item("leave_f").ToString
-                txtLeave_g.Text = ADODB.Tables(0).Rows(0).Item("leave_g").ToString
-                txtLeave_h.Text = ADODB.Tables(0).Rows(0).Item("leave_h").ToString
-                txtLeave_i.Text = ADODB.Tables(0).Rows(0).Item("leave_i").ToString
-                txtSubAdd_a.Text = ADODB.Tables(0).Rows(0).Item("subadd_a").ToString
-                txtSubAdd_b.Text = ADODB.Tables(0).Rows(0).Item("subadd_b").ToString
-                txtSubAdd_c.Text = ADODB.Tables(0).Rows(0).Item("subadd_c").ToString
-                txtSubAdd_d.Text = ADODB.Tables(0).Rows(0).Item("subadd_d").ToString
-                txtSubAdd_e.Text = ADODB.Tables(0).Rows(0).Item("subadd_e").ToString
-                txtSubAdd_f.Text = ADODB.Tables(0).Rows(0).Item("subadd_f").ToString
-                txtSubAdd_g.Text = ADODB.Tables(0).Rows(0).Item("subadd_g").ToString
-                txtSubAdd_h.Text = ADODB.Tables(0).Rows(0).Item("subadd_h").ToString
-                txtSubAdd_i.Text = ADODB.Tables(0).Rows(0).Item("subadd_i").ToString
-                txtIssue_a.Text = ADODB.Tables(0).Rows(0).Item("issue_a").ToString
-                txtIssue_b.Text = ADODB.Tables(0).Rows(0).Item("issue_b").ToString
-                txtIssue_c.Text = ADODB.Tables(0).Rows(0).Item("issue_c").ToString
-                txtIssue_d.Text = ADODB.Tables(0).Rows(0).Item("issue_d").ToString
-                txtIssue_e.Text = ADODB.Tables(0).Rows(0).Item("issue_e").ToString
-                txtIssue_f.Text = ADODB.Tables(0).Rows(0).Item("issue_f").ToString
-                txtIssue_g.Text = ADODB.Tables(0).Rows(0).Item("issue_g").ToString
-                txtIssue_h.Text = ADODB.Tables(0).Rows(0).Item("issue_h").ToString
-                txtIssue_i.Text = ADODB.Tables(0).Rows(0).Item("issue_i").ToString
+                txtCust_a.Text = svcDs.Tables(0).Rows(0).Item("cust_a").ToString
+                txtCust_b.Text = svcDs.Tables(0).Rows(0).Item("cust_b").ToString
+                txtCust_c.Text = svcDs.Tables(0).Rows(0).Item("cust_c").ToString
+                txtCust_d.Text = svcDs.Tables(0).Rows(0).Item("cust_d").ToString
+                txtCust_e.Text = svcDs.Tables(0).Rows(0).Item("cust_e").ToString
+                txtCust_f.Text = svcDs.Tables(0).Rows(0).Item("cust_f").ToString
+                txtCust_g.Text = svcDs.Tables(0).Rows(0).Item("cust_g").ToString
+                txtCust_h.Text = svcDs.Tables(0).Rows(0).Item("cust_h").ToString
+                txtCust_i.Text = svcDs.Tables(0).Rows(0).Item("cust_i").ToString
+                txtLeave_a.Text = svcDs.Tables(0).Rows(0).Item("leave_a").ToString
+                txtLeave_b.Text = svcDs.Tables(0).Rows(0).Item("leave_b").ToString
+                txtLeave_c.Text = svcDs.Tables(0).Rows(0).Item("leave_c").ToString
+                txtLeave_d.Text = svcDs.Tables(0).Rows(0).Item("leave_d").ToString
+                txtLeave_e.Text = svcDs.Tables(0).Rows(0).Item("leave_e").ToString
+                txtLeave_f.Text = svcDs.Tables(0).Rows(0).Item("leave_f").ToString
+                txtLeave_g.Text = svcDs.Tables(0).Rows(0).Item("leave_g").ToString
+                txtLeave_h.Text = svcDs.Tables(0).Rows(0).Item("leave_h").ToString
+                txtLeave_i.Text = svcDs.Tables(0).Rows(0).Item("leave_i").ToString
+                txtSubAdd_a.Text = svcDs.Tables(0).Rows(0).Item("subadd_a").ToString
+                txtSubAdd_b.Text = svcDs.Tables(0).Rows(0).Item("subadd_b").ToString
+                txtSubAdd_c.Text = svcDs.Tables(0).Rows(0).Item("subadd_c").ToString
+                txtSubAdd_d.Text = svcDs.Tables(0).Rows(0).Item("subadd_d").ToString
+                txtSubAdd_e.Text = svcDs.Tables(0).Rows(0).Item("subadd_e").ToString
+                txtSubAdd_f.Text = svcDs.Tables(0).Rows(0).Item("subadd_f").ToString
+                txtSubAdd_g.Text = svcDs.Tables(0).Rows(0).Item("subadd_g").ToString
+                txtSubAdd_h.Text = svcDs.Tables(0).Rows(0).Item("subadd_h").ToString
+                txtSubAdd_i.Text = svcDs.Tables(0).Rows(0).Item("subadd_i").ToString
+                txtIssue_a.Text = svcDs.Tables(0).Rows(0).Item("issue_a").ToString
+                txtIssue_b.Text = svcDs.Tables(0).Rows(0).Item("issue_b").ToString
+                txtIssue_c.Text = svcDs.Tables(0).Rows(0).Item("issue_c").ToString
+                txtIssue_d.Text = svcDs.Tables(0).Rows(0).Item("issue_d").ToString
+                txtIssue_e.Text = svcDs.Tables(0).Rows(0).Item("issue_e").ToString
+                txtIssue_f.Text = svcDs.Tables(0).Rows(0).Item("issue_f").ToString
+                txtIssue_g.Text = svcDs.Tables(0).Rows(0).Item("issue_g").ToString
+                txtIssue_h.Text = svcDs.Tables(0).Rows(0).Item("issue_h").ToString
+                txtIssue_i.Text = svcDs.Tables(0).Rows(0).Item("issue_i").ToString
 
-                txtCard1Name.Text = ADODB.Tables(0).Rows(0).Item("card1name").ToString
-                txtCard2Name.Text = ADODB.Tables(0).Rows(0).Item("card2name").ToString
-                txtCard3Name.Text = ADODB.Tables(0).Rows(0).Item("card3name").ToString
-                txtCard4Name.Text = ADODB.Tables(0).Rows(0).Item("card4name").ToString
-                txtCard5Name.Text = ADODB.Tables(0).Rows(0).Item("card5name").ToString
-                txtCard6Name.Text = ADODB.Tables(0).Rows(0).Item("card6name").ToString
-                txtBasicSalary1Name.Text = ADODB.Tables(0).Rows(0).Item("basicsalary1name").ToString
-                txtBasicSalary2Name.Text = ADODB.Tables(0).Rows(0).Item("basicsalary2name").ToString
-                txtBasicSalary3Name.Text = ADODB.Tables(0).Rows(0).Item("basicsalary3name").ToString
-                txtBasicSalary4Name.Text = ADODB.Tables(0).Rows(0).Item("basicsalary4name").ToString
-                txtBasicSalary5Name.Text = ADODB.Tables(0).Rows(0).Item("basicsalary5name").ToString
+                txtCard1Name.Text = svcDs.Tables(0).Rows(0).Item("card1name").ToString
+                txtCard2Name.Text = svcDs.Tables(0).Rows(0).Item("card2name").ToString
+                txtCard3Name.Text = svcDs.Tables(0).Rows(0).Item("card3name").ToString
+                txtCard4Name.Text = svcDs.Tables(0).Rows(0).Item("card4name").ToString
+                txtCard5Name.Text = svcDs.Tables(0).Rows(0).Item("card5name").ToString
+                txtCard6Name.Text = svcDs.Tables(0).Rows(0).Item("card6name").ToString
+                txtBasicSalary1Name.Text = svcDs.Tables(0).Rows(0).Item("basicsalary1name").ToString
+                txtBasicSalary2Name.Text = svcDs.Tables(0).Rows(0).Item("basicsalary2name").ToString
+                txtBasicSalary3Name.Text = svcDs.Tables(0).Rows(0).Item("basicsalary3name").ToString
+                txtBasicSalary4Name.Text = svcDs.Tables(0).Rows(0).Item("basicsalary4name").ToString
+                txtBasicSalary5Name.Text = svcDs.Tables(0).Rows(0).Item("basicsalary5name").ToString
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
-        ADODB.Dispose()
-        ADODB = Nothing
+        svcDs.Dispose()
+        svcDs = Nothing
     End Function
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Dim tblName As String
         Dim errString As String
 
-        Dim ADODB As DataSet
-        Dim ADODB_AS As Assembly
-        Dim ADODBFile As String
-        Dim ADODBType As Type
-        Dim ADODBInstance As Object
-        Dim ADODBMethod As System.Reflection.MethodInfo
+        Dim svcDs As DataSet
+        Dim svcAssembly As Assembly
+        Dim svcFile As String
+        Dim svcType As Type
+        Dim svc As Object
+        Dim svcMethod As System.Reflection.MethodInfo
         Dim args() As Object
         Dim dt As DataTable, dr As DataRow, dc As DataColumn
 
         '用于返回的数据集
-        ADODB = New DataSet()
+        svcDs = New DataSet()
 
-        dt = ADODB.Tables.Add("customerfield")
+        dt = svcDs.Tables.Add("customerfield")
 
         dc = New DataColumn("cust_a", Type.GetType("System.String"))
         dt.Columns.Add(dc)
@@ -300,17 +300,17 @@ Public Class frmCustField
         '设置操作表
         tblName = "customerfield"
 
-        ADODBFile = pub_DllPath & "updateservice.dll"
-        ADODB_AS = Assembly.LoadFrom(ADODBFile)
-        ADODBType = ADODB_AS.GetType("UpdateData")
-        ADODBInstance = Activator.CreateInstance(ADODBType)
-        ADODBMethod = ADODBType.GetMethod("UpdateRecords")
+        svcFile = pub_DllPath & "updateservice.dll"
+        svcAssembly = Assembly.LoadFrom(svcFile)
+        svcType = svcAssembly.GetType("UpdateData")
+        svc = Activator.CreateInstance(svcType)
+        svcMethod = svcType.GetMethod("UpdateRecords")
         ' The same positional rule as the search call applies: count and order must match the
         ' parameters of UpdateRecords.
-        args = New Object() {pub_UserName, pub_Password, tblName, ADODB}
+        args = New Object() {pub_UserName, pub_Password, tblName, svcDs}
         Try
             '设置保存操作数值
-            errString = ADODBMethod.Invoke(ADODBInstance, args)
+            errString = svcMethod.Invoke(svc, args)
             ' Only the exact string "OK" counts as success; any other returned text is shown to
             ' the user as is.
             If errString = "OK" Then
@@ -325,8 +325,8 @@ Public Class frmCustField
         ' Disposal comes after the Try, so it runs whether the save succeeded, returned an error
         ' text or threw.
         dt.Dispose()
-        ADODB.Dispose()
-        ADODB = Nothing
+        svcDs.Dispose()
+        svcDs = Nothing
 
     End Sub
 

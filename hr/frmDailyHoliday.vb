@@ -138,8 +138,8 @@ Public Class frmDailyHoliday
                 mReturn = False
                 MsgBox(strMsg, MsgBoxStyle.Information, "信息提示")
             End If
-        Catch type As Exception
-            MsgBox(type.ToString, MsgBoxStyle.Question, "信息提示")
+        Catch ex As Exception
+            MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
         myTable.Dispose()
         myDataSet.Dispose()
@@ -184,8 +184,8 @@ Public Class frmDailyHoliday
                     MsgBox(strMsg, MsgBoxStyle.Information, "信息提示")
                 End If
             End If
-        Catch type As Exception
-            MsgBox(type.ToString)
+        Catch ex As Exception
+            MsgBox(ex.ToString)
         End Try
     End Sub
 

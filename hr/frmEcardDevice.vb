@@ -264,11 +264,11 @@ Public Class frmEcardDevice
             ' The search service is loaded by reflection from pub_DllPath. The type name, method
             ' name and the order of args must match that assembly exactly.
             Dim oDll As Assembly = System.Reflection.Assembly.LoadFrom(FilePath)
-            Dim odllName As Type = oDll.GetType("SearchData")
-            Dim instance As Object = Activator.CreateInstance(odllName)
-            Dim odllMothed As MethodInfo = odllName.GetMethod("GetCustomerSQLDsWithCustWhereDs")
+            Dim oType As Type = oDll.GetType("SearchData")
+            Dim instance As Object = Activator.CreateInstance(oType)
+            Dim oMethod As MethodInfo = oType.GetMethod("GetCustomerSQLDsWithCustWhereDs")
             Dim args() As Object = {pub_UserName, pub_Password, Tables, Fields, Condition, WhereDs}
-            CustDs = CType(odllMothed.Invoke(instance, args), DataSet)
+            CustDs = CType(oMethod.Invoke(instance, args), DataSet)
             rowCount = CustDs.Tables(0).Rows.Count
             i = 0
             If rowCount > 0 Then

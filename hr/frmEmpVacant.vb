@@ -754,8 +754,8 @@ Public Class frmEmpVacant
     End Sub
 
     Private Sub m_help_AboutJXC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_help_AboutHr.Click
-        Dim CMguide As New frmAboutHR
-        CMguide.Show()
+        Dim aboutForm As New frmAboutHR
+        aboutForm.Show()
     End Sub
 
 

@@ -409,7 +409,7 @@ Public Class frmInvCost
         CurrentSeqId = ""
         ReadyChangeColumns = False  '未准备好修改列的值
 
-        Dim strtbName As String, strField As String '定义表名称，多表之间进行逗号分隔
+        Dim strtbName As String, strOrderKey As String '定义表名称，多表之间进行逗号分隔
         Dim strFilter As String '定义过滤字符串
         Dim RsTemp As DataSet '声明局部Dataset变量，用于存放流动数据集。
 
@@ -417,7 +417,7 @@ Public Class frmInvCost
         '连接表
         strtbName = "invcost as A,inventory as B,invtype as C"
         strFilter = GetWhereStr() '获取过滤查询单头的查询条件
-        strField = "C.code,A.itemno"
+        strOrderKey = "C.code,A.itemno"
 
         RsTemp = New DataSet() '实例化DataSet对象  
 
@@ -427,7 +427,7 @@ Public Class frmInvCost
             tmpClsDs.m_whereStr = strFilter
             tmpClsDs.m_whereDs = CustWhereDs
             tmpClsDs.m_ViewSQLStr = ViewSQLStr
-            tmpClsDs.m_orderKey = strField
+            tmpClsDs.m_orderKey = strOrderKey
             tmpClsDs.m_Page = mPage.ToString '页号
             tmpClsDs.m_PageSize = mPageSize.ToString  '页大小
             tmpClsDs.m_ThreadId = ThreadId
@@ -513,7 +513,7 @@ Public Class frmInvCost
     '成本计算
     Private Sub AssignPageCost()
         Try
-            Dim ColCnt As Integer = GV.RowCount, i As Integer = 0
+            Dim RowCnt As Integer = GV.RowCount, i As Integer = 0
             Dim Price, Onhand, Cost As Double
             Dim DotLen As Integer, PriceDotLen As Integer, AmtDotLen As Integer
 
@@ -529,8 +529,8 @@ Public Class frmInvCost
             ' sent.
             GV.Columns(CostColIdx).ReadOnly = False
 
-            If ColCnt > 0 Then
-                For i = 0 To ColCnt - 1
+            If RowCnt > 0 Then
+                For i = 0 To RowCnt - 1
                     Price = Val(GV.Rows(i).Cells(PriceColIdx).Value & "")
                     Onhand = Val(GV.Rows(i).Cells(OnhandColIdx).Value & "")
                     ' For example, price 12.5 with stock 4 gives 50, rounded to the amount
@@ -1052,13 +1052,13 @@ Public Class frmInvCost
 
             ExportAddress = pub_tmpValue
 
-            Dim strtbName As String, strField As String '定义表名称，多表之间进行逗号分隔
+            Dim strtbName As String, strOrderKey As String '定义表名称，多表之间进行逗号分隔
             Dim strFilter As String '定义过滤字符串
 
 
             '连接表
             strtbName = "invcost as A,inventory as B,invtype as C"
-            strField = "B.typecode,A.itemno"
+            strOrderKey = "B.typecode,A.itemno"
             '查询条件
             strFilter = GetWhereStr() '获取过滤查询单头的查询条件对应包含的产品编号的sequence
             Try
@@ -1068,7 +1068,7 @@ Public Class frmInvCost
                 tmpClsDs.m_SQLStr = ViewSQLStr
                 tmpClsDs.m_groupKey = ""
 
-                tmpClsDs.m_orderKey = strField
+                tmpClsDs.m_orderKey = strOrderKey
                 tmpClsDs.m_filename = ExportAddress
                 tmpClsDs.m_ThreadId = ThreadId
                 tmpClsDs.m_ExportDs = New DataSet

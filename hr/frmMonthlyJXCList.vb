@@ -393,7 +393,7 @@ Public Class frmMonthlyJXCList
         Dim common As New clsCommon
         ItemDtThreadId = common.ReleaseThreadLine(ItemDtThreadId)
         Dim tbNameStr As String
-        Dim SQLStr As String
+        Dim OrderStr As String
         Dim whereStr As String
         Dim ThreadId As String = common.GetEmptyThreadLine
         If Len(ThreadId) = 0 Then
@@ -412,7 +412,7 @@ Public Class frmMonthlyJXCList
         whereStr = GetWhereStr()
         ' The grid order is period, then category code from the active tree, then item number.
         ' Printing and export use the same order.
-        SQLStr = "A.period," & InvTypeStr & ",A.itemno"
+        OrderStr = "A.period," & InvTypeStr & ",A.itemno"
         Dim ds As New DataSet
         Try
             Dim clsPageDs As New clsProcessPageSizeDataSet
@@ -420,7 +420,7 @@ Public Class frmMonthlyJXCList
             clsPageDs.m_whereStr = whereStr
             clsPageDs.m_whereDs = CustWhereDs
             clsPageDs.m_ViewSQLStr = ViewSQLStr
-            clsPageDs.m_orderKey = SQLStr
+            clsPageDs.m_orderKey = OrderStr
             clsPageDs.m_Page = mPage.ToString
             clsPageDs.m_PageSize = mPageSize.ToString
             clsPageDs.m_ThreadId = ThreadId
@@ -1013,8 +1013,8 @@ Public Class frmMonthlyJXCList
     End Sub
 
     Private Sub m_help_AboutJXC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_help_AboutJXC.Click
-        Dim ChildObj As New frmAboutHR
-        ChildObj.Show()
+        Dim aboutForm As New frmAboutHR
+        aboutForm.Show()
     End Sub
 
     Private Sub m_help_OnlineHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_help_OnlineHelp.Click

@@ -1306,16 +1306,16 @@ Public Class frmMonthlyOnhandList
         ' Held False until the save finishes, so resizing during a save does not start another.
         ReadyChangeColumns = False
 
-        Dim myThread As clsProcessGridViewColumns = New clsProcessGridViewColumns
-        myThread.set_m_ViewName = txtCustView.Text
-        myThread.set_m_ViewTable = "monthlyacc"
-        myThread.set_m_GridView = GV
-        myThread.set_m_UserId = mUserId
-        myThread.set_m_Password = mPassword
+        Dim gvColumns As clsProcessGridViewColumns = New clsProcessGridViewColumns
+        gvColumns.set_m_ViewName = txtCustView.Text
+        gvColumns.set_m_ViewTable = "monthlyacc"
+        gvColumns.set_m_GridView = GV
+        gvColumns.set_m_UserId = mUserId
+        gvColumns.set_m_Password = mPassword
 
-        Dim thdUpdateBillSum As New System.Threading.Thread(AddressOf myThread.SetColumnsSequence)
-        AddHandler myThread.ProcessComplete_GridviewColumns, AddressOf ProcessCompleteGridviewColumns
-        thdUpdateBillSum.Start()
+        Dim thdColumns As New System.Threading.Thread(AddressOf gvColumns.SetColumnsSequence)
+        AddHandler gvColumns.ProcessComplete_GridviewColumns, AddressOf ProcessCompleteGridviewColumns
+        thdColumns.Start()
     End Sub
 
     Private Sub ProcessCompleteGridviewColumns(ByVal ReturnStr As String)

@@ -66,11 +66,11 @@ Public Class frmMonthlySumProcess
         p.m_ds = ds
         p.m_ThreadId = NewThreadId
 
-        Dim th_SuppInfo As System.Threading.Thread
-        th_SuppInfo = New System.Threading.Thread(AddressOf p.MonthlyAccProcess)
+        Dim th_MonthlyAcc As System.Threading.Thread
+        th_MonthlyAcc = New System.Threading.Thread(AddressOf p.MonthlyAccProcess)
         ProcessThreadId = NewThreadId
         Me.btnOK.Enabled = False
-        th_SuppInfo.Start()
+        th_MonthlyAcc.Start()
         Timer1.Enabled = True
 
         AddHandler p.GetDataComplete_MonthlyAccProcess, AddressOf ProcessComplete

@@ -574,8 +574,8 @@ Public Class frmSalaryEdit
     '更改工资记录的所属部门
     Private Sub SwitchDept(ByVal mSeqId As String, ByVal mDeptCode As String)
         Dim args() As Object
-        Dim dlgdll As Assembly
-        Dim asm As Type, dlg As Object, m As MethodInfo
+        Dim asm As Assembly
+        Dim t As Type, dlg As Object, m As MethodInfo
         Dim FieldName As String, FieldValue As String
         Dim ds As DataSet, dt As DataTable, dc As DataColumn, dr As DataRow
         Dim IDName As String, TBName As String
@@ -604,10 +604,10 @@ Public Class frmSalaryEdit
             dt.Rows.Add(dr)
 
             '通过反射运行接口程序
-            dlgdll = Assembly.LoadFrom(pub_DllPath & "updateservice.dll")
-            asm = dlgdll.GetType("UpdateData")
-            dlg = Activator.CreateInstance(asm)
-            m = asm.GetMethod("UpdateGridValueById")
+            asm = Assembly.LoadFrom(pub_DllPath & "updateservice.dll")
+            t = asm.GetType("UpdateData")
+            dlg = Activator.CreateInstance(t)
+            m = t.GetMethod("UpdateGridValueById")
             args = New Object() {pub_UserName, pub_Password, TBName, ds}
             RtnStr = m.Invoke(dlg, args)
             If Mid(RtnStr, 1, 2) <> "OK" Then
@@ -622,8 +622,8 @@ Public Class frmSalaryEdit
     '更改员工的在职/离职状态
     Private Sub SwitchRetire(ByVal mSeqId As String, ByVal mRetire As Integer)
         Dim args() As Object
-        Dim dlgdll As Assembly
-        Dim asm As Type, dlg As Object, m As MethodInfo
+        Dim asm As Assembly
+        Dim t As Type, dlg As Object, m As MethodInfo
         Dim FieldName As String, FieldValue As String
         Dim ds As DataSet, dt As DataTable, dc As DataColumn, dr As DataRow
         Dim IDName As String, TBName As String
@@ -652,10 +652,10 @@ Public Class frmSalaryEdit
             dt.Rows.Add(dr)
 
             '通过反射运行接口程序
-            dlgdll = Assembly.LoadFrom(pub_DllPath & "updateservice.dll")
-            asm = dlgdll.GetType("UpdateData")
-            dlg = Activator.CreateInstance(asm)
-            m = asm.GetMethod("UpdateGridValueById")
+            asm = Assembly.LoadFrom(pub_DllPath & "updateservice.dll")
+            t = asm.GetType("UpdateData")
+            dlg = Activator.CreateInstance(t)
+            m = t.GetMethod("UpdateGridValueById")
             args = New Object() {pub_UserName, pub_Password, TBName, ds}
             RtnStr = m.Invoke(dlg, args)
             If Mid(RtnStr, 1, 2) <> "OK" Then
@@ -724,13 +724,13 @@ Public Class frmSalaryEdit
                     Exit Sub
                 End If
                 Dim args() As Object
-                Dim dlgdll As Assembly
-                Dim asm As Type, dlg As Object, m As MethodInfo
+                Dim asm As Assembly
+                Dim t As Type, dlg As Object, m As MethodInfo
                 Dim RtnStr As String, TBName As String = "salary"
-                dlgdll = Assembly.LoadFrom(pub_DllPath & "deleteservice.dll")
-                asm = dlgdll.GetType("DeleteData")
-                dlg = Activator.CreateInstance(asm)
-                m = asm.GetMethod("DeleteRecords")
+                asm = Assembly.LoadFrom(pub_DllPath & "deleteservice.dll")
+                t = asm.GetType("DeleteData")
+                dlg = Activator.CreateInstance(t)
+                m = t.GetMethod("DeleteRecords")
                 args = New Object() {pub_UserName, pub_Password, TBName, CurrentSeqId}
                 RtnStr = m.Invoke(dlg, args)
                 If RtnStr = "OK" Then

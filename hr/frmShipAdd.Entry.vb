@@ -43,7 +43,7 @@ Partial Public Class frmShipAdd
         Dim unitqty As Int32
 
         Dim dlen As Int32
-        Dim almlen As Int32
+        Dim amtlen As Int32
         Dim pricedlen As Int32
 
         Dim costprice As Double
@@ -61,7 +61,7 @@ Partial Public Class frmShipAdd
             ' The decimal places for quantity, amount and price come from shared settings, and
             ' every rounding below uses them.
             dlen = pub_DotLen
-            almlen = pub_AmtDotLen
+            amtlen = pub_AmtDotLen
             pricedlen = pub_PriceDotLen
 
             '1.查询库存材料表
@@ -241,8 +241,8 @@ Partial Public Class frmShipAdd
 
                 ' Discount is a percentage with 100 meaning no discount; e.g. qty 3, price 10,
                 ' discount 90 gives 27, and a purchase price of 6 gives a profit of 27 - 18 = 9.
-                mAmount = Math.Round(mQty * mPrice * mDiscount / 100, almlen)
-                Gain = Math.Round(mAmount - mQty * mPurprice, almlen)
+                mAmount = Math.Round(mQty * mPrice * mDiscount / 100, amtlen)
+                Gain = Math.Round(mAmount - mQty * mPurprice, amtlen)
 
                 GV.Rows(mRowIndex).Cells(AmountColIdx).Value = mAmount
                 GV.Rows(mRowIndex).Cells(GainColIdx).Value = Gain

@@ -83,9 +83,9 @@ Partial Public Class frmShipAdd
         ' A row with no item yet (Mono adds one when the new row is entered) has nothing to look up.
         If isChangedGV And Len(GV.Rows(CurrentRowIndex).Cells(ItemColIdx).Value & "") > 0 Then
             isChangedGV = False
-            Dim prjNo As String
-            prjNo = GV.Rows(CurrentRowIndex).Cells(ItemColIdx).Value.ToString
-            DealGVChange(CurrentRowIndex, CurrentColIndex, prjNo, 0, "", 0, 0, "")
+            Dim itemNo As String
+            itemNo = GV.Rows(CurrentRowIndex).Cells(ItemColIdx).Value.ToString
+            DealGVChange(CurrentRowIndex, CurrentColIndex, itemNo, 0, "", 0, 0, "")
             SumAmount()
         End If
     End Sub

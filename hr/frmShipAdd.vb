@@ -212,11 +212,11 @@ Partial Public Class frmShipAdd
         Dim tbNameStr As String
         Dim IDName As String
         Dim SQLStr As String
-        Dim FilterStr As String
+        Dim OrderKey As String
 
         tbNameStr = "ship as A,client as E"
         IDName = "A.seqid"
-        FilterStr = "A.seqid"
+        OrderKey = "A.seqid"
         Dim whereStr As String = GetHeaderWhereStr()
 
         SQLStr = "A.seqid,A.shipno,A.shipdate,A.delidate,A.compactno,A.invoice,A.code,A.shortname,A.tel, A.recloc,A.strid,A.carno,A.paymode,A.coin,A.rate,A.remk,A.totqty,A.totamount,A.disamount, A.totgain,A.approve,A.appuser,A.reapprove,A.reappuser "
@@ -227,7 +227,7 @@ Partial Public Class frmShipAdd
                 .m_tbNameStr = tbNameStr
                 .m_IDName = IDName
                 .m_whereStr = whereStr
-                .m_orderKey = FilterStr
+                .m_orderKey = OrderKey
                 .m_SQLStr = SQLStr
                 .m_ThreadId = mThreadId
 
@@ -569,13 +569,13 @@ Partial Public Class frmShipAdd
         Dim IDName As String
         Dim SQLStr As String
         Dim FilterStr As String = ""
-        Dim FilterKey As String
+        Dim OrderKey As String
         Dim appendKey As String
         Dim appendTitle As String
 
         tbNameStr = "ship_s as A,inventory as B"
         IDName = "A.itemnoid"
-        FilterKey = "A.seq asc"
+        OrderKey = "A.seq asc"
 
         If Len(mSeqId) > 0 Then
             FilterStr = "A.seqid = '" & Replace(mSeqId, "'", "''") & "'"
@@ -606,7 +606,7 @@ Partial Public Class frmShipAdd
                 .m_tbNameStr = tbNameStr
                 .m_IDName = IDName
                 .m_whereStr = FilterStr
-                .m_orderKey = FilterKey
+                .m_orderKey = OrderKey
                 .m_SQLStr = SQLStr
                 .m_ThreadId = mThreadId
 

@@ -313,11 +313,9 @@ Partial Public Class frmShipSummaryList
         End Try
     End Sub
     Private Sub GV_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles GV.CellFormatting
-        Dim j As Integer, rowNum As Integer, tmp As String, count As Integer
+        Dim j As Integer, qtyDotLen As Integer, tmp As String, amtDotLen As Integer
         j = e.ColumnIndex
-        ' rowNum holds the quantity decimal places and count holds the amount decimal places,
-        ' despite their names.
-        rowNum = pub_DotLen : count = pub_AmtDotLen : Dim tmpPriceLen As Integer 'count 'DotLen小数位数
+        qtyDotLen = pub_DotLen : amtDotLen = pub_AmtDotLen : Dim tmpPriceLen As Integer 'amtDotLen 'DotLen小数位数
         tmpPriceLen = pub_PriceDotLen
         Try
             tmp = e.Value & ""
@@ -330,19 +328,19 @@ Partial Public Class frmShipSummaryList
                     ' Names ending in REJQTY also end in QTY, so both checks match those columns.
                     ' Both round to the same pub_DotLen places, so the result is the same.
                     If Strings.Right(UCase(FieldArr(j)), 3) = "QTY" Then
-                        e.Value = Math.Round(e.Value, rowNum)
+                        e.Value = Math.Round(e.Value, qtyDotLen)
                     End If
                     If Strings.Right(UCase(FieldArr(j)), 6) = "REJQTY" Then
-                        e.Value = Math.Round(e.Value, rowNum)
+                        e.Value = Math.Round(e.Value, qtyDotLen)
                     End If
                     If Strings.Right(UCase(FieldArr(j)), 6) = "AMOUNT" Then
-                        e.Value = Math.Round(e.Value, count)
+                        e.Value = Math.Round(e.Value, amtDotLen)
                     End If
                     ' Profit columns need the cost right in IsInvCost. Without it, any non-zero
                     ' numeric value is replaced by "***" instead of being rounded.
                     If Strings.Right(UCase(FieldArr(j)), 4) = "GAIN" Then
                         If IsInvCost Then
-                            e.Value = Math.Round(e.Value, count)
+                            e.Value = Math.Round(e.Value, amtDotLen)
                         Else
                             e.Value = "***"
                         End If

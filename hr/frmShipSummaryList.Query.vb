@@ -137,7 +137,7 @@ Partial Public Class frmShipSummaryList
         PageCountThreadId = clsB.ReleaseThreadLine(PageCountThreadId)
         Dim ThreadId As String
 
-        Dim groupSQLStr, tbNameStr, fieldsStr As String
+        Dim orderKeyStr, tbNameStr, fieldsStr As String
         Dim ds As New DataSet
         ThreadId = clsB.GetEmptyThreadLine()
 
@@ -154,7 +154,7 @@ Partial Public Class frmShipSummaryList
         fieldsStr = "top 1 row_number() over(order by " & mGroupKey & ") as totrec"
         Dim whereStr As String = GetWhereStr()
 
-        groupSQLStr = mIDKey + " desc"
+        orderKeyStr = mIDKey + " desc"
         Try
             Dim clsComm = New clsCommonDataSet
             clsComm.m_tbNameStr = tbNameStr
@@ -162,7 +162,7 @@ Partial Public Class frmShipSummaryList
             clsComm.m_whereDs = CustWhereDs
             clsComm.m_SQLStr = fieldsStr
             clsComm.m_groupKey = mGroupKey
-            clsComm.m_orderKey = groupSQLStr
+            clsComm.m_orderKey = orderKeyStr
             clsComm.m_ThreadId = ThreadId
             Dim NewThread As Threading.Thread = New Threading.Thread(AddressOf clsComm.ProcessGetGroupSQLDatasetWithCustWhereDs)
             PageCountThreadId = ThreadId
@@ -205,12 +205,12 @@ Partial Public Class frmShipSummaryList
         lblTotPage.Text = ""
         lblTotRec.Text = ""
         If mTotRec > 0 Then
-            Dim yearIp As Integer
-            yearIp = Fix(mTotRec / mPageSize)
-            If mTotRec / mPageSize > yearIp Then
-                yearIp += 1
+            Dim pageCnt As Integer
+            pageCnt = Fix(mTotRec / mPageSize)
+            If mTotRec / mPageSize > pageCnt Then
+                pageCnt += 1
             End If
-            mPageCount = yearIp
+            mPageCount = pageCnt
         End If
         Call GetPageStatus()
 

@@ -201,7 +201,7 @@ Public Class frmTrainList
     Private Sub GetPageCount()
 
         Dim tbNameStr As String
-        Dim KeyCol As String
+        Dim ColNameStr As String
         Dim whereStr As String
 
         Dim DllPath As String
@@ -214,7 +214,7 @@ Public Class frmTrainList
 
         Try
             tbNameStr = "emp_train as A"
-            KeyCol = "count(*) as totrec"
+            ColNameStr = "count(*) as totrec"
             whereStr = GetWhereStr()
 
             DllPath = pub_DllPath & "searchservice.dll"
@@ -227,7 +227,7 @@ Public Class frmTrainList
             args(0) = mUserId
             args(1) = mPassword
             args(2) = tbNameStr
-            args(3) = KeyCol
+            args(3) = ColNameStr
             args(4) = whereStr
             args(5) = CustWhereDs
             mDs = New DataSet
@@ -1002,8 +1002,8 @@ Public Class frmTrainList
     End Sub
 
     Private Sub m_help_AboutJXC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_help_AboutHr.Click
-        Dim fp As New frmAboutHR
-        fp.Show()
+        Dim aboutForm As New frmAboutHR
+        aboutForm.Show()
     End Sub
 
     Private Sub m_help_OnlineHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_help_OnlineHelp.Click
