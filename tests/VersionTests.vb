@@ -42,10 +42,14 @@ Public Class VersionTests
     Directory.Delete(dir, True)
   End Sub
 
-  ''' <summary>The X id of the window of this name on the test run's display (xwininfo).</summary>
+  ''' <summary>The X id of the shown window of this name on the test run's display: a window of that name
+  ''' that an earlier test hid in this process, or one not yet mapped, takes no keys.</summary>
   Private Function WindowId(ByVal name As String, ByRef id As String) As Boolean
-    id = Regex.Match(XRun("xwininfo", "-name " & name), "Window id: (0x[0-9a-f]+)").Groups(1).Value
-    Return id <> ""
+    For Each m As Match In Regex.Matches(XRun("xwininfo", "-root -tree"), "(0x[0-9a-f]+) """ & name & """")
+      id = m.Groups(1).Value
+      If XRun("xwininfo", "-id " & id).Contains("IsViewable") Then Return True
+    Next
+    Return False
   End Function
 
   Private Function XRun(ByVal exe As String, ByVal args As String) As String
