@@ -202,7 +202,7 @@ Public Class clsCommonDataSet
 
         Try
             Dim MobjClass As Type
-            Dim MobjType As Object
+            Dim MobjInstance As Object
             Dim MobjMethodInfo As MethodInfo
             '参数列表
             Dim MobjCivils() As Object
@@ -210,14 +210,14 @@ Public Class clsCommonDataSet
             ' pub_DllPath is joined to the file name with no separator added, so it must end with
             ' one. The library is loaded by path on every call.
             Dim assemName As String = pub_DllPath & "searchservice.dll"
-            Dim MassemName As Assembly = Assembly.LoadFrom(assemName)
+            Dim Massembly As Assembly = Assembly.LoadFrom(assemName)
             ' GetType needs the exact type name as the library declares it. If that name is not
             ' found, it returns Nothing and CreateInstance throws, which the Catch below turns
             ' into a message box.
-            MobjClass = MassemName.GetType("SearchData")
+            MobjClass = Massembly.GetType("SearchData")
 
             'Create the instance object of the class above.
-            MobjType = Activator.CreateInstance(MobjClass)
+            MobjInstance = Activator.CreateInstance(MobjClass)
             ' GetMethod throws AmbiguousMatchException if the service overloads this name.
             MobjMethodInfo = MobjClass.GetMethod("GetSQLDataSet")
             ' The array must match the service method's parameter count and order exactly. Invoke
@@ -227,7 +227,7 @@ Public Class clsCommonDataSet
             ' Option Strict Off lets the Object result be cast to DataSet here, and any other
             ' return type raises InvalidCastException. Exceptions thrown inside the service arrive
             ' wrapped in TargetInvocationException, and ex.ToString includes the inner one.
-            resultds = MobjMethodInfo.Invoke(MobjType, MobjCivils)
+            resultds = MobjMethodInfo.Invoke(MobjInstance, MobjCivils)
         Catch ex As Exception
             ' On any failure the caller receives the empty DataSet created above, not an
             ' exception.
@@ -246,20 +246,20 @@ Public Class clsCommonDataSet
 
         Try
             Dim MobjClass As Type
-            Dim MobjType As Object
+            Dim MobjInstance As Object
             Dim MobjMethodInfo As MethodInfo
             '参数列表
             Dim MobjCivils() As Object
 
             Dim assemName As String = pub_DllPath & "searchservice.dll"
-            Dim MassemName As Assembly = Assembly.LoadFrom(assemName)
-            MobjClass = MassemName.GetType("SearchData")
+            Dim Massembly As Assembly = Assembly.LoadFrom(assemName)
+            MobjClass = Massembly.GetType("SearchData")
 
             'Create the instance object of the class above.
-            MobjType = Activator.CreateInstance(MobjClass)
+            MobjInstance = Activator.CreateInstance(MobjClass)
             MobjMethodInfo = MobjClass.GetMethod("GetSQLDataSetByOrderKey")
             MobjCivils = New Object() {MuserId, MPassword, tbName, SQLStr, WhereStr, OrderKey}
-            resultds = MobjMethodInfo.Invoke(MobjType, MobjCivils)
+            resultds = MobjMethodInfo.Invoke(MobjInstance, MobjCivils)
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -276,21 +276,21 @@ Public Class clsCommonDataSet
         '数据集
         Try
             Dim MobjClass As Type
-            Dim MobjType As Object
+            Dim MobjInstance As Object
             Dim MobjMethodInfo As MethodInfo
             '参数列表
             Dim MobjCivils() As Object
             Dim assemName As String = pub_DllPath & "viewservice.dll"
-            Dim MassemName As Assembly = Assembly.LoadFrom(assemName)
-            MobjClass = MassemName.GetType("ViewData")
+            Dim Massembly As Assembly = Assembly.LoadFrom(assemName)
+            MobjClass = Massembly.GetType("ViewData")
 
             'Create the instance object of the class above.
-            MobjType = Activator.CreateInstance(MobjClass)
+            MobjInstance = Activator.CreateInstance(MobjClass)
             MobjMethodInfo = MobjClass.GetMethod("GetCommonWithIDNameDataSet")
             ' This service takes SQLStr last, unlike the searchservice calls where it follows
             ' tbName.
             MobjCivils = New Object() {MuserId, MPassword, tbName, IDName, WhereStr, OrderKey, SQLStr}
-            resultds = MobjMethodInfo.Invoke(MobjType, MobjCivils)
+            resultds = MobjMethodInfo.Invoke(MobjInstance, MobjCivils)
         Catch ex As Exception
             ' On failure the caller always gets an empty, non-null DataSet.
             resultds = New DataSet
@@ -308,19 +308,19 @@ Public Class clsCommonDataSet
         '数据集
         Try
             Dim MobjClass As Type
-            Dim MobjType As Object
+            Dim MobjInstance As Object
             Dim MobjMethodInfo As MethodInfo
             '参数列表
             Dim MobjCivils() As Object
             Dim assemName As String = pub_DllPath & "searchservice.dll"
-            Dim MassemName As Assembly = Assembly.LoadFrom(assemName)
-            MobjClass = MassemName.GetType("SearchData")
+            Dim Massembly As Assembly = Assembly.LoadFrom(assemName)
+            MobjClass = Massembly.GetType("SearchData")
 
             'Create the instance object of the class above.
-            MobjType = Activator.CreateInstance(MobjClass)
+            MobjInstance = Activator.CreateInstance(MobjClass)
             MobjMethodInfo = MobjClass.GetMethod("GetCustomerSQLDsWithCustWhereDs")
             MobjCivils = New Object() {MuserId, MPassword, tbName, SQLStr, WhereStr, CustWhereDs}
-            resultds = MobjMethodInfo.Invoke(MobjType, MobjCivils)
+            resultds = MobjMethodInfo.Invoke(MobjInstance, MobjCivils)
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -336,21 +336,21 @@ Public Class clsCommonDataSet
         '数据集
         Try
             Dim MobjClass As Type
-            Dim MobjType As Object
+            Dim MobjInstance As Object
             Dim MobjMethodInfo As MethodInfo
             '参数列表
             Dim MobjCivils() As Object
             Dim assemName As String = pub_DllPath & "searchservice.dll"
-            Dim MassemName As Assembly = Assembly.LoadFrom(assemName)
-            MobjClass = MassemName.GetType("SearchData")
+            Dim Massembly As Assembly = Assembly.LoadFrom(assemName)
+            MobjClass = Massembly.GetType("SearchData")
 
             'Create the instance object of the class above.
-            MobjType = Activator.CreateInstance(MobjClass)
+            MobjInstance = Activator.CreateInstance(MobjClass)
             MobjMethodInfo = MobjClass.GetMethod("GetCustomerGroupSQLDsWithCustWhereDs")
             ' GroupKey comes before OrderKey. Both are strings, so swapping them would not be
             ' caught by Invoke.
             MobjCivils = New Object() {MuserId, MPassword, tbName, SQLStr, WhereStr, CustWhereDs, GroupKey, OrderKey}
-            resultds = MobjMethodInfo.Invoke(MobjType, MobjCivils)
+            resultds = MobjMethodInfo.Invoke(MobjInstance, MobjCivils)
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try

@@ -89,23 +89,23 @@ Public Class clsCommonServiceDataSet
         Dim mDS As New DataSet
         Try
             Dim MobjClass As Type
-            Dim MobjType As Object
+            Dim MobjInstance As Object
             Dim MobjMethodInfo As MethodInfo
             Dim MobjResult As Long
             '参数列表
             Dim MobjCivils() As Object
 
             Dim assemName As String = pub_DllPath & "webjxc_service.dll"
-            Dim MassemName As Assembly = Assembly.LoadFrom(assemName)
-            MobjClass = MassemName.GetType("webjxc_service")
+            Dim Massembly As Assembly = Assembly.LoadFrom(assemName)
+            MobjClass = Massembly.GetType("webjxc_service")
 
             'Create the instance object of the class above.
-            MobjType = Activator.CreateInstance(MobjClass)
+            MobjInstance = Activator.CreateInstance(MobjClass)
             MobjMethodInfo = MobjClass.GetMethod("GetCustomerTotalPageSize")
             ' Only the table and the filter are sent, so the order key and SQL text have no effect
             ' on the count.
             MobjCivils = New Object() {Muserid, MPassword, mTbname, mWhereStr}
-            MobjResult = MobjMethodInfo.Invoke(MobjType, MobjCivils)
+            MobjResult = MobjMethodInfo.Invoke(MobjInstance, MobjCivils)
             mPageSize = MobjResult
             ' ThreadStr is not reset before the call, so a failed run leaves the previous value in
             ' the slot. If the service call itself fails, the failure event reports 0.
@@ -137,23 +137,23 @@ Public Class clsCommonServiceDataSet
             ThreadDs(mThreadId) = New DataSet
 
             Dim MobjClass As Type
-            Dim MobjType As Object
+            Dim MobjInstance As Object
             Dim MobjMethodInfo As MethodInfo
             Dim MobjResult As DataSet
             '参数列表
             Dim MobjCivils() As Object
 
             Dim assemName As String = pub_DllPath & "webjxc_service.dll"
-            Dim MassemName As Assembly = Assembly.LoadFrom(assemName)
-            MobjClass = MassemName.GetType("webjxc_service")
+            Dim Massembly As Assembly = Assembly.LoadFrom(assemName)
+            MobjClass = Massembly.GetType("webjxc_service")
 
             'Create the instance object of the class above.
-            MobjType = Activator.CreateInstance(MobjClass)
+            MobjInstance = Activator.CreateInstance(MobjClass)
             MobjMethodInfo = MobjClass.GetMethod("GetCustomerDataSetByPage")
             ' Here the SQL text comes before the table name. Page and page size are sent back as
             ' strings, so 3 and 50 become "3" and "50".
             MobjCivils = New Object() {Muserid, MPassword, mSQLStr, mTbname, mWhereStr, mOrderKey, mPage.ToString(), mPageSize.ToString()}
-            MobjResult = MobjMethodInfo.Invoke(MobjType, MobjCivils)
+            MobjResult = MobjMethodInfo.Invoke(MobjInstance, MobjCivils)
             mDS = MobjResult
             '获取完客户数据集，传递到主线程
             ThreadDs(mThreadId) = New DataSet
@@ -200,19 +200,19 @@ Public Class clsCommonServiceDataSet
 
         Try
             Dim MobjClass As Type
-            Dim MobjType As Object
+            Dim MobjInstance As Object
             Dim MobjMethodInfo As MethodInfo
             '参数列表
             Dim MobjCivils() As Object
             Dim assemName As String = pub_DllPath & "webjxc_service.dll"
-            Dim MassemName As Assembly = Assembly.LoadFrom(assemName)
-            MobjClass = MassemName.GetType("webjxc_service")
+            Dim Massembly As Assembly = Assembly.LoadFrom(assemName)
+            MobjClass = Massembly.GetType("webjxc_service")
 
             'Create the instance object of the class above.
-            MobjType = Activator.CreateInstance(MobjClass)
+            MobjInstance = Activator.CreateInstance(MobjClass)
             MobjMethodInfo = MobjClass.GetMethod("GetCustomerDataSet")
             MobjCivils = New Object() {MuserId, MPassword, tbName, SQLStr, WhereStr, OrderKey}
-            resultds = MobjMethodInfo.Invoke(MobjType, MobjCivils)
+            resultds = MobjMethodInfo.Invoke(MobjInstance, MobjCivils)
         Catch ex As Exception
             ' Failures are shown in a message box and swallowed, so ProcessGetCommonDataset still
             ' raises "OK" with an empty DataSet.
