@@ -133,22 +133,22 @@ Public Class frmAccClientList
             ReDim AlignArr(15)
             ' Values are DataGridViewContentAlignment: 16 middle-left, 32 middle-center, 64
             ' middle-right.
-            AlignArr(0) = 16
-            AlignArr(1) = 32
-            AlignArr(2) = 32
-            AlignArr(3) = 32
-            AlignArr(4) = 16
-            AlignArr(5) = 16
-            AlignArr(6) = 16
-            AlignArr(7) = 64
-            AlignArr(8) = 64
-            AlignArr(9) = 64
-            AlignArr(10) = 64
-            AlignArr(11) = 64
-            AlignArr(12) = 64
-            AlignArr(13) = 64
-            AlignArr(14) = 32
-            AlignArr(15) = 16
+            AlignArr(0) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(1) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(2) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(3) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(4) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(5) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(6) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(7) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(8) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(9) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(10) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(11) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(12) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(13) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(14) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(15) = DataGridViewContentAlignment.MiddleLeft
 
             ReDim WidthArr(15)
             ' Width 0 for the seqid column, which DealGridList also hides.
@@ -1205,7 +1205,7 @@ Public Class frmAccClientList
             WidthArr(0) = 50
             WidthArr(1) = 30
             WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
-            AlignArr(1) = 32
+            AlignArr(1) = DataGridViewContentAlignment.MiddleCenter
             For i = 3 To orilen
                 FieldArr(i) = pub_tmpFieldArr(i)
                 WidthArr(i) = pub_tmpWidthArr(i)

@@ -134,21 +134,19 @@ Public Class frmBasicSalaryEdit
             ' wrong column.
             SalTypeColIdx = 11
             ReDim AlignArr(12)
-            ' DataGridViewContentAlignment values: 16 is MiddleLeft, 64 is MiddleRight for
-            ' amounts, and 32 is MiddleCenter.
-            AlignArr(0) = 16
-            AlignArr(1) = 16
-            AlignArr(2) = 16
-            AlignArr(3) = 16
-            AlignArr(4) = 16
-            AlignArr(5) = 64
-            AlignArr(6) = 64
-            AlignArr(7) = 64
-            AlignArr(8) = 64
-            AlignArr(9) = 64
-            AlignArr(10) = 64
-            AlignArr(11) = 32
-            AlignArr(12) = 32
+            AlignArr(0) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(1) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(2) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(3) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(4) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(5) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(6) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(7) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(8) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(9) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(10) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(11) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(12) = DataGridViewContentAlignment.MiddleCenter
 
             ReDim WidthArr(12)
             ' The hidden seqid column gets the least width a grid column takes (5).

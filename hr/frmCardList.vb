@@ -103,15 +103,15 @@ Public Class frmCardList
             FieldArr(8) = "A.idatetime"
 
             ReDim AlignArr(8)
-            AlignArr(0) = 16      'DataGridViewContentAlignment.MiddleLeft
-            AlignArr(1) = 32      'DataGridViewContentAlignment.MiddleCenter
-            AlignArr(2) = 16      'DataGridViewContentAlignment.MiddleLeft
-            AlignArr(3) = 16      'DataGridViewContentAlignment.MiddleLeft
-            AlignArr(4) = 16      'DataGridViewContentAlignment.MiddleLeft
-            AlignArr(5) = 16
-            AlignArr(6) = 16      'DataGridViewContentAlignment.MiddleLeft
-            AlignArr(7) = 32
-            AlignArr(8) = 16      'DataGridViewContentAlignment.MiddleLeft
+            AlignArr(0) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(1) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(2) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(3) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(4) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(5) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(6) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(7) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(8) = DataGridViewContentAlignment.MiddleLeft
 
             ReDim WidthArr(8)
             WidthArr(0) = 5
@@ -1133,7 +1133,7 @@ Public Class frmCardList
             WidthArr(0) = 50
             WidthArr(1) = 30
             WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
-            AlignArr(1) = 32
+            AlignArr(1) = DataGridViewContentAlignment.MiddleCenter
             For I = 3 To J
                 FieldArr(I) = pub_tmpFieldArr(I)
                 WidthArr(I) = pub_tmpWidthArr(I)

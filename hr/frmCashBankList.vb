@@ -99,10 +99,8 @@ Public Class frmCashBankList
             FieldArr(7) = "A.createdate" : FieldArr(8) = "A.baseamount" : FieldArr(9) = "A.amount"
             SeqidColIdx = 0
             ReDim AlignArr(9)
-            ' These values are DataGridViewContentAlignment values: 16 is MiddleLeft, 32 is
-            ' MiddleCenter and 64 is MiddleRight. The amount columns are right aligned.
-            AlignArr(0) = 16 : AlignArr(1) = 32 : AlignArr(2) = 32 : AlignArr(3) = 16 : AlignArr(4) = 16
-            AlignArr(5) = 16 : AlignArr(6) = 16 : AlignArr(7) = 16 : AlignArr(8) = 64 : AlignArr(9) = 64
+            AlignArr(0) = DataGridViewContentAlignment.MiddleLeft : AlignArr(1) = DataGridViewContentAlignment.MiddleCenter : AlignArr(2) = DataGridViewContentAlignment.MiddleCenter : AlignArr(3) = DataGridViewContentAlignment.MiddleLeft : AlignArr(4) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(5) = DataGridViewContentAlignment.MiddleLeft : AlignArr(6) = DataGridViewContentAlignment.MiddleLeft : AlignArr(7) = DataGridViewContentAlignment.MiddleLeft : AlignArr(8) = DataGridViewContentAlignment.MiddleRight : AlignArr(9) = DataGridViewContentAlignment.MiddleRight
             ReDim WidthArr(9)
             ' Width 0 for seqid matches DealGridList hiding column 0. The seqid is still read from
             ' it by GV_CellEnter through SeqidColIdx.
@@ -1046,7 +1044,7 @@ Public Class frmCashBankList
             Dim tmpLen As Integer = pub_tmpWidthArr.Length - 1
             ReDim FieldArr(tmpLen) : ReDim WidthArr(tmpLen) : ReDim AlignArr(tmpLen)
             Dim i As Integer = 0
-            WidthArr(0) = 50 : WidthArr(1) = 30 : AlignArr(1) = 32 : WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
+            WidthArr(0) = 50 : WidthArr(1) = 30 : AlignArr(1) = DataGridViewContentAlignment.MiddleCenter : WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
             For i = 3 To tmpLen
                 FieldArr(i) = pub_tmpFieldArr(i)
                 WidthArr(i) = pub_tmpWidthArr(i)

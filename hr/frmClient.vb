@@ -65,17 +65,17 @@ Public Class frmClient
             ViewSQLStr = "A.code as '客户编号', A.shortname as '客户名称', A.coname as '公司名称', A.address as '地址', " & _
                                   "A.contact as '联系人', A.tel as '联系电话', A.phone as '手机', A.faxno as '传真', B.area as '区域'"
             ReDim AlignArr(10)
-            AlignArr(0) = 16
-            AlignArr(1) = 16
-            AlignArr(2) = 16
-            AlignArr(3) = 16
-            AlignArr(4) = 16
-            AlignArr(5) = 16
-            AlignArr(6) = 16
-            AlignArr(7) = 16
-            AlignArr(8) = 16
-            AlignArr(9) = 16
-            AlignArr(10) = 16
+            AlignArr(0) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(1) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(2) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(3) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(4) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(5) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(6) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(7) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(8) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(9) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(10) = DataGridViewContentAlignment.MiddleLeft
 
             ReDim WidthArr(14)
             WidthArr(0) = 5 'SeqId
@@ -699,7 +699,7 @@ Public Class frmClient
             WidthArr(0) = 50
             WidthArr(1) = 30
             WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
-            AlignArr(1) = 32
+            AlignArr(1) = DataGridViewContentAlignment.MiddleCenter
             For iCount = 3 To iarrlen
                 WidthArr(iCount) = pub_tmpWidthArr(iCount)
                 AlignArr(iCount) = pub_tmpAlignArr(iCount)

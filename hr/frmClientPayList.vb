@@ -105,19 +105,19 @@ Public Class frmClientPayList
             '显示对齐初始化
             '设置列对齐用,16--靠左 32--居中 64--靠右
             ReDim AlignArr(12)
-            AlignArr(0) = 16
-            AlignArr(1) = 32
-            AlignArr(2) = 32
-            AlignArr(3) = 32
-            AlignArr(4) = 16
-            AlignArr(5) = 16
-            AlignArr(6) = 16
-            AlignArr(7) = 64
-            AlignArr(8) = 64
-            AlignArr(9) = 64
-            AlignArr(10) = 64
-            AlignArr(11) = 32
-            AlignArr(12) = 16
+            AlignArr(0) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(1) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(2) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(3) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(4) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(5) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(6) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(7) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(8) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(9) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(10) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(11) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(12) = DataGridViewContentAlignment.MiddleLeft
             '列宽度初始化
             ReDim WidthArr(12)
             WidthArr(0) = 5
@@ -986,7 +986,7 @@ Public Class frmClientPayList
             WidthArr(0) = 50
             WidthArr(1) = 30
             WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
-            AlignArr(1) = 32
+            AlignArr(1) = DataGridViewContentAlignment.MiddleCenter
             For m = 3 To myMaxId
                 FieldArr(m) = pub_tmpFieldArr(m)
                 WidthArr(m) = pub_tmpWidthArr(m)

@@ -110,20 +110,20 @@ Public Class frmClientPaymentList
             CodeColIdx = 8
             ShortNameColIdx = 9
             ReDim AlignArr(13)
-            AlignArr(0) = 16
-            AlignArr(1) = 32
-            AlignArr(2) = 32
-            AlignArr(3) = 16
-            AlignArr(4) = 16
-            AlignArr(5) = 64
-            AlignArr(6) = 64
-            AlignArr(7) = 64
-            AlignArr(8) = 16
-            AlignArr(9) = 16
-            AlignArr(10) = 16
-            AlignArr(11) = 16
-            AlignArr(12) = 16
-            AlignArr(13) = 16
+            AlignArr(0) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(1) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(2) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(3) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(4) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(5) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(6) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(7) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(8) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(9) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(10) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(11) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(12) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(13) = DataGridViewContentAlignment.MiddleLeft
 
             ReDim WidthArr(13)
             WidthArr(0) = 5
@@ -1134,7 +1134,7 @@ Public Class frmClientPaymentList
             WidthArr(0) = 50
             WidthArr(1) = 30
             WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
-            AlignArr(1) = 32
+            AlignArr(1) = DataGridViewContentAlignment.MiddleCenter
             For I = 3 To UBnd
                 FieldArr(I) = pub_tmpFieldArr(I)
                 WidthArr(I) = pub_tmpWidthArr(I)

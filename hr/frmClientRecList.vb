@@ -119,21 +119,19 @@ Public Class frmClientRecList
             CodeColIdx = 3
             ShortNameColIdx = 4
             ReDim AlignArr(12)
-            ' The values are DataGridViewContentAlignment members: 16 is MiddleLeft, 32
-            ' MiddleCenter, 64 MiddleRight.
-            AlignArr(0) = 16
-            AlignArr(1) = 32
-            AlignArr(2) = 32
-            AlignArr(3) = 32
-            AlignArr(4) = 16
-            AlignArr(5) = 16
-            AlignArr(6) = 16
-            AlignArr(7) = 64
-            AlignArr(8) = 64
-            AlignArr(9) = 64
-            AlignArr(10) = 64
-            AlignArr(11) = 32
-            AlignArr(12) = 16
+            AlignArr(0) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(1) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(2) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(3) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(4) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(5) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(6) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(7) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(8) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(9) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(10) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(11) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(12) = DataGridViewContentAlignment.MiddleLeft
             ReDim WidthArr(12)
             WidthArr(0) = 5
             WidthArr(1) = 40
@@ -1102,7 +1100,7 @@ processFinish:
             Next
             For i = 1 To 1
                 WidthArr(i) = 30
-                AlignArr(i) = 32
+                AlignArr(i) = DataGridViewContentAlignment.MiddleCenter
             Next
             WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
             For i = 3 To iCount

@@ -61,15 +61,13 @@ Public Class frmClientRecListDt
             FieldArr(6) = "B.amount"
 
             ReDim AlignArr(6)
-            ' These are DataGridViewContentAlignment values: 16 MiddleLeft, 32 MiddleCenter, 64
-            ' MiddleRight.
-            AlignArr(0) = 16
-            AlignArr(1) = 32
-            AlignArr(2) = 16
-            AlignArr(3) = 16
-            AlignArr(4) = 64
-            AlignArr(5) = 32
-            AlignArr(6) = 64
+            AlignArr(0) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(1) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(2) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(3) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(4) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(5) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(6) = DataGridViewContentAlignment.MiddleRight
 
             ReDim WidthArr(6)
             WidthArr(0) = 5

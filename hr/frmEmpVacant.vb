@@ -94,24 +94,22 @@ Public Class frmEmpVacant
             FieldArr(15) = "A.address"
 
             ReDim AlignArr(15)
-            ' Values are DataGridViewContentAlignment codes: 16 is MiddleLeft, 32 is MiddleCenter,
-            ' 64 is MiddleRight.
-            AlignArr(0) = 16
-            AlignArr(1) = 16
-            AlignArr(2) = 32
-            AlignArr(3) = 16
-            AlignArr(4) = 16
-            AlignArr(5) = 16
-            AlignArr(6) = 16
-            AlignArr(7) = 16
-            AlignArr(8) = 16
-            AlignArr(9) = 16
-            AlignArr(10) = 16
-            AlignArr(11) = 64
-            AlignArr(12) = 16
-            AlignArr(13) = 16
-            AlignArr(14) = 16
-            AlignArr(15) = 16
+            AlignArr(0) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(1) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(2) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(3) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(4) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(5) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(6) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(7) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(8) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(9) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(10) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(11) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(12) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(13) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(14) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(15) = DataGridViewContentAlignment.MiddleLeft
 
             ReDim WidthArr(15)
             WidthArr(0) = 5
@@ -920,12 +918,12 @@ Public Class frmEmpVacant
             ReDim AlignArr(tmpCount)
             Dim i As Integer = 0
 
-            ' Columns 0 to 2 are fixed whatever the view says. Column 1 is 30 wide and centred
-            ' (32 is MiddleCenter). AlignArr(0) stays Nothing, which CInt turns into 0, NotSet.
+            ' Columns 0 to 2 are fixed whatever the view says. Column 1 is 30 wide and centred.
+            ' AlignArr(0) stays Nothing, which CInt turns into 0, NotSet.
             WidthArr(0) = 50
             WidthArr(1) = 30
             WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
-            AlignArr(1) = 32
+            AlignArr(1) = DataGridViewContentAlignment.MiddleCenter
             For i = 3 To tmpCount
                 WidthArr(i) = pub_tmpWidthArr(i)
                 AlignArr(i) = pub_tmpAlignArr(i)

@@ -117,20 +117,18 @@ Public Class frmInvCost
             CostColIdx = 10
 
             ReDim AlignArr(11)
-            ' Each value is cast to DataGridViewContentAlignment: 16 is MiddleLeft, 32 is
-            ' MiddleCenter and 64 is MiddleRight.
-            AlignArr(0) = 16  '16.左对齐,32.中对齐,64.右对齐
-            AlignArr(1) = 32  
-            AlignArr(2) = 16
-            AlignArr(3) = 16
-            AlignArr(4) = 16
-            AlignArr(5) = 32
-            AlignArr(6) = 64
-            AlignArr(7) = 64
-            AlignArr(8) = 64
-            AlignArr(9) = 64
-            AlignArr(10) = 64
-            AlignArr(11) = 16
+            AlignArr(0) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(1) = DataGridViewContentAlignment.MiddleCenter  
+            AlignArr(2) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(3) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(4) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(5) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(6) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(7) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(8) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(9) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(10) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(11) = DataGridViewContentAlignment.MiddleLeft
 
             ReDim WidthArr(11)
             WidthArr(0) = 5

@@ -159,33 +159,33 @@ Public Class frmMonthlyJXCList
             FieldArr(26) = "C.type"
 
             ReDim AlignArr(26)
-            AlignArr(0) = 16
-            AlignArr(1) = 32
-            AlignArr(2) = 32
-            AlignArr(3) = 16
-            AlignArr(4) = 16
-            AlignArr(5) = 16
-            AlignArr(6) = 16
-            AlignArr(7) = 32
-            AlignArr(8) = 64
-            AlignArr(9) = 64
-            AlignArr(10) = 64
-            AlignArr(11) = 64
-            AlignArr(12) = 64
-            AlignArr(13) = 64
-            AlignArr(14) = 64
-            AlignArr(15) = 64
-            AlignArr(16) = 64
-            AlignArr(17) = 64
-            AlignArr(18) = 64
-            AlignArr(19) = 64
-            AlignArr(20) = 64
-            AlignArr(21) = 64
-            AlignArr(22) = 64
-            AlignArr(23) = 64
-            AlignArr(24) = 64
-            AlignArr(25) = 64
-            AlignArr(26) = 16
+            AlignArr(0) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(1) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(2) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(3) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(4) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(5) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(6) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(7) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(8) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(9) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(10) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(11) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(12) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(13) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(14) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(15) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(16) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(17) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(18) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(19) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(20) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(21) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(22) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(23) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(24) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(25) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(26) = DataGridViewContentAlignment.MiddleLeft
 
             ReDim WidthArr(26)
             ' Width 0 belongs to the hidden key column at index 0.
@@ -1228,7 +1228,7 @@ Public Class frmMonthlyJXCList
             WidthArr(0) = 50 ' width 
             WidthArr(1) = 30 'width
             WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
-            AlignArr(1) = 32 'align
+            AlignArr(1) = DataGridViewContentAlignment.MiddleCenter 'align
             For i = 3 To tmpDim
                 FieldArr(i) = pub_tmpFieldArr(i)
                 WidthArr(i) = pub_tmpWidthArr(i)

@@ -147,28 +147,26 @@ Public Class frmMonthlyOnhandList
 
 
             ReDim AlignArr(19)
-            ' These are DataGridViewContentAlignment values: 16 is MiddleLeft, 32 is MiddleCenter,
-            ' 64 is MiddleRight.
-            AlignArr(0) = 16
-            AlignArr(1) = 32
-            AlignArr(2) = 32
-            AlignArr(3) = 16
-            AlignArr(4) = 16
-            AlignArr(5) = 16
-            AlignArr(6) = 16
-            AlignArr(7) = 32
-            AlignArr(8) = 64
-            AlignArr(9) = 64
-            AlignArr(10) = 64
-            AlignArr(11) = 64
-            AlignArr(12) = 64
-            AlignArr(13) = 64
-            AlignArr(14) = 64
-            AlignArr(15) = 64
-            AlignArr(16) = 64
-            AlignArr(17) = 64
-            AlignArr(18) = 64
-            AlignArr(19) = 16
+            AlignArr(0) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(1) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(2) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(3) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(4) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(5) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(6) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(7) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(8) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(9) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(10) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(11) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(12) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(13) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(14) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(15) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(16) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(17) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(18) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(19) = DataGridViewContentAlignment.MiddleLeft
 
             ReDim WidthArr(19)
             WidthArr(0) = 5
@@ -1270,7 +1268,7 @@ Public Class frmMonthlyOnhandList
                     WidthArr(0) = 50
                 ElseIf i = 1 Then
                     WidthArr(1) = 30
-                    AlignArr(1) = 32
+                    AlignArr(1) = DataGridViewContentAlignment.MiddleCenter
                 End If
             Next
             WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one

@@ -415,7 +415,7 @@ Partial Public Class frmOnHandList
             WidthArr(0) = 50
             WidthArr(1) = 30
             WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
-            AlignArr(1) = 32
+            AlignArr(1) = DataGridViewContentAlignment.MiddleCenter
 
             For i = 3 To Max
                 FieldArr(i) = pub_tmpFieldArr(i)

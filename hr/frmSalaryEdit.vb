@@ -891,7 +891,7 @@ Public Class frmSalaryEdit
             Dim i As Integer = 0
             WidthArr(0) = 50
             WidthArr(1) = 30
-            AlignArr(1) = 32
+            AlignArr(1) = DataGridViewContentAlignment.MiddleCenter
             For i = 1 To MaxArrayIndex
                 FieldArr(i) = pub_tmpFieldArr(i)
                 WidthArr(i) = pub_tmpWidthArr(i)

@@ -131,21 +131,21 @@ Partial Public Class frmShipAdd
             OnhandColIdx = 14
 
             ReDim AlignArr(14)
-            AlignArr(0) = 16
-            AlignArr(1) = 32
-            AlignArr(2) = 16
-            AlignArr(3) = 16
-            AlignArr(4) = 16
-            AlignArr(5) = 64
-            AlignArr(6) = 32
-            AlignArr(7) = 64
-            AlignArr(8) = 64
-            AlignArr(9) = 64
-            AlignArr(10) = 64
-            AlignArr(11) = 64
-            AlignArr(12) = 64
-            AlignArr(13) = 16
-            AlignArr(14) = 64
+            AlignArr(0) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(1) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(2) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(3) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(4) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(5) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(6) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(7) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(8) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(9) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(10) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(11) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(12) = DataGridViewContentAlignment.MiddleRight
+            AlignArr(13) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(14) = DataGridViewContentAlignment.MiddleRight
 
             ReDim WidthArr(14)
             ' The item ID column is hidden (ReSetGVColumnsSize) while it stays in the grid; 5 is the least width Mono takes.

@@ -51,7 +51,7 @@ Partial Public Class frmShipSummaryList
         ReDim AlignArr(n + 6)
         ReDim WidthArr(n + 6)
         FieldArr(0) = "seq"
-        AlignArr(0) = 32
+        AlignArr(0) = DataGridViewContentAlignment.MiddleCenter
         WidthArr(0) = 40
         mGroupKey = ""
         ViewSQLStr = ""
@@ -60,7 +60,7 @@ Partial Public Class frmShipSummaryList
             mGroupKey &= IIf(i > 1, ",", "") & f(0)
             ViewSQLStr &= f(0) & " as '" & f(1) & "',"
             FieldArr(i) = f(0)
-            AlignArr(i) = 16
+            AlignArr(i) = DataGridViewContentAlignment.MiddleLeft
             WidthArr(i) = 100
         Next
         ViewSQLStr &= SumStr
@@ -68,7 +68,7 @@ Partial Public Class frmShipSummaryList
         Dim SumFields() As String = Split("qty,rejqty,amount,actamount,gain,actgain", ",")
         For i As Integer = 0 To 5
             FieldArr(n + 1 + i) = SumFields(i)
-            AlignArr(n + 1 + i) = 64
+            AlignArr(n + 1 + i) = DataGridViewContentAlignment.MiddleRight
             WidthArr(n + 1 + i) = 90
         Next
         mIDKey = Split(mGroupKey, ",")(0)

@@ -132,20 +132,19 @@ Public Class frmTrainList
             FieldArr(10) = "A.appuser"
             '列对齐方式
             ReDim AlignArr(10)
-            ' These are DataGridViewContentAlignment values: 16 is MiddleLeft and 32 is
-            ' MiddleCenter. The three arrays are indexed like the grid columns: 0 is seqid, 1 is
+            ' The three arrays are indexed like the grid columns: 0 is seqid, 1 is
             ' selitem, 2 is seq, and then the fields in ViewSQLStr.
-            AlignArr(0) = 16
-            AlignArr(1) = 16
-            AlignArr(2) = 32
-            AlignArr(3) = 16
-            AlignArr(4) = 16
-            AlignArr(5) = 16
-            AlignArr(6) = 16
-            AlignArr(7) = 16
-            AlignArr(8) = 16
-            AlignArr(9) = 16
-            AlignArr(10) = 16
+            AlignArr(0) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(1) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(2) = DataGridViewContentAlignment.MiddleCenter
+            AlignArr(3) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(4) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(5) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(6) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(7) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(8) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(9) = DataGridViewContentAlignment.MiddleLeft
+            AlignArr(10) = DataGridViewContentAlignment.MiddleLeft
             '列宽度
             ReDim WidthArr(10)
             ' Column 0 is hidden in GetGridList, so its width is never seen.
@@ -1276,7 +1275,7 @@ Public Class frmTrainList
             WidthArr(0) = 50    'seqid
             WidthArr(1) = 30    'selitem
             WidthArr(2) = 5 ' seq: the column's minimum width, which .NET gives it in place of an empty one
-            AlignArr(1) = 32
+            AlignArr(1) = DataGridViewContentAlignment.MiddleCenter
             For i = 3 To mAlignCount
                 WidthArr(i) = pub_tmpWidthArr(i)
                 AlignArr(i) = pub_tmpAlignArr(i)
