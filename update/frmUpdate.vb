@@ -64,7 +64,7 @@ Public Class frmUpdate
     If Len(CopyThreadId) > 0 Then
       ' The changing second shows the update is still active.
       Me.m_status1.Text = pub_tmpValue & "   " & System.DateTime.Now.Second
-    Else
+    ElseIf Len(DeleteThreadId) = 0 AndAlso Not IsFinished Then
       DeleteFiles()
     End If
 
