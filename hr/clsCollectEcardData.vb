@@ -102,19 +102,19 @@ Public Class clsCollectEcardData
                     If Count = 0 Then
                         str3 = "没有数据"
                     Else
-                        ' The batch count is derived from the record total. For Count = 120, 120 \
-                        ' 51 = 2, so ModCount = 3 and blocks 0 to 3 are requested (four requests).
-                        ' For Count = 30, 30 \ 51 = 0, so ModCount = 0 and only block 0 is
+                        ' The batch count is derived from the record total. For Count = 120, 120
+                        ' Mod 51 is not 0, so ModCount = 3 and blocks 0 to 2 are requested (three
+                        ' requests). For Count = 30, ModCount = 1 and only block 0 is
                         ' requested.
-                        If Count \ 51 = 0 Then
+                        If Count Mod 51 = 0 Then
                             ModCount = Count \ 51
                         Else
                             ModCount = Count \ 51 + 1
                         End If
 
                         ' A fresh SDK object is made for every block request. A block whose
-                        ' ErrCode is nonzero adds nothing to str3 and the loop moves on.
-                        For CountTmp = 0 To ModCount
+                        ' ErrCode is nonzero adds that code to str3 and the loop moves on.
+                        For CountTmp = 0 To ModCount - 1
                             Coll = New ECardDerviceSDKMJ.pubOpterDerviceKQ()
                             ResultTmp = Coll.CreateBstrFuncData("50", mvarMacSn, CountTmp)
                             ' Only the port string from its fourth character onward is passed to
@@ -124,9 +124,12 @@ Public Class clsCollectEcardData
                                 If Not tmpModRecordsInfo = "" Then
                                     tmpRecords = Split(Coll.KQGetModRecordRunInfo(tmpModRecordsInfo), " ")
                                     str2 = CollectCardRecords(tmpRecords, mvarMacSn)
+                                    If str2 <> "OK" And str2 <> "采集成功" Then str3 = str3 & str2
                                 Else
                                     str3 = str3 & "设备没有反馈信息"
                                 End If
+                            Else
+                                str3 = str3 & Coll.ErrCode
                             End If
                         Next
                     End If
@@ -138,13 +141,13 @@ Public Class clsCollectEcardData
                     If Count = 0 Then
                         str3 = "没有数据"
                     Else
-                        If Count \ 51 = 0 Then
+                        If Count Mod 51 = 0 Then
                             ModCount = Count \ 51
                         Else
                             ModCount = Count \ 51 + 1
                         End If
 
-                        For CountTmp = 0 To ModCount
+                        For CountTmp = 0 To ModCount - 1
                             Coll = New ECardDerviceSDKMJ.pubOpterDerviceKQ()
                             ResultTmp = Coll.CreateBstrFuncData("50", mvarMacSn, CountTmp)
                             tmpModRecordsInfo = Coll.GetAndSendTcpData(mvarIP, mvarPort, ResultTmp)
@@ -152,10 +155,13 @@ Public Class clsCollectEcardData
                                 If Not tmpModRecordsInfo = "" Then
                                     tmpRecords = Split(Coll.KQGetModRecordRunInfo(tmpModRecordsInfo), " ")
                                     str2 = CollectCardRecords(tmpRecords, mvarMacSn)
+                                    If str2 <> "OK" And str2 <> "采集成功" Then str3 = str3 & str2
                                 Else
                                     str3 = str3 & "设备没有反馈信息"
                                 End If
 
+                            Else
+                                str3 = str3 & Coll.ErrCode
                             End If
                         Next
                     End If
@@ -168,13 +174,13 @@ Public Class clsCollectEcardData
                     If Count = 0 Then
                         str3 = "没有数据"
                     Else
-                        If Count \ 51 = 0 Then
+                        If Count Mod 51 = 0 Then
                             ModCount = Count \ 51
                         Else
                             ModCount = Count \ 51 + 1
                         End If
 
-                        For CountTmp = 0 To ModCount
+                        For CountTmp = 0 To ModCount - 1
                             Coll = New ECardDerviceSDKMJ.pubOpterDerviceKQ()
                             ResultTmp = Coll.CreateBstrFuncData("50", mvarMacSn, CountTmp)
                             tmpModRecordsInfo = Coll.GetAndSendNetData(mvarIP, mvarPort, ResultTmp)
@@ -182,16 +188,19 @@ Public Class clsCollectEcardData
                                 If Not tmpModRecordsInfo = "" Then
                                     tmpRecords = Split(Coll.KQGetModRecordRunInfo(tmpModRecordsInfo), " ")
                                     str2 = CollectCardRecords(tmpRecords, mvarMacSn)
+                                    If str2 <> "OK" And str2 <> "采集成功" Then str3 = str3 & str2
                                 Else
                                     str3 = str3 & "设备没有反馈信息"
                                 End If
+                            Else
+                                str3 = str3 & Coll.ErrCode
                             End If
                         Next
                     End If
             End Select
             ' The event carries str3. It holds "没有数据" when the clock reports no records, and one
             ' "设备没有反馈信息" for each block with an empty reply. It is empty when every block
-            ' answered. The per-block results in str2 are not passed on.
+            ' answered. Nonzero ErrCodes and per-block error text from str2 are appended too.
             RaiseEvent ProcessComplete_Collect(str3, intThreadid)
         Catch ex As Exception
             RaiseEvent ProcessComplete_Collect(ex.ToString, intThreadid)
