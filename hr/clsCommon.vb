@@ -396,7 +396,7 @@ Public Class clsCommon
             rtn = "当前仓位有：" & Math.Round(mOnhandQty, StockDotLen) & " " & mUnit
         End If
         If Len(mOnhandQtys) > 0 Then
-            rtn = "当前仓位有：" & Math.Round(mOnhandQtys, StockDotLen) & " " & mUnits
+            rtn = rtn & "，" & Math.Round(mOnhandQtys, StockDotLen) & " " & mUnits
         End If
         Return rtn
     End Function
