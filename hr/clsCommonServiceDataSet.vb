@@ -214,10 +214,11 @@ Public Class clsCommonServiceDataSet
             MobjCivils = New Object() {MuserId, MPassword, tbName, SQLStr, WhereStr, OrderKey}
             resultds = MobjMethodInfo.Invoke(MobjInstance, MobjCivils)
         Catch ex As Exception
-            ' Failures are shown in a message box and swallowed, so ProcessGetCommonDataset still
-            ' raises "OK" with an empty DataSet.
+            ' Failures are shown in a message box and then rethrown, so ProcessGetCommonDataset
+            ' raises the error text instead of "OK".
             resultds = New DataSet
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
+            Throw
         End Try
         Return resultds
     End Function
