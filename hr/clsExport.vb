@@ -162,76 +162,86 @@ Public Class clsExportDataThread
                         bState = False
                     End If
                 End If
-                '取数据集DataSet
-                ds = GetExportDataSet(userId, password, tbName, WhereStr, WhereDs, WhereDsSubWherestr, SQLStr, GroupKey, OrderKey)
-                ' GetExportDataSet returns an empty DataSet when the service call fails, so zero
-                ' tables means the query failed. Only the first table is checked for rows.
-                If ds.Tables.Count = 0 Then
-                    msg = "返回表信息时出错。"
-                    bState = False
-                ElseIf ds.Tables(0).Rows.Count = 0 Then
-                    msg = "条件范围内找不到记录"
-                    bState = False
+                If bState = True Then
+                    '取数据集DataSet
+                    ds = GetExportDataSet(userId, password, tbName, WhereStr, WhereDs, WhereDsSubWherestr, SQLStr, GroupKey, OrderKey)
+                    ' GetExportDataSet returns an empty DataSet when the service call fails, so zero
+                    ' tables means the query failed. Only the first table is checked for rows.
+                    If ds.Tables.Count = 0 Then
+                        msg = "返回表信息时出错。"
+                        bState = False
+                    ElseIf ds.Tables(0).Rows.Count = 0 Then
+                        msg = "条件范围内找不到记录"
+                        bState = False
+                    End If
                 End If
             End If
             If bState = True Then   '表示可以导出
                 Dim excelApp As New Excel.Application
-                Dim workBook As Excel.Workbook
-                workBook = excelApp.Workbooks.Add
-                Dim sheetNum As Integer = 0
-                Dim dt As DataTable
-                For Each dt In ds.Tables
+                Try
+                    Dim workBook As Excel.Workbook
+                    workBook = excelApp.Workbooks.Add
+                    Dim sheetNum As Integer = 0
+                    Dim dt As DataTable
+                    For Each dt In ds.Tables
 
-                    Dim i, j As Integer
-                    sheetNum += 1
-                    ' VB array bounds are upper bounds. Row 0 holds the column headers and rows
-                    ' 1..Rows.Count hold data. For example, 3 rows and 4 columns give objData(3,
-                    ' 3), a 4 x 4 block.
-                    Dim objData(dt.Rows.Count, dt.Columns.Count - 1) As Object
-                    For j = 0 To dt.Columns.Count - 1
-                        objData(0, j) = dt.Columns(j).ColumnName
-                    Next
-                    For j = 0 To dt.Columns.Count - 1
-                        For i = 0 To dt.Rows.Count - 1
-                            objData(i + 1, j) = dt.Rows(i).ItemArray(j)
-
+                        Dim i, j As Integer
+                        sheetNum += 1
+                        ' VB array bounds are upper bounds. Row 0 holds the column headers and rows
+                        ' 1..Rows.Count hold data. For example, 3 rows and 4 columns give objData(3,
+                        ' 3), a 4 x 4 block.
+                        Dim objData(dt.Rows.Count, dt.Columns.Count - 1) As Object
+                        For j = 0 To dt.Columns.Count - 1
+                            objData(0, j) = dt.Columns(j).ColumnName
                         Next
+                        For j = 0 To dt.Columns.Count - 1
+                            For i = 0 To dt.Rows.Count - 1
+                                objData(i + 1, j) = dt.Rows(i).ItemArray(j)
+
+                            Next
+                        Next
+                        Dim colName As String = String.Empty
+                        ' Turns the last column index into Excel column letters. For example, 5
+                        ' columns give index 4, which is "E". 28 columns give index 27: 27 \ 26 = 1
+                        ' gives "A" and 27 Mod 26 = 1 gives "B", so "AB".
+                        Dim str As String = "ABCDEFGHIJKLMNOPQRSTUVWXYZ"
+                        Dim leng As Integer = str.Length
+                        If dt.Columns.Count > leng Then
+                            colName = str.Substring(((dt.Columns.Count - 1) \ leng) - 1, 1)
+                        End If
+                        colName = colName + str.Substring(((dt.Columns.Count - 1) Mod leng), 1)
+                        ' Each table sheet is inserted before position sheetNum. The tables keep their
+                        ' DataSet order, ahead of the default blank sheets of the new workbook.
+                        Dim workSheet As Excel.Worksheet = workBook.Sheets.Add(workBook.Sheets(sheetNum), Type.Missing, 1)
+                        ' Excel rejects duplicate or invalid sheet names. The exception is then
+                        ' reported through the event.
+                        workSheet.Name = dt.TableName
+                        ' The range must match the objData size exactly: header plus data rows, by
+                        ' column count. For example, 3 rows and 5 columns give "A1:E4".
+                        Dim selectString As String = String.Format("A1:{0}{1}", colName, dt.Rows.Count + 1)
+                        workSheet.Range(selectString).Value2 = objData
+                        workSheet.Rows(1).font.bold = True
+                        workSheet = Nothing
                     Next
-                    Dim colName As String = String.Empty
-                    ' Turns the last column index into Excel column letters. For example, 5
-                    ' columns give index 4, which is "E". 28 columns give index 27: 27 \ 26 = 1
-                    ' gives "A" and 27 Mod 26 = 1 gives "B", so "AB".
-                    Dim str As String = "ABCDEFGHIJKLMNOPQRSTUVWXYZ"
-                    Dim leng As Integer = str.Length
-                    If dt.Columns.Count > leng Then
-                        colName = str.Substring(((dt.Columns.Count - 1) \ leng) - 1, 1)
+                    workBook.SaveAs(FileName, Excel.XlFileFormat.xlWorkbookNormal, , , , , Excel.XlSaveAsAccessMode.xlExclusive)
+                    ' The workbook is already saved under FileName by SaveAs, so closing it writes to
+                    ' that same file.
+                    workBook.Close(True)
+                    workBook = Nothing
+                    ' Quit, then drop every COM reference and force finalization, so the interop
+                    ' wrappers release Excel and its process can exit.
+                    excelApp.Quit()
+                    excelApp = Nothing
+                    System.GC.Collect()
+                    System.GC.WaitForPendingFinalizers()
+                    msg = "记录已成功导出到:" + FileName
+                Catch
+                    If excelApp IsNot Nothing Then
+                        excelApp.DisplayAlerts = False
+                        excelApp.Quit()
                     End If
-                    colName = colName + str.Substring(((dt.Columns.Count - 1) Mod leng), 1)
-                    ' Each table sheet is inserted before position sheetNum. The tables keep their
-                    ' DataSet order, ahead of the default blank sheets of the new workbook.
-                    Dim workSheet As Excel.Worksheet = workBook.Sheets.Add(workBook.Sheets(sheetNum), Type.Missing, 1)
-                    ' Excel rejects duplicate or invalid sheet names. The exception is then
-                    ' reported through the event.
-                    workSheet.Name = dt.TableName
-                    ' The range must match the objData size exactly: header plus data rows, by
-                    ' column count. For example, 3 rows and 5 columns give "A1:E4".
-                    Dim selectString As String = String.Format("A1:{0}{1}", colName, dt.Rows.Count + 1)
-                    workSheet.Range(selectString).Value2 = objData
-                    workSheet.Rows(1).font.bold = True
-                    workSheet = Nothing
-                Next
-                workBook.SaveAs(FileName, Excel.XlFileFormat.xlWorkbookNormal, , , , , Excel.XlSaveAsAccessMode.xlExclusive)
-                ' The workbook is already saved under FileName by SaveAs, so closing it writes to
-                ' that same file.
-                workBook.Close(True)
-                workBook = Nothing
-                ' Quit, then drop every COM reference and force finalization, so the interop
-                ' wrappers release Excel and its process can exit.
-                excelApp.Quit()
-                excelApp = Nothing
-                System.GC.Collect()
-                System.GC.WaitForPendingFinalizers()
-                msg = "记录已成功导出到:" + FileName
+                    Throw
+                End Try
             End If
 
             ' Also reached when bState is False, so the no-data and template messages go out the
@@ -367,7 +377,7 @@ Public Class clsExportServiceDataThread
         Try
             '取数据集DataSet
             ds = GetExportDataSet(userId, password, tbName, WhereStr, SQLStr, OrderKey)
-            ' If the service call failed, ds has no tables and Tables(0) throws. The exception
+            ' If the service call fails, GetExportDataSet throws. The exception
             ' text is then reported through the event.
             If ds.Tables(0).Rows.Count = 0 Then
                 errMsg = "条件范围内找不到记录"
@@ -375,46 +385,54 @@ Public Class clsExportServiceDataThread
             End If
             If bState = True Then   '表示可以导出
                 Dim excelApp As New Excel.Application
-                Dim workBook As Excel.Workbook
-                workBook = excelApp.Workbooks.Add
-                Dim sheetNum As Integer = 0
-                Dim dt As DataTable
-                For Each dt In ds.Tables
+                Try
+                    Dim workBook As Excel.Workbook
+                    workBook = excelApp.Workbooks.Add
+                    Dim sheetNum As Integer = 0
+                    Dim dt As DataTable
+                    For Each dt In ds.Tables
 
-                    Dim i, j As Integer
-                    sheetNum += 1
-                    Dim objData(dt.Rows.Count, dt.Columns.Count - 1) As Object
-                    For j = 0 To dt.Columns.Count - 1
-                        objData(0, j) = dt.Columns(j).ColumnName
-                    Next
-                    For j = 0 To dt.Columns.Count - 1
-                        For i = 0 To dt.Rows.Count - 1
-                            objData(i + 1, j) = dt.Rows(i).ItemArray(j)
-
+                        Dim i, j As Integer
+                        sheetNum += 1
+                        Dim objData(dt.Rows.Count, dt.Columns.Count - 1) As Object
+                        For j = 0 To dt.Columns.Count - 1
+                            objData(0, j) = dt.Columns(j).ColumnName
                         Next
+                        For j = 0 To dt.Columns.Count - 1
+                            For i = 0 To dt.Rows.Count - 1
+                                objData(i + 1, j) = dt.Rows(i).ItemArray(j)
+
+                            Next
+                        Next
+                        Dim colName As String = String.Empty
+                        Dim str As String = "ABCDEFGHIJKLMNOPQRSTUVWXYZ"
+                        Dim leng As Integer = str.Length
+                        If dt.Columns.Count > leng Then
+                            colName = str.Substring(((dt.Columns.Count - 1) \ leng) - 1, 1)
+                        End If
+                        colName = colName + str.Substring(((dt.Columns.Count - 1) Mod leng), 1)
+                        Dim workSheet As Excel.Worksheet = workBook.Sheets.Add(workBook.Sheets(sheetNum), Type.Missing, 1)
+                        workSheet.Name = dt.TableName
+                        Dim selectString As String = String.Format("A1:{0}{1}", colName, dt.Rows.Count + 1)
+                        workSheet.Range(selectString).Value2 = objData
+                        workSheet.Rows(1).font.bold = True
+                        workSheet = Nothing
                     Next
-                    Dim colName As String = String.Empty
-                    Dim str As String = "ABCDEFGHIJKLMNOPQRSTUVWXYZ"
-                    Dim leng As Integer = str.Length
-                    If dt.Columns.Count > leng Then
-                        colName = str.Substring(((dt.Columns.Count - 1) \ leng) - 1, 1)
+                    workBook.SaveAs(FileName, Excel.XlFileFormat.xlWorkbookNormal, , , , , Excel.XlSaveAsAccessMode.xlExclusive)
+                    workBook.Close(True)
+                    workBook = Nothing
+                    excelApp.Quit()
+                    excelApp = Nothing
+                    System.GC.Collect()
+                    System.GC.WaitForPendingFinalizers()
+                    errMsg = "记录已成功导出到:" + FileName
+                Catch
+                    If excelApp IsNot Nothing Then
+                        excelApp.DisplayAlerts = False
+                        excelApp.Quit()
                     End If
-                    colName = colName + str.Substring(((dt.Columns.Count - 1) Mod leng), 1)
-                    Dim workSheet As Excel.Worksheet = workBook.Sheets.Add(workBook.Sheets(sheetNum), Type.Missing, 1)
-                    workSheet.Name = dt.TableName
-                    Dim selectString As String = String.Format("A1:{0}{1}", colName, dt.Rows.Count + 1)
-                    workSheet.Range(selectString).Value2 = objData
-                    workSheet.Rows(1).font.bold = True
-                    workSheet = Nothing
-                Next
-                workBook.SaveAs(FileName, Excel.XlFileFormat.xlWorkbookNormal, , , , , Excel.XlSaveAsAccessMode.xlExclusive)
-                workBook.Close(True)
-                workBook = Nothing
-                excelApp.Quit()
-                excelApp = Nothing
-                System.GC.Collect()
-                System.GC.WaitForPendingFinalizers()
-                errMsg = "记录已成功导出到:" + FileName
+                    Throw
+                End Try
             End If
 
             RaiseEvent ProcessComplete_ExportData(errMsg, threadid)
@@ -426,21 +444,16 @@ Public Class clsExportServiceDataThread
     Public Function GetExportDataSet(ByVal userId As String, ByVal Password As String, ByVal tbName As String, ByVal WhereStr As String _
                                     , ByVal SQLStr As String, ByVal OrderKey As String) As DataSet
         Dim ds As New DataSet
-        Try
-
-            Dim dllpath1 As String
-            dllpath1 = pub_DllPath + "webjxc_service.dll"
-            Dim dllAss1 As System.Reflection.Assembly = System.Reflection.Assembly.LoadFrom(dllpath1)
-            Dim typ1 As Type = dllAss1.GetType("webjxc_service")
-            Dim o1 As Object = Activator.CreateInstance(typ1)
-            Dim m1 As System.Reflection.MethodInfo = typ1.GetMethod("GetCustomerDataSet")
-            ' SQLStr comes before WhereStr here, unlike this function's own parameters. That order
-            ' follows the service method.
-            Dim args1() As Object = {userId, Password, tbName, SQLStr, WhereStr, OrderKey}
-            ds = m1.Invoke(o1, args1)
-        Catch ex As Exception
-            MsgBox(ex.ToString())
-        End Try
+        Dim dllpath1 As String
+        dllpath1 = pub_DllPath + "webjxc_service.dll"
+        Dim dllAss1 As System.Reflection.Assembly = System.Reflection.Assembly.LoadFrom(dllpath1)
+        Dim typ1 As Type = dllAss1.GetType("webjxc_service")
+        Dim o1 As Object = Activator.CreateInstance(typ1)
+        Dim m1 As System.Reflection.MethodInfo = typ1.GetMethod("GetCustomerDataSet")
+        ' SQLStr comes before WhereStr here, unlike this function's own parameters. That order
+        ' follows the service method.
+        Dim args1() As Object = {userId, Password, tbName, SQLStr, WhereStr, OrderKey}
+        ds = m1.Invoke(o1, args1)
         Return ds
     End Function
 End Class

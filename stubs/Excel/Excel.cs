@@ -14,6 +14,7 @@ namespace Microsoft.Office.Interop.Excel
     public class Application
     {
         public Workbooks Workbooks { get; } = new Workbooks();
+        public bool DisplayAlerts { get; set; }
         public void Quit() { }
     }
 
