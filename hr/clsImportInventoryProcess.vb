@@ -85,6 +85,8 @@ Public Class clsImportInventoryProcess
         Catch ex As Exception
             errstr = ex.ToString
             RaiseEvent ProcessComplete_OpenExcelFile(ds, errstr, threadid)
+        Finally
+            oleConn.Close()
         End Try
     End Sub
 
