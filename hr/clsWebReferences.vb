@@ -87,65 +87,65 @@ Public Class clsWebReferences
             '创建查询数据WEB服务访问点
             tmp_asmxName = "searchdata.asmx"
             tmp_dllName = "searchservice.dll"
-            tmp_str = CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName)
+            tmp_str = MergeResult(tmp_str, CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName))
 
             '创建获取计算表数据WEB服务访问点
             tmp_asmxName = "viewdata.asmx"
             tmp_dllName = "viewservice.dll"
-            tmp_str = CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName)
+            tmp_str = MergeResult(tmp_str, CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName))
 
             '创建添加更新数据WEB服务访问点
             tmp_asmxName = "insertdata.asmx"
             tmp_dllName = "insertservice.dll"
-            tmp_str = CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName)
+            tmp_str = MergeResult(tmp_str, CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName))
             tmp_asmxName = "updatedata.asmx"
             tmp_dllName = "updateservice.dll"
-            tmp_str = CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName)
+            tmp_str = MergeResult(tmp_str, CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName))
             tmp_asmxName = "deletedata.asmx"
             tmp_dllName = "deleteservice.dll"
-            tmp_str = CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName)
+            tmp_str = MergeResult(tmp_str, CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName))
 
             '创建审核数据WEB服务访问点
             tmp_asmxName = "approvedata.asmx"
             tmp_dllName = "approveservice.dll"
-            tmp_str = CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName)
+            tmp_str = MergeResult(tmp_str, CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName))
             tmp_asmxName = "approvecallback.asmx"
             tmp_dllName = "approvecallbackservice.dll"
-            tmp_str = CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName)
+            tmp_str = MergeResult(tmp_str, CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName))
 
             '创建反审核数据WEB服务访问点
             tmp_asmxName = "reapprovedata.asmx"
             tmp_dllName = "reapproveservice.dll"
-            tmp_str = CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName)
+            tmp_str = MergeResult(tmp_str, CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName))
             tmp_asmxName = "reapprovecallback.asmx"
             tmp_dllName = "reapprovecallbackservice.dll"
-            tmp_str = CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName)
+            tmp_str = MergeResult(tmp_str, CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName))
 
             '创建打印数据WEB服务访问点
             tmp_asmxName = "printdata.asmx"
             tmp_dllName = "printservice.dll"
-            tmp_str = CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName)
+            tmp_str = MergeResult(tmp_str, CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName))
 
             '创建图片上传下载WEB服务访问点
             tmp_asmxName = "processdata.asmx"
             tmp_dllName = "processservice.dll"
-            tmp_str = CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName)
+            tmp_str = MergeResult(tmp_str, CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName))
 
             '创建订单接口处理WEB服务访问点
             tmp_asmxName = "processorder.asmx"
             tmp_dllName = "processorderservice.dll"
-            tmp_str = CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName)
+            tmp_str = MergeResult(tmp_str, CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName))
 
             '创建软件版本更新WEB服务访问点
             tmp_asmxName = "softwareversion.asmx"
             tmp_dllName = "versionservice.dll"
-            tmp_str = CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName)
+            tmp_str = MergeResult(tmp_str, CreateWebReferences(tmp_serverName, miisnames, tmp_asmxName, tmp_dllName))
 
             '创建回传图片到网站
             If Len(mServerName2) > 0 Then
                 tmp_asmxName = "webjxc_service.asmx"
                 tmp_dllName = "webjxc_service.dll"
-                tmp_str = CreateWebReferences(mServerName2, miisnames2, tmp_asmxName, tmp_dllName)
+                tmp_str = MergeResult(tmp_str, CreateWebReferences(mServerName2, miisnames2, tmp_asmxName, tmp_dllName))
             End If
 
             RaiseEvent ProcessComplete_CreateWebReferences(tmp_str, mThreadId)
@@ -165,9 +165,11 @@ Public Class clsWebReferences
         Dim provider As CodeDomProvider
         Dim results As CompilerResults
         Try
-            Dim client As New WebClient
-            Dim wsdlStream As Stream = client.OpenRead(URL)
-            mDescription = ServiceDescription.Read(wsdlStream)
+            Using client As New WebClient
+                Using wsdlStream As Stream = client.OpenRead(URL)
+                    mDescription = ServiceDescription.Read(wsdlStream)
+                End Using
+            End Using
             Importer = New ServiceDescriptionImporter
             Importer.ProtocolName = "Soap"
             Importer.Style = ServiceDescriptionImportStyle.Client
@@ -197,6 +199,12 @@ Public Class clsWebReferences
             errstr = ex.Message
         End Try
         CreateWebReferences = errstr
+    End Function
+
+    Private Function MergeResult(ByVal prev As String, ByVal cur As String) As String
+        If prev = "" OrElse prev = "设置成功!" Then Return cur
+        If cur = "设置成功!" Then Return prev
+        Return prev & vbCrLf & cur
     End Function
 
 
