@@ -156,9 +156,11 @@ Public Class clsWebReferences2
         Dim provider As CodeDomProvider
         Dim results As CompilerResults
         Try
-            Dim client As New WebClient
-            Dim wsdlStream As Stream = client.OpenRead(URL)
-            mDescription = ServiceDescription.Read(wsdlStream)
+            Using client As New WebClient
+                Using wsdlStream As Stream = client.OpenRead(URL)
+                    mDescription = ServiceDescription.Read(wsdlStream)
+                End Using
+            End Using
             Importer = New ServiceDescriptionImporter
             Importer.ProtocolName = "Soap"
             Importer.Style = ServiceDescriptionImportStyle.Client
