@@ -189,8 +189,8 @@ Public Class frmAccClientList
         If Len(txtPerPage.Text) > 0 Then
             If txtPerPage.Text <> mPageSize Then
                 ' Non-numeric text was restored above. A number is made positive and rounded, so
-                ' "-25.6" becomes 26.
-                mPageSize = Math.Abs(Math.Round(Val(txtPerPage.Text), 0))
+                ' "-25.6" becomes 26; a result of 0 keeps the previous size.
+                If Math.Abs(Math.Round(Val(txtPerPage.Text), 0)) > 0 Then mPageSize = Math.Abs(Math.Round(Val(txtPerPage.Text), 0))
                 txtPerPage.Text = mPageSize
                 GetPageCount()
             End If
@@ -264,9 +264,9 @@ Public Class frmAccClientList
             Dim ThreadStart As System.Threading.ThreadStart = AddressOf ThreadMdl.ProcessGetSQLDatasetWithCustWhereDs
             Dim DealThread As System.Threading.Thread = New System.Threading.Thread(ThreadStart)
             PageCountThreadId = ThreadId
+            AddHandler ThreadMdl.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
             DealThread.Start()
             Timer1.Enabled = True
-            AddHandler ThreadMdl.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
