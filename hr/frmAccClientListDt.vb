@@ -118,9 +118,9 @@ Public Class frmAccClientListDt
             ClsCommonDataSetObj.m_ThreadId = mThreadId
             Dim TmpThread As New System.Threading.Thread(AddressOf ClsCommonDataSetObj.ProcessGetSQLDataset)
             ItemDtThreadId = mThreadId
+            AddHandler ClsCommonDataSetObj.ProcessComplete_GetSQLDataSet, AddressOf ProcessCompleteGridList
             TmpThread.Start()
             Me.Timer1.Enabled = True
-            AddHandler ClsCommonDataSetObj.ProcessComplete_GetSQLDataSet, AddressOf ProcessCompleteGridList
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -164,7 +164,7 @@ Public Class frmAccClientListDt
     Private Sub SumAmount()
         Dim vRows As Integer = 0
         Dim i As Integer = 0
-        Dim mTotQty As Integer = 0
+        Dim mTotQty As Double = 0
         Dim mTotAmount As Double = 0
         Try
             mTotQty = 0
@@ -173,9 +173,8 @@ Public Class frmAccClientListDt
             i = 0
             If vRows >= 0 Then
                 For i = 0 To vRows
-                    ' Val turns empty or non-numeric cells into 0. The quantity total is an
-                    ' Integer, so each addition is rounded to a whole number. On an empty grid
-                    ' both text boxes keep their old text.
+                    ' Val turns empty or non-numeric cells into 0. Both totals are Doubles, so
+                    ' fractional values are kept. On an empty grid both text boxes keep their old text.
                     mTotQty += Val(GV.Rows(i).Cells(4).Value & "")
                     mTotAmount += Val(GV.Rows(i).Cells(6).Value & "")
                 Next
@@ -214,6 +213,8 @@ Public Class frmAccClientListDt
         End Try
     End Sub
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Dim clsCommonObj As New clsCommon
+        ItemDtThreadId = clsCommonObj.ReleaseThreadLine(ItemDtThreadId)
         Me.Dispose()
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
