@@ -244,7 +244,7 @@ Public Class frmAccType
                 Exit Sub
             End If
 
-            TV.SelectedNode.Text = pType
+            TV.SelectedNode.Text = pTypeId & "-" & pType
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.OkOnly)
         End Try
