@@ -13,6 +13,7 @@ Public Class frmArea
     Private Sub frmArea_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Show()
         GetUserRight()
+        If Me.IsDisposed Then Exit Sub
         GetTreeViewList("")
     End Sub
     ''' <summary>
@@ -174,6 +175,10 @@ Public Class frmArea
     Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         If TagCode = "000000" Then
             TagCode = ""
+        End If
+        If Len(TagCode) = 0 Then
+            MsgBox("没有选择内容！")
+            Exit Sub
         End If
         If Len(txtArea.Text) = 0 Then
             MsgBox("请输入区域名称！", MsgBoxStyle.OkCancel)
