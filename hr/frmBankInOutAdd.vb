@@ -97,6 +97,7 @@ Public Class frmBankInOutAdd
                 msBillNo = ""
             End If
         Catch ex As Exception
+            msBillNo = ""
             MsgBox(ex.ToString)
         End Try
     End Sub
@@ -116,6 +117,7 @@ Public Class frmBankInOutAdd
                 mdBillNo = ""
             End If
         Catch ex As Exception
+            mdBillNo = ""
             MsgBox(ex.ToString)
         End Try
     End Sub
