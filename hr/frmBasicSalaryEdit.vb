@@ -349,8 +349,9 @@ Public Class frmBasicSalaryEdit
         MonthStr = CurrentMonth.ToString()
         clsCustom = New clsCommon
         lblApprove.Text = ""
-        ' A month counts as approved when approvesalary has salary=1 for it. GV.ReadOnly is never
-        ' set back to False here, so a lock lasts until the form is reopened.
+        GV.ReadOnly = False
+        ' A month counts as approved when approvesalary has salary=1 for it. The grid is made
+        ' editable first, then the approval lock and the rights lock are applied again.
         If clsCustom.CheckExist("approvesalary", "salyear=" & YearStr & " and salmonth=" & MonthStr & " and salary=1") Then
             GV.ReadOnly = True
             lblApprove.Text = "当月考勤已批核"
