@@ -10,6 +10,9 @@ Public Class frmBrandBatchPrice
         mCode = pub_tmpId
         pub_tmpId = ""
         Call GetUserRight()
+        If Len(RightStr) > 0 AndAlso Mid(RightStr, 1, 1) = 0 Then
+            Exit Sub
+        End If
         If Len(mCode) > 0 Then
             Dim clsDb As New clsCommon
             ' Single quotes are doubled so the code stays one SQL string literal.
@@ -98,7 +101,7 @@ Public Class frmBrandBatchPrice
             ' read-only.
             If Mid(RightStr, 1, 1) = 0 Then
                 MsgBox("没有打开可查询权限！", vbOKOnly + vbExclamation, "信息提示")
-                Me.Dispose()
+                Me.Close()
                 Exit Sub
             End If
 
