@@ -152,6 +152,7 @@ Public Class frmCardList
                 ' Sizes are made whole and positive: "-40" gives 40, "30.6" gives 31, and "30.5"
                 ' gives 30 because Math.Round rounds halves to even.
                 TempVal = Math.Abs(Math.Round(Val(txtPerPage.Text), 0))
+                If TempVal = 0 Then TempVal = mPageSize
                 mPageSize = TempVal
                 txtPerPage.Text = mPageSize
                 Call CountPageSize()
@@ -166,7 +167,7 @@ Public Class frmCardList
         Dim i As Int32 = 0
         Dim TempVal As Int32 = 0
         If mPageCount > 0 Then
-            If Len(txtGo.Text) > 0 Then
+            If Len(txtGo.Text) > 0 AndAlso IsNumeric(txtGo.Text) Then
                 TempVal = txtGo.Text
             End If
             ' The page list is rebuilt from 1 to mPageCount on each focus, keeping the typed page
@@ -232,11 +233,11 @@ Public Class frmCardList
             Dim MyThread As New Threading.Thread(AddressOf ClsObj.ProcessGetSQLDatasetWithCustWhereDs)
             PageCountThreadId = ThreadId
 
+            AddHandler ClsObj.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
+
             MyThread.Start()
 
             Timer1.Enabled = True
-
-            AddHandler ClsObj.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
@@ -352,13 +353,13 @@ Public Class frmCardList
             Dim MyThread As New Threading.Thread(AddressOf ClsObj.ProcessGetPageDataset_SeqId)
             ItemDtThreadId = ThreadId
 
-            MyThread.Start()
-
-            Timer1.Enabled = True
-
             ' ProcessCompleteGridList only clears the busy flag; the grid is filled from
             ' Timer1_Tick.
             AddHandler ClsObj.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
+
+            MyThread.Start()
+
+            Timer1.Enabled = True
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
@@ -587,7 +588,7 @@ Public Class frmCardList
 
     Private Sub txtDateType_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDateType.Validated
         If Len(txtDateType.Text) = 0 Then
-            txtDateType.Text = "合同起始期"
+            txtDateType.Text = "刷卡日期"
         End If
     End Sub
 
@@ -792,14 +793,14 @@ Public Class frmCardList
             Dim MyThread As New Threading.Thread(AddressOf ClsObj.PrintData)
             PrintThreadId = ThreadId
 
+            AddHandler ClsObj.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
+
             MyThread.Start()
 
             ' Printing stays disabled until Timer1_Tick sees the print thread finish.
             t_menu_record_Print.Enabled = False
             s_menu_print.Enabled = False
             Timer1.Enabled = True
-
-            AddHandler ClsObj.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
@@ -812,6 +813,7 @@ Public Class frmCardList
         ' A message starting with "N" is an error. Anything else passes the data and report name
         ' to the report form through the pub_ globals.
         If Strings.Left(ErrMessage, 1) = "N" Then
+            pub_tmpDs = New DataSet
             MsgBox(ErrMessage.ToString)
         Else
             pub_tmpDs = New DataSet
@@ -1068,11 +1070,11 @@ Public Class frmCardList
     End Sub
     Private Sub txtCustView_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCustView.SelectedIndexChanged
         Try
-            ReadyChangeColumns = False
             If Len(txtCustView.Text) > 0 Then
                 CustViewName = txtCustView.Text
                 ' Picking the view already shown does nothing.
                 If OldCustViewName <> CustViewName Then
+                    ReadyChangeColumns = False
                     If CustViewName = dftCustViewName Then
                         Call GetDefaultView()
                     Else
