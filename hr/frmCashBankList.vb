@@ -61,7 +61,7 @@ Public Class frmCashBankList
         txtDateFm.Text = ""
         ' The date range defaults to everything up to today's date.
         txtDateTo.Text = Date.Now.Date
-        txtPerPage.Items.Add("40")
+        txtPerPage.Items.Add("20")
         txtPerPage.Items.Add("40")
         txtPerPage.Items.Add("60")
         txtPerPage.Items.Add("80")
@@ -136,7 +136,7 @@ Public Class frmCashBankList
         End If
         If Len(txtPerPage.Text) > 0 Then
             If txtPerPage.Text <> mPageSize Then
-                mPageSize = Math.Abs(Math.Round(Val(txtPerPage.Text), 0))
+                If Math.Abs(Math.Round(Val(txtPerPage.Text), 0)) >= 1 Then mPageSize = Math.Abs(Math.Round(Val(txtPerPage.Text), 0))
                 txtPerPage.Text = mPageSize
                 Call GetPageCount()
             End If
@@ -206,10 +206,10 @@ Public Class frmCashBankList
             clsdata.m_orderKey = ""
             clsdata.m_ThreadId = ThreadId
             Dim Countthread As New Threading.Thread(AddressOf clsdata.ProcessGetSQLDatasetWithCustWhereDs)
+            AddHandler clsdata.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
             PageCountThreadId = ThreadId
             Countthread.Start()
             Timer1.Enabled = True
-            AddHandler clsdata.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -556,9 +556,9 @@ Public Class frmCashBankList
     End Sub
 
     Private Sub EditCashBank(ByVal actStr As String)
-        ' Nothing opens until a grid row has been entered, for add as well as edit. The dialog
+        ' Edit opens only once a grid row has been entered; add always opens. The dialog
         ' reads the row and the action from pub_tmpSeqId and pub_tmpValue.
-        If Len(CurrentSeqId) > 0 Then
+        If Len(CurrentSeqId) > 0 Or actStr = "add" Then
             pub_tmpSeqId = CurrentSeqId : pub_tmpOdrNo = ""
             pub_tmpValue = actStr
             frmCashBankAdd.ShowDialog()
@@ -789,6 +789,7 @@ Public Class frmCashBankList
         ' are left in pub_tmpDs and pub_tmpRptName for frmShowReport, which Timer1_Tick opens once
         ' the thread line is released.
         If Microsoft.VisualBasic.Left(ProcessResult, 1) = "N" Then
+            pub_tmpDs = New DataSet
             MsgBox(ProcessResult.ToString)
         Else
             pub_tmpDs = New DataSet
