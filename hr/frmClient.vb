@@ -108,7 +108,7 @@ Public Class frmClient
         If Not IsNumeric(txtPerPage.Text) Then txtPerPage.Text = mPageSize
         If Len(txtPerPage.Text) > 0 Then
             If txtPerPage.Text <> mPageSize Then
-                mPageSize = Math.Abs(Math.Round(Val(txtPerPage.Text), 0))
+                If Math.Round(Val(txtPerPage.Text), 0) <> 0 Then mPageSize = Math.Abs(Math.Round(Val(txtPerPage.Text), 0))
                 txtPerPage.Text = mPageSize
                 GetPageCount()
             End If
@@ -432,7 +432,7 @@ Public Class frmClient
         End If
         ProcedureName = "Print_Client"
         ReportFileName = "客户卡片资料.rpt"
-        Dim WhereStr As String = GetWhereStr(), WhereDs As New DataSet, WhereDsSubWhereStr As String = ""
+        Dim WhereStr As String = GetWhereStr(), WhereDs As DataSet = CustWhereDs, WhereDsSubWhereStr As String = ""
         Try
             Dim clsObj As New clsPrintDataThread
             clsObj.m_procedureName = ProcedureName
@@ -448,9 +448,9 @@ Public Class frmClient
             t_menu_record_Print.Enabled = False
             s_menu_print.Enabled = False
 
+            AddHandler clsObj.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
             thread.Start()
             Timer1.Enabled = True
-            AddHandler clsObj.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -519,9 +519,9 @@ Public Class frmClient
                 ' 传递消息。
                 Dim thread As New System.Threading.Thread(AddressOf clsObj.ExportDsToExcel)
                 ExportThreadId = tmpId
+                AddHandler clsObj.ProcessComplete_ExportData, AddressOf ProcessComplete
                 thread.Start()
                 Timer1.Enabled = True
-                AddHandler clsObj.ProcessComplete_ExportData, AddressOf ProcessComplete
             Catch ex As Exception
                 MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
             End Try
@@ -550,7 +550,7 @@ Public Class frmClient
     End Sub
 
     Private Sub SetMenuStatus()
-        t_menu_File_add.Enabled = False
+        t_menu_File_add.Enabled = True
         t_menu_File_Edit.Enabled = False
         t_menu_File_Del.Enabled = False
         t_menu_record_Print.Enabled = False
