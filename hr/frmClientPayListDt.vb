@@ -137,11 +137,11 @@ Public Class frmClientPayListDt
 
             Dim aThread As Thread
             aThread = New Thread(AddressOf mData.ProcessGetSQLDataset)
+            AddHandler mData.ProcessComplete_GetSQLDataSet, AddressOf ProcessCompleteGridList
             ' Stored before Start so that Timer1_Tick polls this slot.
             ItemDtThreadId = mThreadId
             aThread.Start()
             Timer1.Enabled = True
-            AddHandler mData.ProcessComplete_GetSQLDataSet, AddressOf ProcessCompleteGridList
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
@@ -201,7 +201,7 @@ Public Class frmClientPayListDt
         rowIndex = 0
 
         Dim mAmount As Double
-        Dim mQty As Integer
+        Dim mQty As Double
         mQty = 0
         mAmount = 0
 
@@ -213,8 +213,7 @@ Public Class frmClientPayListDt
             rowIndex = 0
             If rowsKey >= 0 Then
                 For rowIndex = 0 To rowsKey
-                    ' Blank cells count as 0. mQty is an Integer, so each running sum is rounded
-                    ' to even. For example, rows of 1.5 and 1.5 give 2, then 4, rather than 3.
+                    ' Blank cells count as 0.
                     mQty = mQty + Val(GV.Rows(rowIndex).Cells(4).Value & "")
                     mAmount = mAmount + Val(GV.Rows(rowIndex).Cells(6).Value & "")
                 Next
