@@ -163,7 +163,7 @@ Public Class frmClientPaymentList
         If Not IsNumeric(txtPerPage.Text) Then
             txtPerPage.Text = mPageSize
         End If
-        If Len(txtPerPage.Text) > 0 Then
+        If Len(txtPerPage.Text) > 0 AndAlso Math.Round(Val(txtPerPage.Text), 0) <> 0 Then
             If txtPerPage.Text <> mPageSize Then
                 mPageSize = Math.Abs(Math.Round(Val(txtPerPage.Text), 0))
                 txtPerPage.Text = mPageSize
@@ -225,9 +225,9 @@ Public Class frmClientPaymentList
             cmdata.m_ThreadId = ThreadId
             Dim cmThread As New Thread(AddressOf cmdata.ProcessGetSQLDatasetWithCustWhereDs)
             PageCountThreadId = ThreadId
+            AddHandler cmdata.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
             cmThread.Start()
             Timer1.Enabled = True
-            AddHandler cmdata.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -583,6 +583,8 @@ Public Class frmClientPaymentList
 
         Dim FormId As String = "clientpayment"
         If MsgBox("确定批核当前选择范围内的结账记录吗?", MsgBoxStyle.YesNo, "信息提示") = MsgBoxResult.No Then
+            Dim rc As New clsCommon
+            rc.ReleaseThreadLine(ThreadId)
             Exit Sub
         End If
         Try
