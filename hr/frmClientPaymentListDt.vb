@@ -120,10 +120,10 @@ Public Class frmClientPaymentListDt
             MyCls.m_ThreadId = MyThreadId
             Dim thread As New System.Threading.Thread(AddressOf MyCls.ProcessGetSQLDataset)
             ItemDtThreadId = MyThreadId
+            AddHandler MyCls.ProcessComplete_GetSQLDataSet, AddressOf ProcessCompleteGridList
             thread.Start()
             ' Timer1_Tick polls for the result; this method does not wait for the thread.
             Me.Timer1.Enabled = True
-            AddHandler MyCls.ProcessComplete_GetSQLDataSet, AddressOf ProcessCompleteGridList
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
             Exit Sub
