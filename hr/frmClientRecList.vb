@@ -168,7 +168,7 @@ Public Class frmClientRecList
             If txtPerPage.Text <> mPageSize Then
                 ' For example, "-25.6" becomes 26. Non-numeric text falls back to the current
                 ' size.
-                mPageSize = Abs([Round](Val(txtPerPage.Text), 0))
+                If Abs([Round](Val(txtPerPage.Text), 0)) >= 1 Then mPageSize = Abs([Round](Val(txtPerPage.Text), 0))
                 txtPerPage.Text = mPageSize
                 Call GetPageCount()
             End If
@@ -235,9 +235,9 @@ Public Class frmClientRecList
             Dim t As New System.Threading.Thread(AddressOf cds.ProcessGetSQLDatasetWithCustWhereDs)
             ' Setting this id is what makes Timer1 hand the result to DealPageCount.
             PageCountThreadId = ThreadId
+            AddHandler cds.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
             t.Start()
             Timer1.Enabled = True
-            AddHandler cds.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
