@@ -176,11 +176,11 @@ Public Class frmCompactList
     End Sub
 
     ''' <summary>
-    ''' Non-numeric text falls back to the current size. Other values are rounded and made positive.
+    ''' Non-numeric text, or a size that rounds to zero, falls back to the current size. Other values are rounded and made positive.
     ''' For example, "-30.6" becomes 31, and the list then returns to page 1.
     ''' </summary>
     Private Sub txtPerPage_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPerPage.Validated
-        If IsNumeric(txtPerPage.Text) = False Then
+        If IsNumeric(txtPerPage.Text) = False OrElse System.Math.Round(Val(txtPerPage.Text), 0) = 0 Then
             txtPerPage.Text = mPageSize
         End If
 
@@ -270,12 +270,12 @@ Public Class frmCompactList
             clsDs.m_ThreadId = ThreadId
 
             Dim thrdPrc As New Threading.Thread(AddressOf clsDs.ProcessGetSQLDatasetWithCustWhereDs)
-            PageCountThreadId = ThreadId
-            thrdPrc.Start()
-            Timer1.Enabled = True
             ' The completion handler only marks the slot finished or shows the error text. The
             ' rows themselves are read by Timer1_Tick.
             AddHandler clsDs.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
+            PageCountThreadId = ThreadId
+            thrdPrc.Start()
+            Timer1.Enabled = True
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -386,10 +386,10 @@ Public Class frmCompactList
             clsDs.m_ThreadId = ThreadId
 
             Dim thrdPrc As New Threading.Thread(AddressOf clsDs.ProcessGetPageDataset_SeqId)
+            AddHandler clsDs.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
             ItemDtThreadId = ThreadId
             thrdPrc.Start()
             Timer1.Enabled = True
-            AddHandler clsDs.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -865,13 +865,13 @@ Public Class frmCompactList
             clsDs.m_ThreadId = ThreadId
 
             Dim thrdPrc As New Threading.Thread(AddressOf clsDs.PrintData)
+            AddHandler clsDs.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
             PrintThreadId = ThreadId
             thrdPrc.Start()
 
             t_menu_record_Print.Enabled = False
             s_menu_print.Enabled = False
             Timer1.Enabled = True
-            AddHandler clsDs.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -884,6 +884,7 @@ Public Class frmCompactList
     ''' </summary>
     Private Sub ProcessCompletePrint(ByVal stateInfo As String, ByVal ds As DataSet, ByVal ReportFileName As String, ByVal ThreadId As Integer)
         If Microsoft.VisualBasic.Strings.Left(stateInfo, 1) = "N" Then
+            pub_tmpDs = New DataSet
             MsgBox(stateInfo.ToString)
         Else
             pub_tmpDs = New DataSet
@@ -964,10 +965,10 @@ Public Class frmCompactList
                 clsDs.m_ExportDs = New DataSet
 
                 Dim thrdPrc As New Threading.Thread(AddressOf clsDs.ExportDsToExcel)
+                AddHandler clsDs.ProcessComplete_ExportData, AddressOf ProcessComplete
                 ExportThreadId = ThreadId
                 thrdPrc.Start()
                 Timer1.Enabled = True
-                AddHandler clsDs.ProcessComplete_ExportData, AddressOf ProcessComplete
             Catch ex As Exception
                 MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
             End Try
@@ -1132,11 +1133,11 @@ Public Class frmCompactList
     ''' </summary>
     Private Sub txtCustView_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCustView.SelectedIndexChanged
         Try
-            ReadyChangeColumns = False
 
             If Len(txtCustView.Text) > 0 Then
                 CustViewName = txtCustView.Text
                 If OldCustViewName <> CustViewName Then
+                    ReadyChangeColumns = False
                     If CustViewName = dftCustViewName Then
                         GetDefaultView()
                     Else
