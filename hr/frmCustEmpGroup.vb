@@ -223,7 +223,9 @@ Public Class frmCustEmpGroup
             i = 0
             If iRecordCount > 0 Then
                 For i = 0 To iRecordCount - 1
-                    lst1.Items.Add(Rst.Tables(0).Rows(i)("empid") & " " & Rst.Tables(0).Rows(i)("name"))
+                    If Not lst2.Items.Contains(Rst.Tables(0).Rows(i)("empid") & " " & Rst.Tables(0).Rows(i)("name")) Then
+                        lst1.Items.Add(Rst.Tables(0).Rows(i)("empid") & " " & Rst.Tables(0).Rows(i)("name"))
+                    End If
                 Next
             End If
         Catch ex As Exception
@@ -437,6 +439,7 @@ Public Class frmCustEmpGroup
 
         txtGroupName.Text = ""
         lst2.Items.Clear()
+        OldGroupName = ""
 
     End Sub
 
@@ -481,6 +484,7 @@ Public Class frmCustEmpGroup
             ' shown as the current one.
             txtGroupName.Text = ""
             lst2.Items.Clear()
+            OldGroupName = ""
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
