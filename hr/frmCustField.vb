@@ -140,6 +140,7 @@ Public Class frmCustField
                 txtBasicSalary4Name.Text = svcDs.Tables(0).Rows(0).Item("basicsalary4name").ToString
                 txtBasicSalary5Name.Text = svcDs.Tables(0).Rows(0).Item("basicsalary5name").ToString
             End If
+            GetCustomerFieldValue = True
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
