@@ -161,7 +161,7 @@ Public Class frmDailyHoliday
             ' mRowIndex is the row last entered in the grid. Its hidden seqid is passed to the
             ' service as the record key.
             mIndex = GV.Rows(mRowIndex).Cells(0).Value.ToString
-            strHdDate = GV.Rows(mRowIndex).Cells(1).Value.ToString
+            strHdDate = GV.Rows(mRowIndex).Cells(2).Value.ToString
             strMsg = "确定删除假期:" & strHdDate & " 吗？"
             If MsgBox(strMsg, MsgBoxStyle.YesNo, "信息提示") = vbYes Then
                 Dim strLibPath As String = pub_DllPath & "deleteservice.dll"
