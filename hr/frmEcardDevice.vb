@@ -172,8 +172,12 @@ Public Class frmEcardDevice
                 ' it was.
                 If UCase(strMsg) = "TRUE" Then
                     strMsg = bll.UpdateECardDevice(txtMacSn1.Text, txtIP1.Text, txtMacWG1.Text, txtMacZW1.Text, txtPort1.Text, strConnType)
-                    Call GetDeviceList()
-                    MsgBox("设备已更新！")
+                    If strMsg <> "OK" Then
+                        MsgBox(strMsg)
+                    Else
+                        Call GetDeviceList()
+                        MsgBox("设备已更新！")
+                    End If
                 End If
             Catch e1 As Exception
                 MsgBox(e1.ToString)
@@ -217,6 +221,10 @@ Public Class frmEcardDevice
         If Len(txtDeviceMsg.Text) = 0 Then
             MsgBox("请输入信息内容")
             txtDeviceMsg.Focus()
+            Exit Sub
+        End If
+        If Len(strPubCid) = 0 Then
+            MsgBox("请选择终端设备")
             Exit Sub
         End If
         Dim bll As New clsEcardDevice
