@@ -159,7 +159,7 @@ Public Class frmEmpVacant
             If txtPerPage.Text <> mPageSize Then
                 ' Typed sizes are rounded and made positive. For example, "12.6" becomes 13 and
                 ' "-30" becomes 30.
-                mPageSize = Math.Abs(Math.Round(Val(txtPerPage.Text), 0))
+                If Math.Round(Val(txtPerPage.Text), 0) <> 0 Then mPageSize = Math.Abs(Math.Round(Val(txtPerPage.Text), 0))
                 txtPerPage.Text = mPageSize
                 GetPageCount()
             End If
@@ -626,14 +626,13 @@ Public Class frmEmpVacant
 
             Dim thClass As New System.Threading.Thread(AddressOf clsPrintDataThread.PrintData)
             PrintThreadId = myThreadId
+            AddHandler clsPrintDataThread.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
             thClass.Start()
             ' Print stays disabled until Timer1 sees this job finish, so one form never runs two
             ' print jobs at once.
             t_menu_record_Print.Enabled = False
             s_menu_print.Enabled = False
             Timer1.Enabled = True
-
-            AddHandler clsPrintDataThread.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
             Exit Sub
@@ -644,6 +643,7 @@ Public Class frmEmpVacant
         ' A result starting with "N" is an error text to show. Any other result leaves the data
         ' and report file name in globals for frmShowReport to read.
         If Strings.Left(TempStr, 1) = "N" Then
+            pub_tmpDs = New DataSet
             MsgBox(TempStr)
         Else
             pub_tmpDs = New DataSet
@@ -712,10 +712,9 @@ Public Class frmEmpVacant
 
                 Dim thClass As New System.Threading.Thread(AddressOf clsExportDataThread.ExportDsToExcel)
                 ExportThreadId = myThreadId
+                AddHandler clsExportDataThread.ProcessComplete_ExportData, AddressOf ProcessComplete
                 thClass.Start()
                 Timer1.Enabled = True
-
-                AddHandler clsExportDataThread.ProcessComplete_ExportData, AddressOf ProcessComplete
             Catch ex As Exception
                 MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
                 Exit Sub
@@ -765,7 +764,7 @@ Public Class frmEmpVacant
     Private Sub SetMenuStatus()
         ' Everything starts disabled, is re-enabled by record count and page position, and then
         ' the rights flags override it. This order lets a missing right always win.
-        t_menu_File_add.Enabled = False
+        t_menu_File_add.Enabled = True
         t_menu_File_Edit.Enabled = False
         t_menu_File_Del.Enabled = False
         t_menu_record_Print.Enabled = False
@@ -863,10 +862,10 @@ Public Class frmEmpVacant
         Try
             ' The grid is rebuilt only when the view name differs from the one GetGridList last
             ' recorded. An emptied box gets the current name back.
-            ReadyChangeColumns = False
             If Len(txtCustView.Text) > 0 Then
                 CustViewName = txtCustView.Text
                 If OldCustViewName <> CustViewName Then
+                    ReadyChangeColumns = False
                     If CustViewName = dftCustViewName Then
                         GetDefaultView()
                     Else
