@@ -171,6 +171,10 @@ Public Class frmInvCost
         End If
         If Len(txtPerPage.Text) > 0 Then
             If CDbl(txtPerPage.Text) <> mPageSize Then
+                If Math.Round(Val(txtPerPage.Text), 0) = 0 Then
+                    txtPerPage.Text = mPageSize
+                    Exit Sub
+                End If
                 ' Input is rounded and made positive. For example, "-30.4" becomes 30, and that
                 ' value is written back to the box.
                 mPageSize = Math.Abs(Math.Round(Val(txtPerPage.Text), 0))
@@ -774,7 +778,6 @@ Public Class frmInvCost
     End Sub
 
     Private Sub UpdateColumnValue()
-        MsgBox("sdflsfjsdf")
         Try
             CurrentSeqId = GV.Rows(CurrentRowIndex).Cells(0).Value.ToString
             '处理更改编号
@@ -1124,6 +1127,7 @@ Public Class frmInvCost
         s_menu_export.Enabled = False
 
         If mTotRec > 0 Then
+            t_menu_File_add.Enabled = True
             t_menu_File_Del.Enabled = True
             t_menu_record_Print.Enabled = True
             t_menu_record_Export.Enabled = True
