@@ -363,6 +363,8 @@ Public Class frmInvType
             tbname = "invtype_web"
         End If
 
+        TagCode = ""
+        Call ClearValue()
         Call GetTreeViewList("")
     End Sub
 
