@@ -162,8 +162,8 @@ Public Class frmInvTypeTransfer
             Dim trd As System.Threading.Thread
             trd = New System.Threading.Thread(New System.Threading.ThreadStart(AddressOf cPro.ProcessSaveOrder))
             SaveThreadId = ThreadId
-            trd.Start()
             AddHandler cPro.ProcessComplete_SaveOrder, AddressOf ProcessCompleteSaveShipGroup
+            trd.Start()
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
