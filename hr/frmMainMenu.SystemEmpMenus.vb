@@ -45,7 +45,7 @@ Partial Public Class frmMainMenu
         ' two must change together.
         Dim m_weekday As Integer = Weekday(Date.Now.Date, FirstDayOfWeek.Sunday)
         ' This runs on every load that falls on the matching day, not once per week.
-        If m_weekday = 7 Then RefreshNetTongService() '周日刷新同步服务
+        If m_weekday = 1 Then RefreshNetTongService() '周日刷新同步服务
         CanCheckSoftwareVer = True
 
         Dim m_week As String = ""

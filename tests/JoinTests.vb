@@ -60,7 +60,7 @@ Public Class JoinTests
     Session.SignIn()
     AnswerMessages()
     If Not File.Exists(hr.pub_DllPath & "nettongservice.dll") Then
-      ' The main menu builds this proxy on Saturdays only (RefreshNetTongService); built here as it does.
+      ' The main menu builds this proxy on Sundays only (RefreshNetTongService); built here as it does.
       Dim web As New hr.clsWebReferences2 With {.set_m_serverName1 = Setting("ServerName"), .set_m_IISName1 = Setting("IISName"),
         .set_m_asmxName1 = "service.asmx", .set_m_dllName1 = hr.pub_DllPath & "nettongservice.dll", .set_m_ThreadId = New hr.clsCommon().GetEmptyThreadLine()}
       web.ProcessCreateWebReferences()
