@@ -1201,11 +1201,11 @@ Partial Public Class frmMainMenu
             ' turns it into an index with CInt. It must stay a plain integer string such as "3",
             ' or CInt throws there.
             tmp.m_ThreadId = strThreadId
-            tmpThread = New Threading.Thread(AddressOf tmp.ProcessCreateWebReferences)
-            tmpThread.Start()
             ' ProcessComplete is the only place in this form that frees this slot and sets
             ' CanCheckSoftwareVer back to True.
             AddHandler tmp.ProcessComplete_CreateWebReferences, AddressOf ProcessComplete
+            tmpThread = New Threading.Thread(AddressOf tmp.ProcessCreateWebReferences)
+            tmpThread.Start()
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -1259,8 +1259,8 @@ Partial Public Class frmMainMenu
             ' UpdateThreadId records which slot this check uses. ProcessCompleteCheckVersion
             ' stores the returned DataSet in ThreadDs at that same index.
             UpdateThreadId = tmpThreadId
-            newThread.Start()
             AddHandler tmp.ProcessComplete_CheckVersion, AddressOf ProcessCompleteCheckVersion
+            newThread.Start()
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
