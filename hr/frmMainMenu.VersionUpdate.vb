@@ -43,9 +43,9 @@ Partial Public Class frmMainMenu
             '如果当前不是最新版本的
             Dim thrGetDownList As New System.Threading.Thread(AddressOf checksoft.GetDownloadFileList)
             DownThreadId = GetDownListThreadid
+            AddHandler checksoft.ProcessComplete_GetDownFiles, AddressOf ProcessCompleteGetDownFiles
             thrGetDownList.Start()
             Timer1.Enabled = True
-            AddHandler checksoft.ProcessComplete_GetDownFiles, AddressOf ProcessCompleteGetDownFiles
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Information, "信息提示")
         End Try
@@ -96,8 +96,8 @@ Partial Public Class frmMainMenu
 
             Dim thrDownFiles As New System.Threading.Thread(AddressOf checksoft.DownloadFileList)
             GoDownThreadId = downFilesThreadId
-            thrDownFiles.Start()
             AddHandler checksoft.ProcessComplete_DownFiles, AddressOf ProcessCompleteDown
+            thrDownFiles.Start()
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Information, "信息提示")
         End Try
