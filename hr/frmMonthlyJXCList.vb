@@ -88,11 +88,11 @@ Public Class frmMonthlyJXCList
         ' IsReady is set only after the combos are filled. The selection events raised while
         ' filling them therefore start no queries.
         IsReady = True
-        ' This hides the returns total box and the label shown beside it (lblTotGain). The other
+        ' This hides the shipping gain total box and the label shown beside it (lblTotGain). The other
         ' totals stay visible.
         If Not IsInvCost Then
             lblTotGain.Visible = False
-            txtTotRejAmount.Visible = False
+            txtTotShipGain.Visible = False
         End If
         IniReportList("monthlyacc")
         '获取表的默认视图，并设置
@@ -243,7 +243,7 @@ Public Class frmMonthlyJXCList
             If txtPerPage.Text <> mPageSize Then
                 ' A typed size is rounded and made positive. "-30.6" becomes 31 and "30.4" becomes
                 ' 30. Non-numeric text was already put back to the last size.
-                mPageSize = CInt(System.Math.Abs(System.Math.Round(Microsoft.VisualBasic.Val(txtPerPage.Text), 0)))
+                If System.Math.Round(Microsoft.VisualBasic.Val(txtPerPage.Text), 0) <> 0 Then mPageSize = CInt(System.Math.Abs(System.Math.Round(Microsoft.VisualBasic.Val(txtPerPage.Text), 0)))
                 txtPerPage.Text = mPageSize
                 CountPageSize()
                 GetGridList()
@@ -314,11 +314,11 @@ Public Class frmMonthlyJXCList
             clsSQLDs.m_ThreadId = ThreadId
             Dim t As New System.Threading.Thread(AddressOf clsSQLDs.ProcessGetSQLDatasetWithCustWhereDs)
             PageCountThreadId = ThreadId
+            AddHandler clsSQLDs.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
             t.Start()
             ' The timer is the only thing that notices completion. Without it, the result would
             ' never reach the grid.
             Timer1.Enabled = True
-            AddHandler clsSQLDs.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
