@@ -130,7 +130,7 @@ Public Class frmMonthlyOnhandList
             FieldArr(5) = "B.descn"
             FieldArr(6) = "B.norm"
             FieldArr(7) = "A.unit"
-            FieldArr(8) = "A.prevonhand"
+            FieldArr(8) = "A.prevonhandqty"
             ' GV_CellFormatting rounds a column to pub_DotLen when its FieldArr name ends in
             ' "qty", so renaming an entry changes how that column is formatted.
             FieldArr(9) = "A.onhandqty"
@@ -222,7 +222,9 @@ Public Class frmMonthlyOnhandList
         If Len(txtPerPage.Text) > 0 Then
             If txtPerPage.Text <> mPageSize Then
                 ' Rounds and drops the sign, so "-30.4" becomes 30.
-                mPageSize = Math.Abs(Math.Round(Val(txtPerPage.Text), 0))
+                If Math.Abs(Math.Round(Val(txtPerPage.Text), 0)) > 0 Then
+                    mPageSize = Math.Abs(Math.Round(Val(txtPerPage.Text), 0))
+                End If
                 txtPerPage.Text = mPageSize
                 CountPageSize()
                 GetGridList()
@@ -312,13 +314,12 @@ Public Class frmMonthlyOnhandList
             clsMyGenCode.set_m_orderKey = ""
             clsMyGenCode.set_m_ThreadId = ThreadId
             Dim thdcustview As New System.Threading.Thread(AddressOf clsMyGenCode.ProcessGetSQLDatasetWithCustWhereDs)
+            AddHandler clsMyGenCode.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
             ' Timer1_Tick watches this id and calls DealPageCount when the slot reports it has
             ' finished.
             PageCountThreadId = ThreadId
             thdcustview.Start()
             Timer1.Enabled = True
-
-            AddHandler clsMyGenCode.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question + MsgBoxStyle.OkOnly, "信息提示")
         End Try
