@@ -94,7 +94,7 @@ Partial Public Class frmOnHandList
                     '写入合计栏
                     mRecCount = inGV.Rows.Count - 1
                     Valpos = 0
-                    If mRecCount > 0 Then
+                    If mRecCount >= 0 Then
                         For mRow = 0 To mRecCount
                             ' Val turns an empty or null cell into 0 and reads only the leading
                             ' number. For example, 5 and 2.5 give 7.5.
@@ -111,7 +111,7 @@ Partial Public Class frmOnHandList
                     '写入合计栏
                     mRecCount = outGV.Rows.Count - 1
                     Valpos = 0
-                    If mRecCount > 0 Then
+                    If mRecCount >= 0 Then
                         For mRow = 0 To mRecCount
                             mOutToTAmt = mOutToTAmt + Val(outGV.Rows(mRow).Cells(3).Value & "")
                         Next
@@ -128,7 +128,7 @@ Partial Public Class frmOnHandList
                     '写入合计栏
                     mRecCount = inoutGV.Rows.Count - 1
                     Valpos = 0
-                    If mRecCount > 0 Then
+                    If mRecCount >= 0 Then
                         For mRow = 0 To mRecCount
                             ' In the combined grid, column 4 holds receipt quantity and column 5
                             ' holds issue quantity; they are summed separately.
@@ -439,13 +439,13 @@ Partial Public Class frmOnHandList
             End With
             Dim thread1 As Threading.Thread = New Threading.Thread(AddressOf clsThread.PrintData)
             PrintThreadId = mThreadId
+            AddHandler clsThread.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
             thread1.Start()
             ' Print stays disabled while the report is built in the background. Timer1 is switched
             ' on here so the finished result can be picked up later.
             t_menu_record_Print.Enabled = False
             s_menu_print.Enabled = False
             Timer1.Enabled = True
-            AddHandler clsThread.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question + MsgBoxStyle.OkOnly, "信息提示")
         End Try
@@ -527,9 +527,9 @@ Partial Public Class frmOnHandList
                 End With
                 Dim thread1 As Threading.Thread = New Threading.Thread(AddressOf clsThread.ExportDsToExcel)
                 ExportThreadId = mThreadId
+                AddHandler clsThread.ProcessComplete_ExportData, AddressOf ProcessComplete
                 thread1.Start()
                 Timer1.Enabled = True
-                AddHandler clsThread.ProcessComplete_ExportData, AddressOf ProcessComplete
             Catch ex As Exception
                 MsgBox(ex.ToString, MsgBoxStyle.Question + MsgBoxStyle.OkOnly, "信息提示")
             End Try
