@@ -2,8 +2,8 @@ Public Class frmRoleRight
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' These fields are Shared, so they outlive a single form instance. A reopened form starts with
-    ''' the TagCode and NowUserName left by the previous one.
+    ''' These fields are Shared, so they outlive a single form instance. TagCode is cleared on load;
+    ''' a reopened form starts with the NowUserName left by the previous one.
     ''' </summary>
     Public Shared TagCode As String = ""
     Public Shared TagName As String = ""
@@ -28,6 +28,7 @@ Public Class frmRoleRight
     Dim isSuperRole As Boolean = False '标记是否最高级别角色
     Dim CurrentUserRoleCode As String  '记录当前用户的主角色编码
     Private Sub frmRoleRight_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        TagCode = ""
         Me.Show()
         '检查当前角色是否为最高级别
         Dim clsCommon As New clsCommon
@@ -42,7 +43,9 @@ Public Class frmRoleRight
 
         '首先检查打开权限
         GetRoleRight()
+        If Me.IsDisposed Then Exit Sub
         GetUserRight()
+        If Me.IsDisposed Then Exit Sub
 
         '加载角色树
         GetTreeViewList("")
@@ -102,6 +105,7 @@ Public Class frmRoleRight
         txtSeq.Text = ""
         txtRole.Text = ""
         lblRole.Text = ""
+        chkIsSuper.Checked = False
 
 
         Dim myDs As New DataSet
@@ -129,8 +133,8 @@ Public Class frmRoleRight
                 txtSeq.Text = myDs.Tables(0).Rows(0).Item("seq").ToString
                 txtRole.Text = myDs.Tables(0).Rows(0).Item("role").ToString
                 lblRole.Text = myDs.Tables(0).Rows(0).Item("role").ToString
-                ' When no row comes back, the check box keeps its previous state, unlike the text
-                ' fields cleared above.
+                ' The check box is cleared above with the text fields and is set here only when a
+                ' row comes back.
                 chkIsSuper.Checked = myDs.Tables(0).Rows(0).Item("issuper")
             End If
         Catch oExp As Exception
@@ -338,6 +342,9 @@ Public Class frmRoleRight
         Dim fieldList As String = "A.seqid as 标识, A.username as 用户名, B.name as 姓名, C.dept as 所属部门, D.pos as 职位, E.role as 角色"
         Dim ftables As String = "pw as A,employee as B,dept as C,pos as D,role as E"
         Dim matchval As String = "A.empid=B.seqid and  B.deptcode=C.code and B.poscode=D.code and A.roleid=E.seqid"
+        If myCode = "000000" Then
+            myCode = ""
+        End If
         Dim mylen As Integer = Len(myCode)
         If mylen > 0 Then
             ' This prefix match lists users whose role code begins with the selected code. For
@@ -626,6 +633,10 @@ Public Class frmRoleRight
 
         If sTagCode = "" Then
             MsgBox("请选择源权限组!")
+            Exit Sub
+        End If
+        If TagCode = "" Or TagCode = "000000" Then
+            MsgBox("请选择角色!")
             Exit Sub
         End If
         ' The selected source group code must differ from the current user's role code.
