@@ -108,10 +108,10 @@ Public Class frmSelectSummary
             Dim GetDataThread As New System.Threading.Thread(AddressOf ClsDs.ProcessGetSQLDatasetWithIDname)
             '记录后台线程ID:
             DsThreadId = thId
+            AddHandler ClsDs.ProcessComplete_GetSQLDataSetWithIDName, AddressOf ProcessCompleteGetDataset
             GetDataThread.Start()
             Timer1.Enabled = True
             picProgress.Visible = True
-            AddHandler ClsDs.ProcessComplete_GetSQLDataSetWithIDName, AddressOf ProcessCompleteGetDataset
         Catch ex As Exception
             MsgBox(ex.ToString(), MsgBoxStyle.Question, "信息提示")
         End Try
@@ -197,6 +197,7 @@ Public Class frmSelectSummary
     End Sub
 
     Private Sub GV_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GV.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         SelectValue()
     End Sub
 
