@@ -344,7 +344,7 @@ Partial Public Class frmShipAdd
     Private Sub s_menu_next_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s_menu_next.Click
         '后
         CurrentPageId = CurrentPageId + 1
-        If CurrentPageId >= CurrentPageCount Then CurrentPageId = CurrentPageCount
+        If CurrentPageId >= CurrentPageCount Then CurrentPageId = CurrentPageCount - 1
         AssignheaderValue(CurrentPageId)
         GetPageStatus()
     End Sub
