@@ -118,11 +118,11 @@ Partial Public Class frmShipSummaryList
             ' tick.
             PrintThreadId = ThreadId
 
+            AddHandler printDataThread.ProcessComplete_PrintData, AddressOf ProcessCompletePrint 'addhandler语句
             t.Start()
             t_menu_record_Print.Enabled = False
             s_menu_print.Enabled = False
             Timer1.Enabled = True
-            AddHandler printDataThread.ProcessComplete_PrintData, AddressOf ProcessCompletePrint 'addhandler语句
         Catch ext As Exception
             MsgBox(ext.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -134,6 +134,7 @@ Partial Public Class frmShipSummaryList
     ''' </summary>
     Private Sub ProcessCompletePrint(ByVal resultValue As String, ByVal ds As DataSet, ByVal ReportFileName As String, ByVal ThreadId As Integer)
         If Strings.Left(resultValue, 1) = "N" Then
+            pub_tmpDs = New DataSet
             MsgBox(resultValue.ToString)
         Else
             pub_tmpDs = New DataSet
@@ -203,9 +204,9 @@ Partial Public Class frmShipSummaryList
                 Dim t As New System.Threading.Thread(AddressOf exportDataThread.ExportDsToExcel)
                 ExportThreadId = ThreadId
 
+                AddHandler exportDataThread.ProcessComplete_ExportData, AddressOf ProcessComplete 'addhandler语句
                 t.Start()
                 Timer1.Enabled = True
-                AddHandler exportDataThread.ProcessComplete_ExportData, AddressOf ProcessComplete 'addhandler语句
             Catch ext As Exception
                 MsgBox(ext.ToString, MsgBoxStyle.Question, "信息提示")
             End Try
