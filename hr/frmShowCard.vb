@@ -53,4 +53,10 @@ Public Class frmShowCard
     Private Sub CV_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CV.Load
 
     End Sub
+
+    Private Sub frmShowCard_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        CV.ReportSource = Nothing
+        rptDoc.Close()
+        rptDoc.Dispose()
+    End Sub
 End Class

@@ -42,6 +42,8 @@ namespace CrystalDecisions.CrystalReports.Engine
         }
 
         public void SetDataSource(DataTable dataTable) { Data = dataTable; }
+
+        public void Close() { Data = null; }
     }
 }
 
