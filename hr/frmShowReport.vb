@@ -59,6 +59,11 @@ Public Class frmShowReport
 
     End Sub
 
+    Private Sub frmShowReport_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        CV.ReportSource = Nothing
+        rptDoc.Close()
+    End Sub
+
     Private Sub CV_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CV.Load
 
     End Sub
