@@ -9,6 +9,10 @@ Partial Class frmShowSalaryC
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
+            If disposing AndAlso rptDoc IsNot Nothing Then
+                rptDoc.Close()
+                rptDoc.Dispose()
+            End If
         Finally
             MyBase.Dispose(disposing)
         End Try
