@@ -54,7 +54,7 @@ Public Class frmSummaryList
         clsLogin = Nothing
 
         '指定页码尺寸
-        txtPerPage.Items.Add("40")
+        txtPerPage.Items.Add("20")
         txtPerPage.Items.Add("40")
         txtPerPage.Items.Add("60")
         txtPerPage.Items.Add("80")
@@ -134,7 +134,7 @@ Public Class frmSummaryList
         If Len(txtPerPage.Text) > 0 Then
             If txtPerPage.Text <> mPageSize Then
                 ' Typed sizes are rounded and made positive, e.g. "-25.6" becomes 26.
-                mPageSize = Math.Abs(Math.Round(Val(txtPerPage.Text), 0))
+                If Math.Abs(Math.Round(Val(txtPerPage.Text), 0)) > 0 Then mPageSize = Math.Abs(Math.Round(Val(txtPerPage.Text), 0))
                 txtPerPage.Text = mPageSize
                 GetPageCount()
             End If
@@ -203,9 +203,9 @@ Public Class frmSummaryList
             Dim rptThread As New ThreadStart(AddressOf clsDataSet.ProcessGetSQLDatasetWithCustWhereDs)
             Dim SearchThread As New Thread(rptThread)
             PageCountThreadId = ThreadId
+            AddHandler clsDataSet.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
             SearchThread.Start()
             Timer1.Enabled = True
-            AddHandler clsDataSet.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
