@@ -188,7 +188,7 @@ Public Class frmTrainList
                 ' A non-numeric entry is restored above. A numeric one is rounded and made
                 ' positive, so "-30.6" becomes 31. The recount runs only when the size actually
                 ' changes.
-                mPageSize = Math.Abs(Math.Round(Val(txtPerPage.Text), 0))
+                If Math.Abs(Math.Round(Val(txtPerPage.Text), 0)) > 0 Then mPageSize = Math.Abs(Math.Round(Val(txtPerPage.Text), 0))
                 txtPerPage.Text = mPageSize
                 Call GetPageCount()
             End If
@@ -441,12 +441,12 @@ Public Class frmTrainList
                 f1_1 = "%" & f1_1 & "%"
                 f1_2 = "%" & f1_2 & "%"
 
-                whereStr = whereStr & "((A.descn like '" & f1_1 & "' or A.result like '" & f1_1 & "' or A.trainuser like '" & f1_1 & "' or A.approveuser like '" & f1_1 & "')"
+                whereStr = whereStr & "((A.descn like '" & f1_1 & "' or A.result like '" & f1_1 & "' or A.trainuser like '" & f1_1 & "' or A.appuser like '" & f1_1 & "')"
                 whereStr = whereStr & " and "
-                whereStr = whereStr & "(A.descn like '" & f1_2 & "' or A.result like '" & f1_2 & "' or A.trainuser like '" & f1_2 & "' or A.approveuser like '" & f1_2 & "'))"
+                whereStr = whereStr & "(A.descn like '" & f1_2 & "' or A.result like '" & f1_2 & "' or A.trainuser like '" & f1_2 & "' or A.appuser like '" & f1_2 & "'))"
             Else
                 f1_1 = "%" & f1 & "%"
-                whereStr = whereStr & "(A.descn like '" & f1_1 & "' or A.result like '" & f1_1 & "' or A.trainuser like '" & f1_1 & "' or A.approveuser like '" & f1_1 & "')"
+                whereStr = whereStr & "(A.descn like '" & f1_1 & "' or A.result like '" & f1_1 & "' or A.trainuser like '" & f1_1 & "' or A.appuser like '" & f1_1 & "')"
             End If
 
         End If
@@ -622,6 +622,9 @@ Public Class frmTrainList
         Dim FormId As String = "emp_train"
 
         If MsgBox("确定审批当前选择范围内的培训内容吗?审批后不能再修改", MsgBoxStyle.YesNo, "信息提示") = MsgBoxResult.No Then
+            Dim myRelease As New clsCommon
+            ThreadId = myRelease.ReleaseThreadLine(ThreadId)
+            myRelease = Nothing
             Exit Sub
         End If
 
@@ -634,12 +637,11 @@ Public Class frmTrainList
 
             Dim myThread As New System.Threading.Thread(AddressOf myPass.ProcessApproveOrder)
             ApproveThreadId = ThreadId
+            AddHandler myPass.ProcessComplete_Approve, AddressOf ProcessCompleteApprove
             myThread.Start()
             Me.t_menu_File_Approve.Enabled = False
             Me.s_menu_approve.Enabled = False
             Timer1.Enabled = True
-
-            AddHandler myPass.ProcessComplete_Approve, AddressOf ProcessCompleteApprove
 
         Catch ee As Exception
             MsgBox(ee.ToString, MsgBoxStyle.Question, "信息提示")
@@ -865,12 +867,11 @@ Public Class frmTrainList
 
             Dim myThread As New System.Threading.Thread(AddressOf mPrintDataThread.PrintData)
             PrintThreadId = ThreadId
+            AddHandler mPrintDataThread.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
             myThread.Start()
             Me.t_menu_record_Print.Enabled = False
             Me.s_menu_print.Enabled = False
             Timer1.Enabled = True
-
-            AddHandler mPrintDataThread.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
 
         Catch ee As Exception
             MsgBox(ee.ToString, MsgBoxStyle.Question, "信息提示")
@@ -883,6 +884,7 @@ Public Class frmTrainList
         ' name are handed over through pub_tmpDs and pub_tmpRptName for PrintReport.
         If Strings.Left(mPrintDataStr, 1) = "N" Then
             MsgBox(mPrintDataStr.ToString)
+            pub_tmpDs = New DataSet
         Else
             pub_tmpDs = New DataSet
             pub_tmpDs = mPrintDs
@@ -952,10 +954,9 @@ Public Class frmTrainList
                 mExportDataThread.m_ExportDs = New DataSet
                 Dim myThread As New System.Threading.Thread(AddressOf mExportDataThread.ExportDsToExcel)
                 ExportThreadId = ThreadId
+                AddHandler mExportDataThread.ProcessComplete_ExportData, AddressOf ProcessComplete
                 myThread.Start()
                 Timer1.Enabled = True
-
-                AddHandler mExportDataThread.ProcessComplete_ExportData, AddressOf ProcessComplete
             Catch ee As Exception
                 MsgBox(ee.ToString, MsgBoxStyle.Question, "信息提示")
             End Try
@@ -1016,7 +1017,7 @@ Public Class frmTrainList
 
     Private Sub SetMenuStatus()
         '记录操作菜单状态
-        t_menu_File_add.Enabled = False
+        t_menu_File_add.Enabled = True
         t_menu_File_Edit.Enabled = False
         t_menu_File_Del.Enabled = False
         t_menu_record_Print.Enabled = False
@@ -1203,12 +1204,12 @@ Public Class frmTrainList
     Private Sub txtCustView_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCustView.SelectedIndexChanged
 
         Try
-            ReadyChangeColumns = False
             If Len(txtCustView.Text) > 0 Then
                 CustViewName = txtCustView.Text
                 ' The grid is rebuilt only when the chosen name differs from the one last loaded.
                 ' The default name restores the built-in arrays.
                 If OldCustViewName <> CustViewName Then
+                    ReadyChangeColumns = False
                     If CustViewName = dftCustViewName Then
                         GetDefaultView()
                     Else

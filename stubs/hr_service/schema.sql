@@ -43,7 +43,7 @@ create table empGroup_s (seqid integer primary key, groupname text, empid text);
 create table empvacant (seqid integer primary key, reqdate datetime, name text, sex text, wed text, clan text, native text, degree text, reqpos text,
   reqsalary text, tel text, phone text, status text, address text, id text);
 create table emp_train (seqid integer primary key, id text, descn text, cmpy text, startdate datetime, enddate datetime, orgain text, result text, permit text,
-  trainuser text, idate datetime, iuser text, appdate datetime, appuser text, apprane text, approveuser text);
+  trainuser text, idate datetime, iuser text, appdate datetime, appuser text, apprane text);
 create table compactsample (seqid integer primary key, area text, comtext text);
 create table approvesalary (seqid integer primary key, salyear integer, salmonth integer, salary bit not null default 0, checkin bit not null default 0);
 create table saltype (seqid integer primary key, saltype text);
