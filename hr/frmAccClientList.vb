@@ -334,9 +334,9 @@ Public Class frmAccClientList
             Dim ThreadStart As System.Threading.ThreadStart = AddressOf ThreadMdl.ProcessGetSQLDatasetWithCustWhereDs
             Dim DealThread As System.Threading.Thread = New System.Threading.Thread(ThreadStart)
             SumThreadId = ThreadId
+            AddHandler ThreadMdl.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteSumAmount
             DealThread.Start()
             Timer1.Enabled = True
-            AddHandler ThreadMdl.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteSumAmount
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -450,9 +450,9 @@ Public Class frmAccClientList
             Dim ThreadStart As System.Threading.ThreadStart = AddressOf ThreadMdl.ProcessGetPageDataset_SeqId
             Dim DealThread As System.Threading.Thread = New System.Threading.Thread(ThreadStart)
             OrderDtThreadId = ThreadId
+            AddHandler ThreadMdl.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
             DealThread.Start()
             Timer1.Enabled = True
-            AddHandler ThreadMdl.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -882,11 +882,11 @@ Public Class frmAccClientList
             Dim ThreadStart As System.Threading.ThreadStart = AddressOf ThreadMdl.PrintData
             Dim DealThread As System.Threading.Thread = New System.Threading.Thread(ThreadStart)
             PrintThreadId = ThreadId
+            AddHandler ThreadMdl.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
             DealThread.Start()
             t_menu_record_Print.Enabled = False
             s_menu_print.Enabled = False
             Timer1.Enabled = True
-            AddHandler ThreadMdl.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -965,11 +965,11 @@ Public Class frmAccClientList
                 Dim ThreadStart As System.Threading.ThreadStart = AddressOf ThreadMdl.ExportDsToExcel
                 Dim DealThread As System.Threading.Thread = New System.Threading.Thread(ThreadStart)
                 ExportThreadId = ThreadId
+                AddHandler ThreadMdl.ProcessComplete_ExportData, AddressOf ProcessComplete
                 DealThread.Start()
                 t_menu_record_Export.Enabled = False
                 s_menu_export.Enabled = False
                 Timer1.Enabled = True
-                AddHandler ThreadMdl.ProcessComplete_ExportData, AddressOf ProcessComplete
             Catch ex As Exception
                 MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
             End Try

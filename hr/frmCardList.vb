@@ -895,11 +895,10 @@ Public Class frmCardList
                 Dim MyThread As New Threading.Thread(AddressOf ClsObj.ExportDsToExcel)
                 ExportThreadId = ThreadId
 
+                AddHandler ClsObj.ProcessComplete_ExportData, AddressOf ProcessComplete
                 MyThread.Start()
 
                 Timer1.Enabled = True
-
-                AddHandler ClsObj.ProcessComplete_ExportData, AddressOf ProcessComplete
 
             Catch ex As Exception
                 MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")

@@ -275,9 +275,9 @@ Public Class frmCashBankList
             clsdata.m_ThreadId = ThreadId
             Dim Countthread As New Threading.Thread(AddressOf clsdata.ProcessGetSQLDatasetWithCustWhereDs)
             SumThreadId = ThreadId
+            AddHandler clsdata.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteSumAmount
             Countthread.Start()
             Timer1.Enabled = True
-            AddHandler clsdata.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteSumAmount
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -375,9 +375,9 @@ Public Class frmCashBankList
             pgClass.m_ThreadId = ThreadId
             Dim getpagethread As New System.Threading.Thread(AddressOf pgClass.ProcessGetPageDataset_SeqId)
             OrderDtThreadId = ThreadId
+            AddHandler pgClass.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
             getpagethread.Start()
             Timer1.Enabled = True
-            AddHandler pgClass.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -777,9 +777,9 @@ Public Class frmCashBankList
             clsdata.m_ThreadId = ThreadId
             Dim Printthread As New Threading.Thread(AddressOf clsdata.PrintData)
             PrintThreadId = ThreadId
+            AddHandler clsdata.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
             ' Both print commands stay disabled until Timer1_Tick sees the print thread finish.
             Printthread.Start() : t_menu_record_Print.Enabled = False : s_menu_print.Enabled = False : Timer1.Enabled = True
-            AddHandler clsdata.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -848,13 +848,13 @@ Public Class frmCashBankList
                 clsdata.m_ExportDs = New DataSet
                 Dim Exportthread As New Threading.Thread(AddressOf clsdata.ExportDsToExcel)
                 ExportThreadId = ThreadId
+                AddHandler clsdata.ProcessComplete_ExportData, AddressOf ProcessComplete
                 Exportthread.Start()
 
                 ' Both export commands stay disabled until Timer1_Tick sees the export thread
                 ' finish.
                 t_menu_record_Export.Enabled = False : s_menu_export.Enabled = False
                 Timer1.Enabled = True
-                AddHandler clsdata.ProcessComplete_ExportData, AddressOf ProcessComplete
             Catch ex As Exception
                 MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
             End Try

@@ -484,10 +484,10 @@ Public Class frmCheckInEdit
             ' The query runs on a worker thread. The grid is bound later from Timer1_Tick on the
             ' UI thread; the completion handler only marks the slot finished.
             Dim t As New Thread(AddressOf ThreadWork.ProcessGetSQLDatasetWithIDname)
+            AddHandler ThreadWork.ProcessComplete_GetSQLDataSetWithIDName, AddressOf Me.ProcessCompleteGetDataset
             t.Start()
             Timer1.Enabled = True
             picProgress.Visible = True
-            AddHandler ThreadWork.ProcessComplete_GetSQLDataSetWithIDName, AddressOf Me.ProcessCompleteGetDataset
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -1168,9 +1168,9 @@ Public Class frmCheckInEdit
                 ' False.
                 Dim t As New Thread(AddressOf ThreadWork.ExportDsToExcel)
                 ExportThreadId = ThreadId
+                AddHandler ThreadWork.ProcessComplete_ExportData, AddressOf Me.ProcessComplete
                 t.Start()
                 Timer1.Enabled = True
-                AddHandler ThreadWork.ProcessComplete_ExportData, AddressOf Me.ProcessComplete
             Catch ex As Exception
                 MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
             End Try

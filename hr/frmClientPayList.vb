@@ -209,9 +209,9 @@ Public Class frmClientPayList
             Dim getDsThread As New Threading.Thread(AddressOf clsObject.ProcessGetSQLDatasetWithCustWhereDs)
 
             PageCountThreadId = ThreadId
+            AddHandler clsObject.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
             getDsThread.Start()
             Timer1.Enabled = True
-            AddHandler clsObject.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -268,9 +268,9 @@ Public Class frmClientPayList
             Dim getDsThread As New Threading.Thread(AddressOf clsObject.ProcessGetSQLDatasetWithCustWhereDs)
 
             SumThreadId = ThreadId
+            AddHandler clsObject.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteSumAmount
             getDsThread.Start()
             Timer1.Enabled = True
-            AddHandler clsObject.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteSumAmount
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -358,9 +358,9 @@ Public Class frmClientPayList
             Dim getDsThread As New Threading.Thread(AddressOf clsObject.ProcessGetPageDataset_SeqId)
             '启动线程前先做好标记
             OrderDtThreadId = ThreadId
+            AddHandler clsObject.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
             getDsThread.Start()
             Timer1.Enabled = True
-            AddHandler clsObject.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -699,12 +699,12 @@ Public Class frmClientPayList
             clsObject.m_ThreadId = ThreadId
             Dim PrintThread As New Threading.Thread(AddressOf clsObject.PrintData)
             PrintThreadId = ThreadId
+            AddHandler clsObject.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
             PrintThread.Start()
             t_menu_record_Print.Enabled = False
             s_menu_print.Enabled = False
 
             Timer1.Enabled = True
-            AddHandler clsObject.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -778,12 +778,12 @@ Public Class frmClientPayList
             clsObject.m_ExportDs = New DataSet
             Dim exportDsThread As New Threading.Thread(AddressOf clsObject.ExportDsToExcel)
             ExportThreadId = ThreadId
+            AddHandler clsObject.ProcessComplete_ExportData, AddressOf ProcessComplete
             exportDsThread.Start()
             t_menu_record_Export.Enabled = False
             s_menu_export.Enabled = False
 
             Timer1.Enabled = True
-            AddHandler clsObject.ProcessComplete_ExportData, AddressOf ProcessComplete
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try

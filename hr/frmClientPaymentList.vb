@@ -285,9 +285,9 @@ Public Class frmClientPaymentList
             cmdata.m_ThreadId = ThreadId
             Dim cmThread As New Thread(AddressOf cmdata.ProcessGetSQLDatasetWithCustWhereDs)
             SumThreadId = ThreadId
+            AddHandler cmdata.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteSumAmount
             cmThread.Start()
             Timer1.Enabled = True
-            AddHandler cmdata.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteSumAmount
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -383,9 +383,9 @@ Public Class frmClientPaymentList
             cmdata.m_ThreadId = ThreadId
             Dim cmThread As New Thread(AddressOf cmdata.ProcessGetPageDataset_SeqId)
             OrderDtThreadId = ThreadId
+            AddHandler cmdata.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
             cmThread.Start()
             Timer1.Enabled = True
-            AddHandler cmdata.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -594,11 +594,11 @@ Public Class frmClientPaymentList
             cmdata.m_ThreadId = ThreadId
             Dim cmThread As New Thread(AddressOf cmdata.ProcessApproveOrder)
             ApproveThreadId = ThreadId
+            AddHandler cmdata.ProcessComplete_Approve, AddressOf ProcessCompleteApprove
             cmThread.Start()
             t_menu_File_approve.Enabled = False
             s_menu_approve.Enabled = False
             Timer1.Enabled = True
-            AddHandler cmdata.ProcessComplete_Approve, AddressOf ProcessCompleteApprove
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -837,11 +837,11 @@ Public Class frmClientPaymentList
             prdata.m_ThreadId = ThreadId
             Dim prThread As New Thread(AddressOf prdata.PrintData)
             PrintThreadId = ThreadId
+            AddHandler prdata.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
             prThread.Start()
             t_menu_record_Print.Enabled = False
             s_menu_print.Enabled = False
             Timer1.Enabled = True
-            AddHandler prdata.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -912,11 +912,11 @@ Public Class frmClientPaymentList
                 epdata.m_ExportDs = New DataSet
                 Dim epThread As New Thread(AddressOf epdata.ExportDsToExcel)
                 ExportThreadId = ThreadId
+                AddHandler epdata.ProcessComplete_ExportData, AddressOf ProcessComplete
                 epThread.Start()
                 t_menu_record_Export.Enabled = False
                 s_menu_export.Enabled = False
                 Timer1.Enabled = True
-                AddHandler epdata.ProcessComplete_ExportData, AddressOf ProcessComplete
             Catch ex As Exception
                 MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
             End Try

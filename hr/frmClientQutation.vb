@@ -195,12 +195,11 @@ Public Class frmClientQutation
             Dim ProcessWEBInfo As New System.Threading.Thread(AddressOf tmpObj.ProcessGetSQLDatasetWithCustWhereDs)
 
             PageCountThreadId = ThreadId
+            AddHandler tmpObj.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
             ProcessWEBInfo.Start()
 
             picProgress.Left = GV.Left + 100
             Timer1.Enabled = True
-
-            AddHandler tmpObj.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
@@ -319,13 +318,12 @@ Public Class frmClientQutation
 
             Dim ProcessWEBInfo As New System.Threading.Thread(AddressOf tmpObj.ProcessGetPageDataset_SeqId)
 
+            AddHandler tmpObj.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
             ProcessWEBInfo.Start()
 
             OnhandThreadId = ThreadId
 
             Timer1.Enabled = True
-
-            AddHandler tmpObj.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
@@ -561,14 +559,13 @@ Public Class frmClientQutation
             ' handler has cleared the flag.
             isStartQutationThreadId = True
 
+            AddHandler tmpObj.ProcessComplete_GetSQLDataSet, AddressOf ProcessCompleteGetQutationList
             ProcessWEBInfo.Start()
 
             Timer1.Enabled = True
 
             picProgress.Left = GV.Left + 500
             picProgress.Visible = True
-
-            AddHandler tmpObj.ProcessComplete_GetSQLDataSet, AddressOf ProcessCompleteGetQutationList
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
@@ -937,6 +934,7 @@ Public Class frmClientQutation
             Dim ProcessPrint As New System.Threading.Thread(AddressOf tmpObj.PrintData)
 
             PrintThreadId = ThreadId
+            AddHandler tmpObj.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
             ProcessPrint.Start()
 
             ' Printing stays disabled until Timer1_Tick sees the print slot finish.
@@ -944,8 +942,6 @@ Public Class frmClientQutation
             s_menu_print.Enabled = False
 
             Timer1.Enabled = True
-
-            AddHandler tmpObj.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
@@ -1041,10 +1037,9 @@ Public Class frmClientQutation
                 Dim ProcessWEBInfo As New System.Threading.Thread(AddressOf tmpObj.ExportDsToExcel)
 
                 ExportThreadId = ThreadId
+                AddHandler tmpObj.ProcessComplete_ExportData, AddressOf ProcessComplete
                 ProcessWEBInfo.Start()
                 Timer1.Enabled = True
-
-                AddHandler tmpObj.ProcessComplete_ExportData, AddressOf ProcessComplete
 
             Catch ex As Exception
                 MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")

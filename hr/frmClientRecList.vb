@@ -298,9 +298,9 @@ Public Class frmClientRecList
             cds.m_ThreadId = ThreadId
             Dim t As New System.Threading.Thread(AddressOf cds.ProcessGetSQLDatasetWithCustWhereDs)
             SumThreadId = ThreadId
+            AddHandler cds.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteSumAmount
             t.Start()
             Timer1.Enabled = True
-            AddHandler cds.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteSumAmount
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -403,9 +403,9 @@ Public Class frmClientRecList
             cds.m_ThreadId = ThreadId
             Dim t As New System.Threading.Thread(AddressOf cds.ProcessGetPageDataset_SeqId)
             OrderDtThreadId = ThreadId
+            AddHandler cds.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
             t.Start()
             Timer1.Enabled = True
-            AddHandler cds.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -789,11 +789,11 @@ Public Class frmClientRecList
             Prt.m_ThreadId = ThreadId
             Dim t As New System.Threading.Thread(AddressOf Prt.PrintData)
             PrintThreadId = ThreadId
+            AddHandler Prt.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
             t.Start()
             t_menu_record_Print.Enabled = False
             s_menu_print.Enabled = False
             Timer1.Enabled = True
-            AddHandler Prt.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -874,11 +874,11 @@ processFinish:
                 ExpFile.m_ExportDs = New DataSet
                 Dim t As New System.Threading.Thread(AddressOf ExpFile.ExportDsToExcel)
                 ExportThreadId = ThreadId
+                AddHandler ExpFile.ProcessComplete_ExportData, AddressOf ProcessComplete
                 t.Start()
                 t_menu_record_Export.Enabled = False
                 s_menu_export.Enabled = False
                 Timer1.Enabled = True
-                AddHandler ExpFile.ProcessComplete_ExportData, AddressOf ProcessComplete
             Catch ex As Exception
                 MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
             End Try

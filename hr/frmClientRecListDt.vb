@@ -140,11 +140,10 @@ Public Class frmClientRecListDt
 
             Dim aThread As New System.Threading.Thread(AddressOf mySQLDs.ProcessGetSQLDataset)
             ItemDtThreadId = mThreadID
-            aThread.Start()
-            Timer1.Enabled = True
-
             ' The load result is taken by Timer1_Tick, not by this event.
             AddHandler mySQLDs.ProcessComplete_GetSQLDataSet, AddressOf ProcessCompleteGridList
+            aThread.Start()
+            Timer1.Enabled = True
         Catch ex As Exception
             MsgBox(ex.ToString, vbQuestion, "信息提示")
         End Try

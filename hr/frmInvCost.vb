@@ -226,13 +226,12 @@ Public Class frmInvCost
 
             Dim tmpThread As New System.Threading.Thread(AddressOf tmpClsDs.ProcessGetSQLDatasetWithCustWhereDs)
             PageCountThreadId = ThreadId '赋新线程值
-            tmpThread.Start()
-
-            Timer1.Enabled = True
-
             ' Completion only flags the slot as finished. Timer1_Tick then reads ThreadDs and
             ' continues the chain.
             AddHandler tmpClsDs.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
+            tmpThread.Start()
+
+            Timer1.Enabled = True
 
 
         Catch ex As Exception
@@ -435,6 +434,7 @@ Public Class frmInvCost
             tmpClsDs.m_ThreadId = ThreadId
 
             Dim tmpThread As New System.Threading.Thread(AddressOf tmpClsDs.ProcessGetPageDataset_SeqId)
+            AddHandler tmpClsDs.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
             tmpThread.Start()
 
             DtThreadId = ThreadId
@@ -442,7 +442,6 @@ Public Class frmInvCost
             ' result.
             ThreadIsLock(DtThreadId) = True
             Timer1.Enabled = True
-            AddHandler tmpClsDs.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -586,11 +585,10 @@ Public Class frmInvCost
 
             Dim tmpThread As New System.Threading.Thread(AddressOf tmpClsDs.ProcessGetSQLDatasetWithCustWhereDs)
             SumThreadId = ThreadId '赋新线程值
+            AddHandler tmpClsDs.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteSumAmount
             tmpThread.Start()
 
             Timer1.Enabled = True
-
-            AddHandler tmpClsDs.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteSumAmount
 
 
         Catch ex As Exception
@@ -1076,11 +1074,10 @@ Public Class frmInvCost
 
                 Dim tmpThread As New System.Threading.Thread(AddressOf tmpClsDs.ExportDsToExcel)
                 ExportThreadId = ThreadId
+                AddHandler tmpClsDs.ProcessComplete_ExportData, AddressOf ProcessComplete
                 tmpThread.Start()
 
                 Timer1.Enabled = True
-
-                AddHandler tmpClsDs.ProcessComplete_ExportData, AddressOf ProcessComplete
             Catch ex As Exception
                 MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
             End Try

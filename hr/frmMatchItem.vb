@@ -274,9 +274,8 @@ Public Class frmMatchItem
 
             Dim myThread As New Threading.Thread(AddressOf myCls.ProcessSaveOrder)
             SaveThreadId = ThreadId
-            myThread.Start()
-
             AddHandler myCls.ProcessComplete_SaveOrder, AddressOf ProcessCompleteSaveMatchItem
+            myThread.Start()
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try

@@ -426,9 +426,9 @@ Public Class frmMonthlyJXCList
             clsPageDs.m_ThreadId = ThreadId
             Dim t As New System.Threading.Thread(AddressOf clsPageDs.ProcessGetPageDataset_SeqId)
             ItemDtThreadId = ThreadId
+            AddHandler clsPageDs.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
             t.Start()
             Timer1.Enabled = True
-            AddHandler clsPageDs.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -502,9 +502,9 @@ Public Class frmMonthlyJXCList
             clsSQLDs.m_ThreadId = ThreadId
             Dim t As New System.Threading.Thread(AddressOf clsSQLDs.ProcessGetSQLDatasetWithCustWhereDs)
             SumThreadId = ThreadId
+            AddHandler clsSQLDs.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteSumAmount
             t.Start()
             Timer1.Enabled = True
-            AddHandler clsSQLDs.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteSumAmount
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -908,13 +908,13 @@ Public Class frmMonthlyJXCList
             PrintObj.m_ThreadId = ThreadId
             Dim t As New System.Threading.Thread(AddressOf PrintObj.PrintData)
             PrintThreadId = ThreadId
+            AddHandler PrintObj.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
             t.Start()
             ' Print stays disabled until the timer sees this thread finish. A second request
             ' cannot start over the first.
             t_menu_record_Print.Enabled = False
             s_menu_print.Enabled = False
             Timer1.Enabled = True
-            AddHandler PrintObj.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -994,9 +994,9 @@ Public Class frmMonthlyJXCList
                 childobj.m_ExportDs = New DataSet
                 Dim t As New System.Threading.Thread(AddressOf childobj.ExportDsToExcel)
                 ExportThreadId = ThreadId
+                AddHandler childobj.ProcessComplete_ExportData, AddressOf ProcessComplete
                 t.Start()
                 Timer1.Enabled = True
-                AddHandler childobj.ProcessComplete_ExportData, AddressOf ProcessComplete
             Catch ex As Exception
                 MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
             End Try

@@ -437,10 +437,9 @@ Public Class frmMonthlyOnhandList
             clsMyGenCode.set_m_ThreadId = ThreadId
             Dim thdcustview As New System.Threading.Thread(AddressOf clsMyGenCode.ProcessGetPageDataset_SeqId)
             ItemDtThreadId = ThreadId
+            AddHandler clsMyGenCode.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
             thdcustview.Start()
             Timer1.Enabled = True
-
-            AddHandler clsMyGenCode.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question + MsgBoxStyle.OkOnly, "信息提示")
         End Try
@@ -518,10 +517,9 @@ Public Class frmMonthlyOnhandList
 
             Dim thdcustview As New System.Threading.Thread(AddressOf clsMyGenCode.ProcessGetSQLDatasetWithCustWhereDs)
             SumThreadId = ThreadId
+            AddHandler clsMyGenCode.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteSumAmount
             thdcustview.Start()
             Timer1.Enabled = True
-
-            AddHandler clsMyGenCode.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteSumAmount
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question + MsgBoxStyle.OkOnly, "信息提示")
         End Try
@@ -920,6 +918,7 @@ Public Class frmMonthlyOnhandList
 
             Dim thdGetPrintData As New System.Threading.Thread(AddressOf PrintdataThread.PrintData)
             PrintThreadId = ThreadId
+            AddHandler PrintdataThread.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
             thdGetPrintData.Start()
 
             ' Print stays disabled until Timer1_Tick sees this job finish, which prevents
@@ -928,7 +927,6 @@ Public Class frmMonthlyOnhandList
             s_menu_print.Enabled = False
 
             Timer1.Enabled = True
-            AddHandler PrintdataThread.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question + MsgBoxStyle.OkOnly, "信息提示")
@@ -1027,10 +1025,9 @@ Public Class frmMonthlyOnhandList
 
                 Dim thdWithCustExportDataset As New System.Threading.Thread(AddressOf exportThread.ExportDsToExcel)
                 ExportThreadId = ThreadId
+                AddHandler exportThread.ProcessComplete_ExportData, AddressOf ProcessComplete
                 thdWithCustExportDataset.Start()
                 Timer1.Enabled = True
-
-                AddHandler exportThread.ProcessComplete_ExportData, AddressOf ProcessComplete
             Catch ex As Exception
                 MsgBox(ex.ToString, MsgBoxStyle.Question + MsgBoxStyle.OkOnly, "信息提示")
             End Try

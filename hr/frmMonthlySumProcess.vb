@@ -70,10 +70,9 @@ Public Class frmMonthlySumProcess
         th_MonthlyAcc = New System.Threading.Thread(AddressOf p.MonthlyAccProcess)
         ProcessThreadId = NewThreadId
         Me.btnOK.Enabled = False
+        AddHandler p.GetDataComplete_MonthlyAccProcess, AddressOf ProcessComplete
         th_MonthlyAcc.Start()
         Timer1.Enabled = True
-
-        AddHandler p.GetDataComplete_MonthlyAccProcess, AddressOf ProcessComplete
     End Sub
     Private Sub ProcessComplete(ByVal strError As String, ByVal ThreadId As String)
         ' Clearing this flag is the only signal Timer1_Tick waits for before it unlocks the slot

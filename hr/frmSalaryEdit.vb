@@ -336,10 +336,10 @@ Public Class frmSalaryEdit
             BL.m_ThreadId = NewThreadId
             DsThreadId = NewThreadId
             Dim thProcessGetDs As New Threading.Thread(AddressOf BL.ProcessGetSQLDatasetWithIDname)
+            AddHandler BL.ProcessComplete_GetSQLDataSetWithIDName, AddressOf ProcessCompleteGetDataset
             thProcessGetDs.Start()
             Timer1.Enabled = True
             picProgress.Visible = True
-            AddHandler BL.ProcessComplete_GetSQLDataSetWithIDName, AddressOf ProcessCompleteGetDataset
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
@@ -793,9 +793,9 @@ Public Class frmSalaryEdit
                 ED.m_ExportDs = New DataSet
                 Dim thExportData As New Threading.Thread(AddressOf ED.ExportDsToExcel)
                 ExportThreadId = NewThreadId
+                AddHandler ED.ProcessComplete_ExportData, AddressOf ProcessComplete
                 thExportData.Start()
                 Timer1.Enabled = True
-                AddHandler ED.ProcessComplete_ExportData, AddressOf ProcessComplete
             Catch ex As Exception
                 MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
             End Try

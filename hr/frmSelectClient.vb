@@ -124,11 +124,10 @@ Public Class frmSelectClient
                 ' DsThreadId must be set before the timer runs, because Timer1_Tick polls this
                 ' slot.
                 DsThreadId = ThreadId
+                AddHandler .ProcessComplete_GetSQLDataSetWithIDName, AddressOf ProcessCompleteGetDataset
                 t.Start()
                 Timer1.Enabled = True
                 picProgress.Visible = True
-
-                AddHandler .ProcessComplete_GetSQLDataSetWithIDName, AddressOf ProcessCompleteGetDataset
             End With
 
         Catch ex As Exception

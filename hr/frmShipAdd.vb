@@ -240,11 +240,10 @@ Partial Public Class frmShipAdd
             ' load.
             IsReady = False
             DisabledMenuBar()
+            AddHandler GetDs.ProcessComplete_GetSQLDataSetWithIDName, AddressOf ProcessCompleteGetHeaerDetails
             TH.Start()
             Timer1.Enabled = True
             picProgress.Visible = True
-
-            AddHandler GetDs.ProcessComplete_GetSQLDataSetWithIDName, AddressOf ProcessCompleteGetHeaerDetails
 
         Catch Exp As Exception
             MsgBox(Exp.ToString, MsgBoxStyle.Question, "信息提示")
@@ -615,11 +614,10 @@ Partial Public Class frmShipAdd
             Dim TH As New System.Threading.Thread(AddressOf GetDs.ProcessGetSQLDatasetWithIDname)
 
             ItemDtThreadId = mThreadId
+            AddHandler GetDs.ProcessComplete_GetSQLDataSetWithIDName, AddressOf ProcessCompleteGetItemDetails
             TH.Start()
             Timer1.Enabled = True
             picProgress.Visible = True
-
-            AddHandler GetDs.ProcessComplete_GetSQLDataSetWithIDName, AddressOf ProcessCompleteGetItemDetails
 
         Catch Exp As Exception
             MsgBox(Exp.ToString, MsgBoxStyle.Question, "信息提示")

@@ -166,9 +166,9 @@ Partial Public Class frmShipSummaryList
             clsComm.m_ThreadId = ThreadId
             Dim NewThread As Threading.Thread = New Threading.Thread(AddressOf clsComm.ProcessGetGroupSQLDatasetWithCustWhereDs)
             PageCountThreadId = ThreadId
+            AddHandler clsComm.ProcessComplete_GetGroupSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
             NewThread.Start()
             Timer1.Enabled = True
-            AddHandler clsComm.ProcessComplete_GetGroupSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteGetPageCount
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -272,9 +272,9 @@ Partial Public Class frmShipSummaryList
             clsComm.m_ThreadId = ThreadId
             Dim NewThread As Threading.Thread = New Threading.Thread(AddressOf clsComm.ProcessGetGroupPageDataset)
             ItemDtThreadId = ThreadId
+            AddHandler clsComm.ProcessComplete_GetGroupPageDataSet, AddressOf ProcessCompleteGridList
             NewThread.Start()
             Timer1.Enabled = True
-            AddHandler clsComm.ProcessComplete_GetGroupPageDataSet, AddressOf ProcessCompleteGridList
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -346,9 +346,9 @@ Partial Public Class frmShipSummaryList
             clsComm.m_ThreadId = ThreadId
             Dim NewThread As Threading.Thread = New Threading.Thread(AddressOf clsComm.ProcessGetSQLDatasetWithCustWhereDs)
             SumThreadId = ThreadId
+            AddHandler clsComm.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteSumAmount
             NewThread.Start()
             Timer1.Enabled = True
-            AddHandler clsComm.ProcessComplete_GetSQLDataSetWithCustWhereDs, AddressOf ProcessCompleteSumAmount
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try

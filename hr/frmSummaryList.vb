@@ -329,9 +329,9 @@ Public Class frmSummaryList
             Dim rptThread As New ThreadStart(AddressOf clsDataSet.ProcessGetPageDataset_SeqId)
             Dim SearchThread As New Thread(rptThread)
             OrderDtThreadId = ThreadId
+            AddHandler clsDataSet.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
             SearchThread.Start()
             Timer1.Enabled = True
-            AddHandler clsDataSet.ProcessComplete_GetPageDataSet_SeqId, AddressOf ProcessCompleteGridList
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -719,11 +719,11 @@ Public Class frmSummaryList
             Dim rptThread As New ThreadStart(AddressOf clsData.PrintData)
             Dim SearchThread As New Thread(rptThread)
             PrintThreadId = ThreadId
+            AddHandler clsData.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
             SearchThread.Start()
             t_menu_record_Print.Enabled = False
             s_menu_print.Enabled = False
             Timer1.Enabled = True
-            AddHandler clsData.ProcessComplete_PrintData, AddressOf ProcessCompletePrint
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
@@ -801,11 +801,11 @@ Public Class frmSummaryList
                 Dim rptThread As New ThreadStart(AddressOf clsData.ExportDsToExcel)
                 Dim SearchThread As New Thread(rptThread)
                 ExportThreadId = ThreadId
+                AddHandler clsData.ProcessComplete_ExportData, AddressOf ProcessComplete
                 SearchThread.Start()
                 t_menu_record_Export.Enabled = False
                 s_menu_export.Enabled = False
                 Timer1.Enabled = True
-                AddHandler clsData.ProcessComplete_ExportData, AddressOf ProcessComplete
             Catch ex As Exception
                 MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
             End Try
