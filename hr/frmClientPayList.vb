@@ -150,7 +150,7 @@ Public Class frmClientPayList
         If Not IsNumeric(txtPerPage.Text) Then txtPerPage.Text = mPageSize
         If Len(txtPerPage.Text) > 0 Then
             If CDbl(txtPerPage.Text) <> mPageSize Then
-                mPageSize = Math.Abs(Math.Round(Val(txtPerPage.Text), 0))
+                If Math.Round(Val(txtPerPage.Text), 0) <> 0 Then mPageSize = Math.Abs(Math.Round(Val(txtPerPage.Text), 0))
                 txtPerPage.Text = mPageSize
                 GetPageCount()
             End If

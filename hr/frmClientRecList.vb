@@ -69,7 +69,7 @@ Public Class frmClientRecList
         ' - 17) goes back 16 days to the 1st.
         txtDateFm.Text = Date.Now.Date.AddDays(1 - Date.Now.Day)
         txtDateTo.Text = Date.Now.Date
-        txtPerPage.Items.Add("40")
+        txtPerPage.Items.Add("30")
         txtPerPage.Items.Add("40")
         txtPerPage.Items.Add("60")
         txtPerPage.Items.Add("80")

@@ -93,7 +93,7 @@ Partial Public Class frmShipSummaryList
         End If
         If Len(txtPerPage.Text) > 0 Then
             If txtPerPage.Text <> mPageSize Then
-                mPageSize = Math.Abs(Math.Round(Val(txtPerPage.Text)))
+                If Math.Round(Val(txtPerPage.Text)) <> 0 Then mPageSize = Math.Abs(Math.Round(Val(txtPerPage.Text)))
                 txtPerPage.Text = mPageSize
                 CountPageSize()
                 GetGridList()
