@@ -896,6 +896,7 @@ Public Class frmAccClientList
         ' A result text starting with "N" is a failure. Otherwise the dataset and report name are
         ' left in pub_tmpDs and pub_tmpRptName for frmShowReport.
         If Microsoft.VisualBasic.Left(ret, 1) = "N" Then
+            pub_tmpDs = New DataSet
             MsgBox(ret.ToString)
         Else
             pub_tmpDs = New DataSet

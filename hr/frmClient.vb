@@ -459,6 +459,7 @@ Public Class frmClient
     Private Sub ProcessCompletePrint(ByVal ErrStr As String, ByVal ds As DataSet, ByVal ReportFileName As String, ByVal ThreadId As Integer)
         '线程完成后执行的代码并刷新当前窗体
         If Strings.Left(ErrStr, 1) = "N" Then
+            pub_tmpDs = New DataSet
             MsgBox(ErrStr.ToString)
         Else
             pub_tmpDs = New DataSet

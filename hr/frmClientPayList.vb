@@ -711,6 +711,7 @@ Public Class frmClientPayList
     End Sub
     Private Sub ProcessCompletePrint(ByVal ErrStr As String, ByVal ds As DataSet, ByVal ReportFileName As String, ByVal ThreadId As Integer)
         If Strings.Left(ErrStr, 1) = "N" Then
+            pub_tmpDs = New DataSet
             MsgBox(ErrStr.ToString)
         Else
             pub_tmpDs = New DataSet

@@ -849,6 +849,7 @@ Public Class frmClientPaymentList
 
     Private Sub ProcessCompletePrint(ByVal Success As String, ByVal ds As DataSet, ByVal ReportFileName As String, ByVal ThreadId As Integer)
         If Microsoft.VisualBasic.Left(Success, 1) = "N" Then
+            pub_tmpDs = New DataSet
             MsgBox(Success.ToString)
         Else
             pub_tmpDs = New DataSet

@@ -953,6 +953,7 @@ Public Class frmClientQutation
         ' A status starting with "N" is shown as a message. Any other status stores the result for
         ' PrintReport.
         If Strings.Left(Status, 1) = "N" Then
+            pub_tmpDs = New DataSet
             MsgBox(Status.ToString)
         Else
             pub_tmpDs = New DataSet

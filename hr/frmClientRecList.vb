@@ -803,6 +803,7 @@ Public Class frmClientRecList
         ' A result beginning with "N" is a failure. Otherwise the data and report name are left in
         ' pub_tmpDs and pub_tmpRptName for Timer1 to show.
         If Microsoft.VisualBasic.Left(ProcessResult, 1) = "N" Then
+            pub_tmpDs = New DataSet
             MsgBox(ProcessResult.ToString)
             GoTo processFinish
         Else

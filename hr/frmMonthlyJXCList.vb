@@ -924,6 +924,7 @@ Public Class frmMonthlyJXCList
         ' A result starting with "N" means failure. Anything else leaves the data and report name
         ' in globals for frmShowReport.
         If Microsoft.VisualBasic.Left(e, 1) = "N" Then
+            pub_tmpDs = New DataSet
             MsgBox(e.ToString)
         Else
             pub_tmpDs = New DataSet

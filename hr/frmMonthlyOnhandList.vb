@@ -937,6 +937,7 @@ Public Class frmMonthlyOnhandList
         ' A result starting with "N" is treated as a failure. Otherwise the data and report name
         ' are left in the shared pub_ variables for the report form.
         If Strings.Left(ReturnStr, 1) = "N" Then
+            pub_tmpDs = New DataSet
             MsgBox(ReturnStr.ToString)
         Else
             pub_tmpDs = New DataSet

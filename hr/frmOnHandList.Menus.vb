@@ -454,6 +454,7 @@ Partial Public Class frmOnHandList
         ' A result text starting with "N" is treated as a failure message. Any other result leaves
         ' the data set and report file in the shared pub_ fields for the report viewer.
         If Microsoft.VisualBasic.Left(e, 1) = "N" Then
+            pub_tmpDs = New DataSet
             MsgBox(e.ToString)
         Else
             pub_tmpDs = New DataSet

@@ -276,6 +276,7 @@ Partial Public Class frmShipAdd
     ''' </summary>
     Private Sub ProcessCompletePrint(ByVal ret As String, ByVal ds As DataSet, ByVal ReportFileName As String, ByVal ThreadId As Integer)
         If Strings.Left(ret, 1) = "N" Then
+            pub_tmpDs = New DataSet
             MsgBox(ret, MsgBoxStyle.Information, "信息提示")
         Else
             pub_tmpDs = ds

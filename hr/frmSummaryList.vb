@@ -733,6 +733,7 @@ Public Class frmSummaryList
         ' A message starting with "N" counts as failure. Otherwise the data and report name are
         ' handed on through pub_tmpDs and pub_tmpRptName for frmShowReport.
         If Strings.Left(msg, 1) = "N" Then
+            pub_tmpDs = New DataSet
             MsgBox(msg.ToString)
         Else
             pub_tmpDs = New DataSet
