@@ -995,11 +995,11 @@ Public Class frmCashBankList
 
     Private Sub txtCustView_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCustView.SelectedIndexChanged
         Try
-            ReadyChangeColumns = False
             If Len(txtCustView.Text) > 0 Then
                 CustViewName = txtCustView.Text
                 ' The grid is reloaded only when the chosen view differs from the one last shown.
                 If OldCustViewName <> CustViewName Then
+                    ReadyChangeColumns = False
                     If CustViewName = dftCustViewName Then
                         Call GetDefaultView()
                     Else

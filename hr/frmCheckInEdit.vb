@@ -1214,13 +1214,12 @@ Public Class frmCheckInEdit
 
     Private Sub txtCustView_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCustView.SelectedIndexChanged
         Try
-            ' Layout saving is off while the view switches, so rebinding does not overwrite a
-            ' saved layout.
-            ReadyChangeColumns = False
-
             If Len(txtCustView.Text) > 0 Then
                 CustViewName = txtCustView.Text
                 If OldCustViewName <> CustViewName Then
+                    ' Layout saving is off while the view switches, so rebinding does not overwrite a
+                    ' saved layout.
+                    ReadyChangeColumns = False
                     If CustViewName = dftCustViewName Then
                         GetDefaultView()
                     Else

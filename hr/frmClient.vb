@@ -642,11 +642,11 @@ Public Class frmClient
 
     Private Sub txtCustView_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCustView.SelectedIndexChanged
         Try
-            ReadyChangeColumns = False
             If Len(txtCustView.Text) > 0 Then
                 CustViewName = txtCustView.Text '得到的新视图名称用于传递到查询条件的方法中，再赋予到OldCustViewName，与下次的新视图进行比较
 
                 If OldCustViewName <> CustViewName Then
+                    ReadyChangeColumns = False
                     If CustViewName = dftCustViewName Then
                         GetDefaultView()
                     Else

@@ -1043,12 +1043,12 @@ processFinish:
 
     Private Sub txtCustView_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCustView.SelectedIndexChanged
         Try
-            ReadyChangeColumns = False
             If Len(txtCustView.Text) > 0 Then
                 CustViewName = txtCustView.Text
                 ' Only a different view reloads the grid; choosing the current one again does
                 ' nothing.
                 If OldCustViewName <> CustViewName Then
+                    ReadyChangeColumns = False
                     If CustViewName = dftCustViewName Then
                         Call GetDefaultView()
                     Else

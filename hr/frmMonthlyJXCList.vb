@@ -1170,12 +1170,12 @@ Public Class frmMonthlyJXCList
     Private Sub txtCustView_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCustView.SelectedIndexChanged
         '改变视图
         Try
-            ReadyChangeColumns = False
             If Len(txtCustView.Text) > 0 Then
                 CustViewName = txtCustView.Text
                 ' OldCustViewName changes only after the grid loads. Picking the view already
                 ' shown therefore does not reload it.
                 If OldCustViewName <> CustViewName Then
+                    ReadyChangeColumns = False
                     If CustViewName = dftCustViewName Then
                         GetDefaultView()
                     Else

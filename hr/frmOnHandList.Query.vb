@@ -353,12 +353,12 @@ Partial Public Class frmOnHandList
     End Sub
     Private Sub txtCustView_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCustView.SelectedIndexChanged
         Try
-            ReadyChangeColumns = False
             ' If the box is cleared, the current view name is put back instead of loading an empty
             ' view.
             If Len(txtCustView.Text) > 0 Then
                 CustViewName = txtCustView.Text
                 If OldCustViewName <> CustViewName Then
+                    ReadyChangeColumns = False
                     If CustViewName = dftCustViewName Then
                         GetDefaultView()
                     Else
