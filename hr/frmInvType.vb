@@ -24,6 +24,7 @@ Public Class frmInvType
         End If
         Me.Show()
         Me.GetUserRight()
+        If Me.IsDisposed Then Exit Sub
         Me.GetTreeViewList("")
     End Sub
 

@@ -89,6 +89,7 @@ Public Class frmSalaryEdit
         txtRetire.Text = "所有"
         IsReady = True
         GetUserRight()
+        If Me.IsDisposed Then Exit Sub
         GetSalaryList()
     End Sub
 
