@@ -53,4 +53,10 @@ Public Class frmShowCardCnt
         End Try
 
     End Sub
+
+    Private Sub frmShowCardCnt_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        CV.ReportSource = Nothing
+        rptDoc.Close()
+        rptDoc.Dispose()
+    End Sub
 End Class

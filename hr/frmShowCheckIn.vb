@@ -65,4 +65,10 @@ Public Class frmShowCheckIn
         End Try
 
     End Sub
+
+    Private Sub frmShowCheckIn_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        CV.ReportSource = Nothing
+        rptDoc.Close()
+        rptDoc.Dispose()
+    End Sub
 End Class

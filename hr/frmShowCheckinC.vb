@@ -99,4 +99,10 @@ Public Class frmShowCheckinC
     Private Sub CV_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles CV.Load
 
     End Sub
+
+    Private Sub frmShowCheckinC_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        CV.ReportSource = Nothing
+        rptDoc.Close()
+        rptDoc.Dispose()
+    End Sub
 End Class

@@ -88,4 +88,10 @@ Public Class frmShowEmployee
     Private Sub rptDoc_InitReport(ByVal sender As Object, ByVal e As System.EventArgs) Handles rptDoc.InitReport
 
     End Sub
+
+    Private Sub frmShowEmployee_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        CV.ReportSource = Nothing
+        rptDoc.Close()
+        rptDoc.Dispose()
+    End Sub
 End Class

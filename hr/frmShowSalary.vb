@@ -78,4 +78,10 @@ Public Class frmShowSalary
         End Try
 
     End Sub
+
+    Private Sub frmShowSalary_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        CV.ReportSource = Nothing
+        rptDoc.Close()
+        rptDoc.Dispose()
+    End Sub
 End Class
