@@ -205,6 +205,10 @@ Public Class frmInvType
 
     Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         If TagCode = "000000" Then TagCode = ""
+        If Len(TagCode) = 0 Then
+            MsgBox("没有选择内容！")
+            Exit Sub
+        End If
         If Len(txtType.Text) = 0 Then
             MsgBox("请输入商品名称！", MsgBoxStyle.OkCancel)
             txtType.Focus()

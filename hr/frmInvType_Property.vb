@@ -163,6 +163,10 @@ Public Class frmInvType_Property
         If TagCode = "000000" Then
             TagCode = ""
         End If
+        If Len(TagCode) = 0 Then
+            MsgBox("没有选择内容！")
+            Exit Sub
+        End If
         If Len(txtDescn.Text) = 0 Then
             MsgBox("请输入部门名称！", vbOKCancel)
             txtDescn.Focus()

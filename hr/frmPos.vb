@@ -182,6 +182,10 @@ Public Class frmPos
         If TagCode = "000000" Then
             TagCode = ""
         End If
+        If Len(TagCode) = 0 Then
+            MsgBox("没有选择内容！")
+            Exit Sub
+        End If
         If Len(txtPos.Text) = 0 Then
             MsgBox("请输入职位名称！", MsgBoxStyle.OkCancel)
             txtPos.Focus()

@@ -204,6 +204,10 @@ Public Class frmRoleRight
         If TagCode = "000000" Then
             TagCode = ""
         End If
+        If Len(TagCode) = 0 Then
+            MsgBox("没有选择内容！")
+            Exit Sub
+        End If
         If Len(txtRole.Text) = 0 Then
             MsgBox("请输入角色名称！", MsgBoxStyle.OkCancel)
             txtRole.Focus()

@@ -165,6 +165,10 @@ Public Class frmWrh
         If TagCode = "000000" Then
             TagCode = ""
         End If
+        If Len(TagCode) = 0 Then
+            MsgBox("没有选择内容！")
+            Exit Sub
+        End If
 
         If Len(txtWrh.Text) = 0 Then
             MsgBox("请输入仓库名称！", MsgBoxStyle.OkCancel)
