@@ -209,9 +209,7 @@ Public Class frmClientRecListDt
 
     Private Sub SumAmount()
         Dim I As Integer = 0, K As Integer = 0
-        ' The quantity total is an Integer, so each running sum is rounded to a whole number, e.g.
-        ' 0 + 2.5 gives 2.
-        Dim tmpTotQty As Integer = 0, tmpTotAmount As Double = 0
+        Dim tmpTotQty As Double = 0, tmpTotAmount As Double = 0
         Try
             tmpTotQty = 0 : tmpTotAmount = 0
             K = Me.GV.Rows.Count - 1 : I = 0
