@@ -238,6 +238,8 @@ Public Class frmClientPaymentListDt
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Dim clsCommonObj As New clsCommon
+        ItemDtThreadId = clsCommonObj.ReleaseThreadLine(ItemDtThreadId)
         Me.Close()
     End Sub
 

@@ -260,6 +260,8 @@ Public Class frmClientRecListDt
     '* Node:
     '***********************************************************************
     Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Dim clsCommonObj As New clsCommon
+        ItemDtThreadId = clsCommonObj.ReleaseThreadLine(ItemDtThreadId)
         Me.Close()
     End Sub
 
