@@ -213,6 +213,7 @@ Public Class frmSelectClient
         End Try
     End Sub
     Private Sub GV_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GV.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         Call SelectValue()
     End Sub
     Private Sub btnSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelect.Click
