@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 ''' <summary>
 ''' The list screens as a user runs them: the rows of a department (area, category) picked in the
 ''' drop-down tree and a search word are counted and paged, a search narrows them, and a report prints
-''' through frmShowReport; once a page size that is no number is typed.
+''' through frmShowReport; once a page size that is no number is typed, and once 0.
 ''' </summary>
 Public Class ListTests
 
@@ -79,6 +79,10 @@ Public Class ListTests
       perPage.Text = "两"
       Fire(perPage, "OnValidated")
       Assert.Equal("25", perPage.Text)
+      perPage.Text = "0"
+      Fire(perPage, "OnValidated")
+      Assert.Equal("25", perPage.Text)
+      Assert.True(Pump(done))
       perPage.Text = "2"
       Fire(perPage, "OnValidated")
       Assert.True(Pump(done))

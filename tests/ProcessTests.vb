@@ -140,6 +140,12 @@ Public Class ProcessTests
     Dim list As New hr.frmSalaryEdit : list.Show()
     ShowMonth(list.txtYear, list.txtMonth, 4, list.lblTotEmpRec)
     Assert.Equal("当月工资已批核", list.lblApprove.Text)
+    Dim basic As New hr.frmBasicSalaryEdit : basic.Show()
+    ShowMonth(basic.txtYear, basic.txtMonth, 4, basic.lblTotEmpRec)
+    Assert.True(basic.GV.ReadOnly)
+    ShowMonth(basic.txtYear, basic.txtMonth, 3, basic.lblTotEmpRec)
+    Assert.False(basic.GV.ReadOnly)
+    basic.Dispose()
     f.rdReApprove.Checked = True
     f.btnOK.PerformClick()
     Assert.Contains(Now.Year + 1 & "年4月份的工资已还原批核", Messages)

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 
 ''' <summary>
 ''' The tree editors as a user runs them: a top-level node and a child are added, the child renamed,
-''' the top node deleted with its child; once the name is left empty first.
+''' the top node deleted with its child; once the name is left empty first, and 修改 is refused on the root.
 ''' </summary>
 Public Class TreeTests
 
@@ -16,8 +16,11 @@ Public Class TreeTests
     Messages.Clear()
     btns(0).PerformClick()
     Assert.True(Pump(Function() Messages.Contains(emptyMsg), 5))
-
     nameBox.Text = name
+    btns(1).PerformClick()
+    Assert.True(Pump(Function() Messages.Contains("没有选择内容！"), 5))
+    Assert.NotEqual(name, tv.Nodes(0).Text)
+
     btns(0).PerformClick()
     Dim top = rows(nameCol & "='" & name & "'")
     Assert.Equal(1, top.Rows.Count)
@@ -76,6 +79,12 @@ Public Class TreeTests
     Dim f As New hr.frmInvType
     f.Show()
     AddEditDelete(f.TV, f.txtType, {f.btnAdd, f.btnEdit, f.btnDel}, "请输入商品名称！", "invtype", "type")
+    ' A category chosen in the other table is not deleted from this one.
+    f.TV.SelectedNode = f.TV.Nodes(0).Nodes(0)
+    f.rdWebType.Checked = True
+    Messages.Clear()
+    f.btnDel.PerformClick()
+    Assert.True(Pump(Function() Messages.Contains("没有选择内容！"), 5))
     f.Dispose()
   End Sub
 
