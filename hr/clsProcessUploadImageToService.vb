@@ -193,11 +193,11 @@ Public Class clsProcessUploadImageToService
             localSubDir = localSubDir & Path.DirectorySeparatorChar
         End If
 
-        If Not Directory.Exists(Path.GetDirectoryName(localSubDir)) Then
-            Directory.CreateDirectory(Path.GetDirectoryName(localSubDir))
-        End If
         Dim resultMsg As String = ""
         Try
+            If Not Directory.Exists(Path.GetDirectoryName(localSubDir)) Then
+                Directory.CreateDirectory(Path.GetDirectoryName(localSubDir))
+            End If
             ThreadMsg(lThreadId) = "正在将图片:" & Me.m_picName & "传回本机"
             Dim a_file As String = pub_DllPath & "processservice.dll"
             Dim dll As Assembly = Assembly.LoadFrom(a_file)

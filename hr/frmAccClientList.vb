@@ -202,7 +202,7 @@ Public Class frmAccClientList
     Private Sub txtGo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGo.GotFocus
         Dim i As Integer = 0
         If mPageCount > 0 Then
-            If Len(txtGo.Text) > 0 Then
+            If Len(txtGo.Text) > 0 AndAlso IsNumeric(txtGo.Text) Then
                 ' The current page is kept in OldPage while the list is rebuilt with 1 to
                 ' mPageCount, and restored if still in range. OldPage is then reset so
                 ' DealPageCount does not see it.
@@ -957,6 +957,7 @@ Public Class frmAccClientList
                 Dim ThreadMdl As New clsExportDataThread
                 ThreadMdl.m_tbNameStr = tbnamestr
                 ThreadMdl.m_whereStr = WhereStr
+                ThreadMdl.m_whereDs = CustWhereDs
                 ThreadMdl.m_SQLStr = ViewSQLStr
                 ThreadMdl.m_groupKey = ""
                 ThreadMdl.m_orderKey = OrderKeyStr

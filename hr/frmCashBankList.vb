@@ -147,7 +147,7 @@ Public Class frmCashBankList
 
     Private Sub txtGo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGo.GotFocus
         If mPageCount > 0 Then
-            If Len(txtGo.Text) > 0 Then
+            If Len(txtGo.Text) > 0 AndAlso IsNumeric(txtGo.Text) Then
                 OldPage = CInt(txtGo.Text)
             End If
             ' The page list is rebuilt as 1..mPageCount on every focus. The current page is saved
@@ -841,7 +841,7 @@ Public Class frmCashBankList
             Dim whereStr As String = GetWhereStr()
             Try
                 Dim clsdata As New clsExportDataThread
-                clsdata.m_tbNameStr = "bank as A" : clsdata.m_whereStr = whereStr : clsdata.m_SQLStr = ViewSQLStr
+                clsdata.m_tbNameStr = "bank as A" : clsdata.m_whereStr = whereStr : clsdata.m_whereDs = CustWhereDs : clsdata.m_SQLStr = ViewSQLStr
                 clsdata.m_groupKey = ""
                 clsdata.m_orderKey = rtnSQLStr : clsdata.m_filename = filename
                 clsdata.m_ThreadId = ThreadId

@@ -562,6 +562,7 @@ Public Class frmCheckInEdit
             yearStr = CStr(Val(txtYear.Text))
             monthStr = CStr(Val(txtMonth.Text))
             lblApprove.Text = ""
+            GV.ReadOnly = False
             ' A month counts as approved when approvesalary has checkin=1 for that year and month.
             ' The whole grid then goes read-only.
             If c.CheckExist("approvesalary", "salyear=" & yearStr & " and salmonth=" & monthStr & " and checkin=1") Then
@@ -1343,6 +1344,7 @@ Public Class frmCheckInEdit
     Private Sub GetUserRight()
 
         Dim mCom As New clsCommon
+        RightStr = New clsLoginChecking().ReturnUserRightStr("carddata")
         If Len(RightStr) > 0 Then
             ' Character 1 of RightStr is the access right; "0" shows a message and disposes the
             ' form.

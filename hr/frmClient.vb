@@ -511,6 +511,7 @@ Public Class frmClient
                 Dim clsObj As New clsExportDataThread
                 clsObj.m_tbNameStr = "client as A,area as B"
                 clsObj.m_whereStr = WhereStr
+                clsObj.m_whereDs = CustWhereDs
                 clsObj.m_SQLStr = ViewSQLStr
                 clsObj.m_groupKey = ""
                 clsObj.m_orderKey = OrderKey

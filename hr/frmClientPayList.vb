@@ -160,7 +160,7 @@ Public Class frmClientPayList
     End Sub
     Private Sub txtGo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGo.GotFocus
         If mPageCount > 0 Then
-            If Len(txtGo.Text) > 0 Then OldPage = txtGo.Text
+            If Len(txtGo.Text) > 0 AndAlso IsNumeric(txtGo.Text) Then OldPage = txtGo.Text
             txtGo.Items.Clear()
             Dim m As Integer = 0
             For m = 1 To mPageCount
@@ -771,6 +771,7 @@ Public Class frmClientPayList
             Dim clsObject As New clsExportDataThread
             clsObject.m_tbNameStr = "accclient as A,client as B"
             clsObject.m_whereStr = WhereStr
+            clsObject.m_whereDs = CustWhereDs
             clsObject.m_SQLStr = ViewSQLStr
             clsObject.m_groupKey = ""
             clsObject.m_orderKey = OrderStr

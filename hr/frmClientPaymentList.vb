@@ -176,7 +176,7 @@ Public Class frmClientPaymentList
 
     Private Sub txtGo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGo.GotFocus
         If mPageCount > 0 Then
-            If Len(txtGo.Text) > 0 Then
+            If Len(txtGo.Text) > 0 AndAlso IsNumeric(txtGo.Text) Then
                 OldPage = CInt(txtGo.Text)
             End If
             txtGo.Items.Clear()
@@ -905,6 +905,7 @@ Public Class frmClientPaymentList
                 Dim epdata As New clsExportDataThread
                 epdata.m_tbNameStr = "accclienthis as A,client as B"
                 epdata.m_whereStr = WhereStr
+                epdata.m_whereDs = CustWhereDs
                 epdata.m_SQLStr = ViewSQLStr
                 epdata.m_groupKey = ""
                 epdata.m_orderKey = OrderKey

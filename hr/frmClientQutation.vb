@@ -47,6 +47,7 @@ Public Class frmClientQutation
     Dim OnhandThreadId As String = ""
     Dim QutationThreadId As String = ""
     Dim isStartQutationThreadId As Boolean = False
+    Dim QutationObj As clsCommonDataSet
     Dim PrintThreadId As String = ""
     Dim ExportThreadId As String = ""
 
@@ -559,6 +560,9 @@ Public Class frmClientQutation
             ' handler has cleared the flag.
             isStartQutationThreadId = True
 
+            ' A load still running for the previous client no longer clears the flag of this one.
+            If QutationObj IsNot Nothing Then RemoveHandler QutationObj.ProcessComplete_GetSQLDataSet, AddressOf ProcessCompleteGetQutationList
+            QutationObj = tmpObj
             AddHandler tmpObj.ProcessComplete_GetSQLDataSet, AddressOf ProcessCompleteGetQutationList
             ProcessWEBInfo.Start()
 
@@ -1005,7 +1009,7 @@ Public Class frmClientQutation
             filename = pub_tmpValue
 
             Dim OrderStr As String
-            OrderStr = "B.typecode,B.itemno"
+            OrderStr = "A.areacode,A.code"
 
             Dim whereStr As String
             Dim whereDs As DataSet
@@ -1019,12 +1023,12 @@ Public Class frmClientQutation
             If CustWhereDs.Tables.Count > 0 Then
                 whereStr = ""
                 whereDs = CustWhereDs
-                SubWhereStr = "A.itemno=B.itemno and A.unit=B.unit and A.strid=C.strid and B.typecode=D.code "
+                SubWhereStr = "A.areacode=B.code "
             End If
 
             Try
                 Dim tmpObj As New clsExportDataThread
-                tmpObj.m_tbNameStr = "stronhand as A,inventory as B,wrh as C,invtype as D"
+                tmpObj.m_tbNameStr = "client as A,area as B"
                 tmpObj.m_whereStr = whereStr
                 tmpObj.m_whereDs = whereDs
                 tmpObj.m_WhereDsSubWhereStr = SubWhereStr

@@ -181,7 +181,7 @@ Public Class frmClientRecList
         If mPageCount > 0 Then
             ' Refilling the items clears the box, so the typed page is kept in OldPage and put
             ' back if still valid. OldPage is then reset because DealPageCount also reads it.
-            If Len(txtGo.Text) > 0 Then OldPage = txtGo.Text
+            If Len(txtGo.Text) > 0 AndAlso IsNumeric(txtGo.Text) Then OldPage = txtGo.Text
             txtGo.Items.Clear()
             Dim i As Integer = 0
             For i = 1 To mPageCount
@@ -867,6 +867,7 @@ processFinish:
                 Dim ExpFile As New clsExportDataThread
                 ExpFile.m_tbNameStr = "accclient as A,client as B"
                 ExpFile.m_whereStr = aWhereStr
+                ExpFile.m_whereDs = CustWhereDs
                 ExpFile.m_SQLStr = ViewSQLStr
                 ExpFile.m_groupKey = ""
                 ExpFile.m_orderKey = OrderStr

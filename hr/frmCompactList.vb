@@ -203,7 +203,7 @@ Public Class frmCompactList
     Private Sub txtGo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGo.GotFocus
         If mPageCount > 0 Then
             Dim mGoPage As Integer = 0
-            If Len(txtGo.Text) > 0 Then
+            If Len(txtGo.Text) > 0 AndAlso IsNumeric(txtGo.Text) Then
                 mGoPage = txtGo.Text
             End If
 

@@ -701,6 +701,7 @@ Public Class frmEmpVacant
 
                 clsExportDataThread.m_tbNameStr = tbNameStr
                 clsExportDataThread.m_whereStr = whereStr
+                clsExportDataThread.m_whereDs = CustWhereDs
                 ' The export uses the current view's columns and the same date ordering as the
                 ' grid.
                 clsExportDataThread.m_SQLStr = ViewSQLStr

@@ -217,6 +217,10 @@ Public Class frmImportInventory
         ' This unbound column must stay last. AssignInvTypeCodeToSourceGV writes the system
         ' category code into the last column, and btnImport reads it from there.
         SourceGV.Columns.Add("invtype", "商品分类")
+        ' Rows are paired with the sheet's by index, so a header click sorts nothing.
+        For Each col As DataGridViewColumn In SourceGV.Columns
+            col.SortMode = DataGridViewColumnSortMode.NotSortable
+        Next
     End Sub
 
     Dim RightStr As String = ""
@@ -462,6 +466,10 @@ Public Class frmImportInventory
                     Dim m As System.Reflection.MethodInfo = tp.GetMethod("DeleteTreeNodes")
                     Dim MyParm() As Object = New Object() {mUserId, mPassword, "invtype", TagCode}
                     Dim ReturnValue As String = m.Invoke(obj, MyParm)
+                    If UCase(Mid(ReturnValue, 1, 2)) <> "OK" Then
+                        MsgBox(ReturnValue, MsgBoxStyle.Information, "信息提示")
+                        Exit Sub
+                    End If
                     TagCode = ""
                     TV.SelectedNode.Remove()
                     If TV.SelectedNode Is Nothing Then Exit Sub

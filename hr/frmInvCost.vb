@@ -1064,6 +1064,7 @@ Public Class frmInvCost
                 Dim tmpClsDs As New clsExportDataThread
                 tmpClsDs.m_tbNameStr = strtbName
                 tmpClsDs.m_whereStr = strFilter
+                tmpClsDs.m_whereDs = CustWhereDs
                 tmpClsDs.m_SQLStr = ViewSQLStr
                 tmpClsDs.m_groupKey = ""
 

@@ -230,6 +230,10 @@ Public Class frmInvType_Property
                 myMethodInfo = myType.GetMethod("DeleteTreeNodes")
                 args = New Object() {mUserId, mPassword, "invtype_property", TagCode}
                 result = myMethodInfo.Invoke(myObject, args)
+                If UCase(Mid(result, 1, 2)) <> "OK" Then
+                    MsgBox(result, MsgBoxStyle.Information, "信息提示")
+                    Exit Sub
+                End If
                 ' TagCode is cleared first so the AfterSelect raised when the selection moves sees
                 ' a different code and reloads that node. TagCode is then taken from the new
                 ' selection.

@@ -257,7 +257,7 @@ Public Class frmMonthlyJXCList
         If mPageCount > 0 Then
             Dim i As Integer
             Dim tmpGo As Integer = 0
-            If Len(txtGo.Text) > 0 Then
+            If Len(txtGo.Text) > 0 AndAlso IsNumeric(txtGo.Text) Then
                 tmpGo = CInt(txtGo.Text)
             End If
             txtGo.Items.Clear()
@@ -548,8 +548,8 @@ Public Class frmMonthlyJXCList
     Public Function GetWhereStr() As String
         Dim whereStr As String
         whereStr = "A.itemno=B.itemno and " & InvTypeStr & "=C.code "
-        ' With advanced-search conditions loaded, only the join is returned. The category, brand
-        ' and keyword boxes are then ignored until btnFind clears CustWhereDs.
+        ' With advanced-search conditions loaded, only the join is returned. The category, brand,
+        ' period and keyword boxes are then ignored until btnFind clears CustWhereDs.
         If CustWhereDs.Tables.Count > 0 Then Return whereStr
         If Len(MTypeCode) > 0 Then
             Dim tCodeLen As Integer = Len(MTypeCode)
@@ -566,6 +566,7 @@ Public Class frmMonthlyJXCList
             ' each one covers all brands filed under it.
             whereStr = whereStr & " left(B.brandscode," & BrandsCodeLen & ")='" & Replace(mBrandsCode, "'", "''") & "'"
         End If
+        If Len(txtPeriod.Text) > 0 Then whereStr = whereStr & " and A.period='" & Replace(txtPeriod.Text, "'", "''") & "'"
         ' Quotes are doubled before the split, so both search terms carry the escaped form.
         Dim tmpFind As String = Replace(txtFind.Text, "'", "''")
         Dim tmp1Find, tmp2Find As String

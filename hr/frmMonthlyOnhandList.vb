@@ -241,7 +241,7 @@ Public Class frmMonthlyOnhandList
         If mPageCount > 0 Then
             Dim i As Integer
             Dim temp As Integer = 0
-            If Len(txtGo.Text) > 0 Then
+            If Len(txtGo.Text) > 0 AndAlso IsNumeric(txtGo.Text) Then
                 temp = txtGo.Text
             End If
             txtGo.Items.Clear()
@@ -558,8 +558,8 @@ Public Class frmMonthlyOnhandList
 
     ''' <summary>
     ''' Builds the SQL condition for the quick filters. The join conditions always come first. When
-    ''' an advanced filter is active, only the joins are returned, and the type, brand and keyword
-    ''' boxes are ignored.
+    ''' an advanced filter is active, only the joins are returned, and the type, brand, period and
+    ''' keyword boxes are ignored.
     ''' </summary>
     Function GetWhereStr() As String
         Dim temp As String
@@ -591,6 +591,8 @@ Public Class frmMonthlyOnhandList
             ' txtBrands.
             GetWhereStr = GetWhereStr & " left(B.brandscode," & offset2 & ")='" & Replace(mBrandsCode, "'", "''") & "'"
         End If
+
+        If Len(txtPeriod.Text) > 0 Then GetWhereStr = GetWhereStr & " and A.period='" & Replace(txtPeriod.Text, "'", "''") & "'"
 
         ' Single quotes are doubled because the text is placed inside SQL literals.
         tempCode = Replace(txtFind.Text, "'", "''")

@@ -261,6 +261,10 @@ Public Class frmRoleRight
                 Dim oMethodInfo As System.Reflection.MethodInfo = oType.GetMethod("DeleteTreeNodes")
                 Dim Args() As Object = {mUserId, mPassword, "role", TagCode}
                 Dim Result As String = oMethodInfo.Invoke(oObject, Args)
+                If UCase(Mid(Result, 1, 2)) <> "OK" Then
+                    MsgBox(Result, MsgBoxStyle.Information, "信息提示")
+                    Exit Sub
+                End If
                 '删除树节点
                 TagCode = ""
                 TV.SelectedNode.Remove() '删除选择节点

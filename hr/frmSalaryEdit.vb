@@ -390,6 +390,7 @@ Public Class frmSalaryEdit
             Dim YearStr As String = txtYear.Text
             Dim MonthStr As String = txtMonth.Text
             lblApprove.Text = ""
+            GV.ReadOnly = False
             If Ck.CheckExist("approvesalary", "salyear=" & YearStr & " and salmonth=" & MonthStr _
                     & " and salary=1") Then
                 GV.ReadOnly = True
@@ -720,6 +721,7 @@ Public Class frmSalaryEdit
     End Sub
     Private Sub DeleteSalary()
         Try
+            CurrentSeqId = GV.Rows(CurrentRowIndex).Cells(0).Value.ToString
             If Len(CurrentSeqId) > 0 Then
                 If MsgBox("确定删除员工当月工资吗?", MsgBoxStyle.YesNo, "信息提示") = MsgBoxResult.No Then
                     Exit Sub
@@ -745,7 +747,6 @@ Public Class frmSalaryEdit
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Question, "信息提示")
         End Try
-        CurrentSeqId = GV.Rows(CurrentRowIndex).Cells(0).Value.ToString
     End Sub
 
     Private Sub menu_approve_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menu_approve.Click
@@ -942,6 +943,7 @@ Public Class frmSalaryEdit
 
     Private Sub GetUserRight()
         Dim clsC As New clsCommon
+        RightStr = New clsLoginChecking().ReturnUserRightStr("basicsalary")
         If Len(RightStr) > 0 Then
             If Mid(RightStr, 1, 1) = "0" Then
                 MsgBox("无权访问", MsgBoxStyle.Information, "用户权限信息提示")

@@ -255,7 +255,7 @@ Public Class frmSelectClient
             dtr(0) = GV.Rows(CurrentRowIndex).Cells(0).Value
             dtr(1) = GV.Rows(CurrentRowIndex).Cells(2).Value
             dtr(2) = GV.Rows(CurrentRowIndex).Cells(3).Value
-            dtr(3) = GV.Rows(CurrentRowIndex).Cells(4).Value
+            dtr(3) = GV.Rows(CurrentRowIndex).Cells(6).Value
             dtr(4) = GV.Rows(CurrentRowIndex).Cells(5).Value
             dtr(5) = GV.Rows(CurrentRowIndex).Cells(10).Value
             dtb.Rows.Add(dtr)

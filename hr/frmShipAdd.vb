@@ -486,7 +486,8 @@ Partial Public Class frmShipAdd
                 ' Val of an empty cell, such as the new-row placeholder, is 0, so it adds nothing.
                 SumQty = SumQty + Val(GV.Rows(C0).Cells(QtyColIdx).Value & "")
                 SumAmt = SumAmt + Val(GV.Rows(C0).Cells(AmountColIdx).Value & "")
-                SumDisAmt = SumDisAmt + Val(GV.Rows(C0).Cells(DiscountColIdx).Value & "")
+                ' The discount column is a percentage; the money it takes off is qty * price - amount.
+                SumDisAmt = SumDisAmt + Math.Round(Val(GV.Rows(C0).Cells(QtyColIdx).Value & "") * Val(GV.Rows(C0).Cells(PriceColIdx).Value & "") - Val(GV.Rows(C0).Cells(AmountColIdx).Value & ""), pub_AmtDotLen)
                 SumGain = SumGain + Val(GV.Rows(C0).Cells(GainColIdx).Value & "")
             Next
         End If

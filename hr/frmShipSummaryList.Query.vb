@@ -107,7 +107,7 @@ Partial Public Class frmShipSummaryList
         If mPageCount > 0 Then
             Dim x As Integer
             Dim GoValue As Integer = 0
-            If Len(txtGo.Text) > 0 Then
+            If Len(txtGo.Text) > 0 AndAlso IsNumeric(txtGo.Text) Then
                 GoValue = txtGo.Text
             End If
             txtGo.Items.Clear()

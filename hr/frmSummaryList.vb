@@ -147,7 +147,7 @@ Public Class frmSummaryList
         If mPageCount > 0 Then
             ' OldPage is shared with the delete path, so it is cleared here after restoring the
             ' typed page.
-            If Len(txtGo.Text) > 0 Then OldPage = CInt(txtGo.Text)
+            If Len(txtGo.Text) > 0 AndAlso IsNumeric(txtGo.Text) Then OldPage = CInt(txtGo.Text)
             txtGo.Items.Clear()
             Dim i As Integer = 0
             For i = 1 To mPageCount
@@ -785,13 +785,13 @@ Public Class frmSummaryList
 
             Dim orderKey As String = "A.acctypecode,A.summary"
 
-            ' Export uses the quick filter string from GetWhereStr and sends no m_whereDs.
             Dim whereStr As String = GetWhereStr()
 
             Try
                 Dim clsData As New clsExportDataThread
                 clsData.m_tbNameStr = "summary as A,acctype as B"
                 clsData.m_whereStr = whereStr
+                clsData.m_whereDs = CustWhereDs
                 clsData.m_SQLStr = ViewSQLStr
                 clsData.m_groupKey = ""
                 clsData.m_orderKey = orderKey

@@ -946,6 +946,7 @@ Public Class frmTrainList
 
                 mExportDataThread.m_tbNameStr = "emp_train as A"
                 mExportDataThread.m_whereStr = whereStr
+                mExportDataThread.m_whereDs = CustWhereDs
                 mExportDataThread.m_SQLStr = ViewSQLStr
                 mExportDataThread.m_groupKey = ""
                 mExportDataThread.m_orderKey = orderKey

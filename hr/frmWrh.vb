@@ -229,6 +229,10 @@ Public Class frmWrh
                 Dim method As Reflection.MethodInfo = myType.GetMethod("DeleteTreeNodes")
                 Dim args As Object() = New Object() {mUserId, mPassword, "wrh", TagCode}
                 Dim strMsg As String = method.Invoke(Obj, args)
+                If UCase(Mid(strMsg, 1, 2)) <> "OK" Then
+                    MsgBox(strMsg, MsgBoxStyle.Information, "信息提示")
+                    Exit Sub
+                End If
                 TagCode = ""
                 TV.SelectedNode.Remove()
                 ClearValue()

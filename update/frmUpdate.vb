@@ -6,6 +6,7 @@ Public Class frmUpdate
   Private CopyThreadId As String = ""
   Private DeleteThreadId As String = ""
   Private IsFinished As Boolean = False
+  Private CopyResult As String = ""
 
   Private Sub frmUpdate_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     CopyFiles()
@@ -28,9 +29,10 @@ Public Class frmUpdate
   End Sub
 
   ''' <summary>
-  ''' Runs on the copy thread, so it only clears a field; the timer does the UI work.
+  ''' Runs on the copy thread, so it only sets fields; the timer does the UI work.
   ''' </summary>
   Private Sub ProcessCompleteCopyFiles(ByVal str As String, ByVal ThreadId As Integer)
+    CopyResult = str
     CopyThreadId = ""
   End Sub
 
@@ -58,12 +60,16 @@ Public Class frmUpdate
 
   ''' <summary>
   ''' Runs on the UI thread every second; deleting starts only once the copy handler has cleared
-  ''' CopyThreadId.
+  ''' CopyThreadId and the copy succeeded. A failed copy shows its error and keeps the temp files.
   ''' </summary>
   Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
     If Len(CopyThreadId) > 0 Then
       ' The changing second shows the update is still active.
       Me.m_status1.Text = pub_tmpValue & "   " & System.DateTime.Now.Second
+    ElseIf CopyResult <> "文件更新成功！" Then
+      Me.Timer1.Enabled = False
+      MsgBox(CopyResult, MsgBoxStyle.Information, "信息提示")
+      Me.Dispose()
     ElseIf Len(DeleteThreadId) = 0 AndAlso Not IsFinished Then
       DeleteFiles()
     End If
