@@ -77,6 +77,8 @@ Public Class DialogTests
                                         End Sub)
     f.s_menu_search.PerformClick()
     Assert.Equal({t & "乙"}, Names(f.GV))
+    ' The export holds the row found.
+    Assert.Equal(1, Export(f.s_menu_export, t, "empvacant").LastRowNum)
     f.Dispose()
   End Sub
 
@@ -121,7 +123,7 @@ Public Class DialogTests
   End Sub
 
   ''' <summary>Exports through menu to the temp file t.xls as a user does; the sheet of that name in the file written.</summary>
-  Private Shared Function Export(ByVal menu As ToolStripItem, ByVal t As String, ByVal name As String) As HSSFSheet
+  Friend Shared Function Export(ByVal menu As ToolStripItem, ByVal t As String, ByVal name As String) As HSSFSheet
     Dim file = Path.Combine(Path.GetTempPath(), t & ".xls")
     Session.Answer(Of hr.frmAskSavePath)(Sub(d)
                                            d.txtPath.Text = file

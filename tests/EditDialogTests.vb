@@ -110,7 +110,8 @@ Public Class EditDialogTests
     ' Added once the list is in, the client is not the one whose quotations the list shows first.
     Assert.True(c.SaveRecord("client", c.RecordDs("client", "code,shortname,coname,areacode,clienttype", u, u, u, "01", "经销商"), True))
 
-    ' The client is picked in frmSelectClient once its list is in, as a user does.
+    ' The client is picked in frmSelectClient once its list is in, as a user does; its company name is handed on.
+    Dim coname = ""
     Session.Answer(Of hr.frmSelectClient)(Sub(s) s.BeginInvoke(New MethodInvoker(
       Sub()
         s.txtFind.Text = u
@@ -118,6 +119,7 @@ Public Class EditDialogTests
         Pump(Function() Not s.Timer1.Enabled)
         s.GV.CurrentCell = s.GV.Rows(0).Cells(2)
         s.btnSelect.PerformClick()
+        coname = hr.pub_tmpDs.Tables("con").Rows(0)("coname") & ""
       End Sub)))
     Session.Answer(Of hr.frmClientQutationEdit)(Sub(d) d.BeginInvoke(New MethodInvoker(
       Sub()
@@ -128,6 +130,7 @@ Public Class EditDialogTests
       End Sub)))
     f.s_menu_add.PerformClick()
     Assert.Equal("8", price())
+    Assert.Equal(u, coname)
 
     ' The client found, its quotation is opened by a double click and edited.
     f.txtFind.Text = u
@@ -147,6 +150,10 @@ Public Class EditDialogTests
     Assert.Equal("9", price())
 
     Assert.Empty(Messages)
+    ' The client found is exported as the list shows it.
+    Dim sheet = DialogTests.Export(f.s_menu_export, u, "client")
+    Assert.Equal(1, sheet.LastRowNum)
+    Assert.Equal(u, sheet.GetRow(1).GetCell(0).ToString())
     f.Dispose()
   End Sub
 

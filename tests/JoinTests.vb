@@ -145,6 +145,9 @@ Public Class JoinTests
     f.btnConnect.Enabled = True
     f.btnConnect.PerformClick()
     Assert.True(Pump(Function() f.btnConnect.Enabled))
+    ' The sheet's rows stay in their order, as the categories matched to them are read back by row.
+    GetType(DataGridView).GetMethod("OnColumnHeaderMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.SourceGV, {New DataGridViewCellMouseEventArgs(1, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))})
+    Assert.Equal(ids(0), f.SourceGV.Rows(0).Cells(0).Value & "")
     f.TabControl1.SelectedTab = f.TabPage2
     Assert.Equal(3, f.HeaderMatchGV.Rows.Count)
 
@@ -428,7 +431,8 @@ Public Class JoinTests
     Run(sa.s_menu_save, "送货单已保存")
     Assert.Equal(2, Rows("ship_s", "itemno", "shipno='" & shipno & "'").Count)
     Assert.Single(Rows("ship_s", "itemno", "shipno='" & shipno & "' and qty=12 and amount=18"))
-    Assert.Single(Rows("ship", "seqid", "invoice='F" & code & "' and totamount=26"))
+    ' Lines at full price (discount 100%) take no money off.
+    Assert.Single(Rows("ship", "seqid", "invoice='F" & code & "' and totamount=26 and disamount=0"))
     Run(sa.s_menu_approve, "送货单已批核")
     ' The client owes the note's total: its receivable bill, with the note's lines.
     Assert.Equal(Rows("ship", "totamount", "shipno='" & shipno & "'")(0)(0).ToString, Rows("accclient", "accrec", "ticketno='" & shipno & "'")(0)(0).ToString)

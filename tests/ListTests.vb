@@ -93,6 +93,12 @@ Public Class ListTests
     Assert.True(Pump(done))
     Assert.Equal(names.Length - pageSize, GV.Rows.Count)
     Assert.True(Has(GV.Rows(0), names(pageSize)))
+    ' A page that is no number, typed in the page box, is passed over when the box is entered again.
+    Dim go = Ctl(Of ComboBox)(f, "txtGo")
+    If go IsNot Nothing Then
+      go.Text = "二"
+      Fire(go, "OnGotFocus")
+    End If
 
     Ctl(Of Control)(f, "txtFind").Text = names(1)
     find.PerformClick()
@@ -166,7 +172,11 @@ Public Class ListTests
     Dim names = {u & "1", u & "2", u & "3"}
     Add("inventory", names.Select(Function(n) {"itemno", n, "descn", n, "typecode", type, "unit", "个"}).ToArray())
     Add("monthlyacc", names.Select(Function(n) {"period", "202405", "itemno", n, "unit", "个", "onhandqty", "5"}).ToArray())
-    SearchPageAndPrint(New hr.frmMonthlyOnhandList, u, names, "txtType", type)
+    ' The balance of another month is not listed with the month picked.
+    Add("monthlyacc", {"period", "202404", "itemno", names(0), "unit", "个", "onhandqty", "4"})
+    Dim f As New hr.frmMonthlyOnhandList
+    AddHandler f.Load, Sub() f.txtPeriod.Text = "202405"
+    SearchPageAndPrint(f, u, names, "txtType", type)
   End Sub
 
   <Fact>

@@ -306,6 +306,7 @@ Public Class MenuJoinTests
     f.txtType.DroppedDown = True
     f.tv.SelectedNode = f.tv.Nodes.Cast(Of TreeNode).Single(Function(n) n.Tag = type)
     Raise(f.lblOk, "OnClick")
+    f.txtPeriod.Text = "202401"
     f.btnFind.PerformClick()
     Assert.True(Pump(Function() Not f.Timer1.Enabled))
     Assert.Equal("2条记录", f.lblTotRec.Text)

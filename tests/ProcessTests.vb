@@ -67,27 +67,34 @@ Public Class ProcessTests
   <Fact>
   Public Sub SalaryFiguresAreEditedAndARecordDeleted()
     Dim names = TwoSalaries(1)
+    Assert.True(Refused(Of hr.frmSalaryEdit)("basicsalary"))
     Dim f As New hr.frmSalaryEdit : f.Show()
     ShowMonth(f.txtYear, f.txtMonth, 1, f.lblTotEmpRec)
     Dim a = RowOf(f.GV, names(0)), b = RowOf(f.GV, names(1))
     Dim count = f.GV.Rows.Count
+    MessageAnswer = DialogResult.No
     f.menu_deleterec.PerformClick()
+    MessageAnswer = DialogResult.Yes
     Assert.Equal(count, f.GV.Rows.Count)
     Edit(f.GV, a.Cells(5), "3200.5")
     f.GV.CurrentCell = b.Cells(8)
     Edit(f.GV, b.Cells(4), "19")
     Assert.Equal("3200.5", Salary(names(0), "basicsalaryA"))
     Assert.Equal("19", Salary(names(1), "workday"))
+    ' The record deleted is the selected one, not the one edited last.
+    f.GV.CurrentCell = a.Cells(8)
     f.menu_deleterec.PerformClick()
     Assert.Contains("记录已删除", Messages)
     Pump(Function() f.GV.Rows.Count = count - 1)
-    Assert.Equal("", Salary(names(1), "seqid"))
+    Assert.Equal("", Salary(names(0), "seqid"))
+    Assert.NotEqual("", Salary(names(1), "seqid"))
     f.Dispose()
   End Sub
 
   <Fact>
   Public Sub AttendanceFiguresAreEditedAndARecordDeleted()
     Dim names = TwoSalaries(2)
+    Assert.True(Refused(Of hr.frmCheckInEdit)("carddata"))
     Dim f As New hr.frmCheckInEdit : f.Show()
     ShowMonth(f.txtYear, f.txtMonth, 2, f.lblTotEmpRec)
     Dim a = RowOf(f.GV, names(0)), b = RowOf(f.GV, names(1))
@@ -103,6 +110,12 @@ Public Class ProcessTests
     f.t_menu_deleterec.PerformClick()
     Assert.True(Pump(Function() f.GV.Rows.Count = count - 1))
     Assert.Equal("", Salary(names(1), "seqid"))
+    ' An approved month is read-only, and the unapproved month shown next is editable again.
+    Add("approvesalary", "salyear", Now.Year + 1, "salmonth", 6, "checkin", 1)
+    ShowMonth(f.txtYear, f.txtMonth, 6, f.lblTotEmpRec)
+    Assert.True(f.GV.ReadOnly)
+    ShowMonth(f.txtYear, f.txtMonth, 2, f.lblTotEmpRec)
+    Assert.False(f.GV.ReadOnly)
     f.Dispose()
   End Sub
 
@@ -153,6 +166,7 @@ Public Class ProcessTests
     list.btnFind.PerformClick()
     Assert.True(Pump(Function() list.lblTotEmpRec.Text <> ""))
     Assert.Equal("", list.lblApprove.Text)
+    Assert.False(list.GV.ReadOnly)
     list.Dispose()
     f.Dispose()
   End Sub
@@ -251,6 +265,18 @@ Public Class ProcessTests
     gv.EditingControl.Text = text
     gv.CurrentCell = gv.Rows(cell.RowIndex).Cells(1)
   End Sub
+
+  ''' <summary>Opens a new T as a role without the view right named right opens it (that right's row changed in the rights signed in with); whether it was refused.</summary>
+  Private Function Refused(Of T As {Form, New})(ByVal right As String) As Boolean
+    Dim row = hr.pub_RoleRightDs.Tables(0).Select("rightstr='" & right & "'")(0)
+    row("isview") = False
+    Messages.Clear()
+    Dim f As New T
+    f.Show()
+    row("isview") = True
+    Refused = f.IsDisposed AndAlso Messages.Contains("无权访问")
+    f.Dispose()
+  End Function
 
   Private Function Salary(ByVal name As String, ByVal field As String) As String
     Return New hr.clsCommon().ReturnValue("salary", field, "name='" & name & "'")

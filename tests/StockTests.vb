@@ -100,6 +100,9 @@ Public Class StockTests
     f.ActiveControl = f.txtPerPage
     f.ActiveControl = f.txtFind
     Assert.Equal("25", f.txtPerPage.Text)
+    ' Letters typed for the page are passed over when the page box is entered again.
+    f.txtGo.Text = "abc"
+    GetType(Windows.Forms.Control).GetMethod("OnGotFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.txtGo, {EventArgs.Empty})
     f.Dispose()
     guide.Dispose()
   End Sub

@@ -95,6 +95,18 @@ Public Class TreeTests
     Dim f As New hr.frmWrh
     f.Show()
     AddEditDelete(f.TV, f.txtWrh, {f.btnAdd, f.btnEdit, f.btnDel}, "请输入仓库名称！", "wrh", "wrh", "strid")
+    ' A warehouse the server does not delete (here one deleted already) keeps its node, and the reply is shown.
+    f.TV.SelectedNode = f.TV.Nodes(0)
+    Dim name = "W" & DateTime.Now.Ticks Mod 100000000
+    f.txtWrh.Text = name
+    f.btnAdd.PerformClick()
+    Dim node = f.TV.Nodes(0).Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = name)
+    Assert.Equal("OK", Service("deleteservice.dll", "DeleteData").DeleteTreeNodes(hr.pub_UserName, hr.pub_Password, "wrh", node.Tag))
+    f.TV.SelectedNode = node
+    Messages.Clear()
+    f.btnDel.PerformClick()
+    Assert.Contains(node, f.TV.Nodes(0).Nodes.Cast(Of TreeNode))
+    Assert.Contains(Messages, Function(m) m.StartsWith("err:"))
     f.Dispose()
   End Sub
 

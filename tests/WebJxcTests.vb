@@ -98,11 +98,15 @@ Public Class WebJxcTests
   <Fact>
   Public Sub ADownloadedPictureLandsInItsSubfolder()
     Dim dir = NewFolder(), up = Uploaded(dir), msg = ""
-    up.set_m_Directory = Path.Combine(dir, "dl")
+    ' A folder that can't be made (a file stands in its way) is reported through the completion.
+    up.set_m_Directory = Path.Combine(dir, "up.png")
     up.set_m_subDirectory = "sub"
     up.set_m_picname = "back.png"
     up.set_m_extensionType = ".PNG"
     AddHandler up.ProcessComplete_DownloadRemoteImage, Sub(e, id) msg = e
+    up.DownloadRemoteImage()
+    Assert.Contains("Exception", msg)
+    up.set_m_Directory = Path.Combine(dir, "dl")
     up.DownloadRemoteImage()
     hr.ThreadIsLock(CInt(slot)) = False
     Assert.Equal("OK", msg)
